@@ -1,0 +1,57 @@
+Partial Class Chat
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents SeparatorCommand5 As Janus.Windows.Ribbon.SeparatorCommand
+    Friend WithEvents startPanel As System.Windows.Forms.Panel
+    Friend WithEvents UiTabPage7 As Janus.Windows.UI.Tab.UITabPage
+    Friend WithEvents GridArchive As Janus.Windows.GridEX.GridEX
+    Friend WithEvents ButtonCommand2 As Janus.Windows.Ribbon.ButtonCommand
+    Friend WithEvents ButtonCommand3 As Janus.Windows.Ribbon.ButtonCommand
+    Friend WithEvents ButtonCommand7 As Janus.Windows.Ribbon.ButtonCommand
+    Friend WithEvents UiTabPage8 As Janus.Windows.UI.Tab.UITabPage
+    Friend WithEvents GridOffline As Janus.Windows.GridEX.GridEX
+    Friend WithEvents offlineMsgBg As System.ComponentModel.BackgroundWorker
+    Friend WithEvents timer_offlineMsgBg As System.Windows.Forms.Timer
+    Friend WithEvents btnLogout As Janus.Windows.Ribbon.ButtonCommand
+    Friend WithEvents btnMoveTray As Janus.Windows.Ribbon.ButtonCommand
+    Friend WithEvents btnOnline As Janus.Windows.Ribbon.ButtonCommand
+    Friend WithEvents btnOffline As Janus.Windows.Ribbon.ButtonCommand
+    Friend WithEvents btnCannedResponse_file As Janus.Windows.Ribbon.ButtonCommand
+    Friend WithEvents btnOpProfile_file As Janus.Windows.Ribbon.ButtonCommand
+    Friend WithEvents btnoption As Janus.Windows.Ribbon.ButtonCommand
+    Friend WithEvents btnvisithome_file As Janus.Windows.Ribbon.ButtonCommand
+    Friend WithEvents btnfeedback_file As Janus.Windows.Ribbon.ButtonCommand
+    Friend WithEvents btnAbout_file As Janus.Windows.Ribbon.ButtonCommand
+    Friend WithEvents btnClose_file As Janus.Windows.Ribbon.ButtonCommand
+    Friend WithEvents Panel3 As System.Windows.Forms.Panel
+    Friend WithEvents mydate1 As System.Windows.Forms.TextBox
+    Friend WithEvents eventCalender As Janus.Windows.CalendarCombo.CalendarCombo
+    Friend WithEvents messageCalender As Janus.Windows.CalendarCombo.CalendarCombo
+    Friend WithEvents Panel4 As System.Windows.Forms.Panel
+    Friend WithEvents archiveCalender As Janus.Windows.CalendarCombo.CalendarCombo
+    Friend WithEvents mydate2 As System.Windows.Forms.TextBox
+    Friend WithEvents mydate3 As System.Windows.Forms.TextBox
+    Friend WithEvents RibbonGroup9 As Janus.Windows.Ribbon.RibbonGroup
+    Friend WithEvents btnViewReports As Janus.Windows.Ribbon.ButtonCommand
+    Friend WithEvents SeparatorCommand1 As Janus.Windows.Ribbon.SeparatorCommand
+    Friend WithEvents btnReports As Janus.Windows.Ribbon.ButtonCommand
+    Friend WithEvents WebsitePuchToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents VisitorsGrid As Janus.Windows.GridEX.GridEX
+    Friend WithEvents CheckForUpdatesToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents btnResetSetting As Janus.Windows.Ribbon.ButtonCommand
+    Friend WithEvents btnVisitorArchive As Janus.Windows.Ribbon.ButtonCommand
+    Friend WithEvents SeparatorCommand2 As Janus.Windows.Ribbon.SeparatorCommand
+    Friend WithEvents SeparatorCommand13 As Janus.Windows.Ribbon.SeparatorCommand
+    Friend WithEvents SeparatorCommand15 As Janus.Windows.Ribbon.SeparatorCommand
+    Friend WithEvents btnArchieve_file As Janus.Windows.Ribbon.ButtonCommand
+    Friend WithEvents RibbonGroup1 As Janus.Windows.Ribbon.RibbonGroup
+    Friend WithEvents btnOfflineMessage As Janus.Windows.Ribbon.ButtonCommand
+    Friend WithEvents btnOperatorConversation As Janus.Windows.Ribbon.ButtonCommand
+    Friend WithEvents SeparatorCommand8 As Janus.Windows.Ribbon.SeparatorCommand
+    Friend WithEvents SeparatorCommand14 As Janus.Windows.Ribbon.SeparatorCommand
+    Friend WithEvents RibbonStatusBar1 As Janus.Windows.Ribbon.RibbonStatusBar
+    Friend WithEvents active As Janus.Windows.Ribbon.LabelCommand
+    Friend WithEvents status As Janus.Windows.Ribbon.LabelCommand
+    Friend WithEvents StatusBarPanel1 As Janus.Windows.Ribbon.StatusBarPanel
+    Friend WithEvents lblInternet As Janus.Windows.Ribbon.ButtonCommand
+End Class

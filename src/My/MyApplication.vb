@@ -1,0 +1,21 @@
+Namespace My
+
+    ' The following events are available for MyApplication:
+    ' 
+    ' Startup: Raised when the application starts, before the startup form is created.
+    ' Shutdown: Raised after all application forms are closed.  This event is not raised if the application terminates abnormally.
+    ' UnhandledException: Raised if the application encounters an unhandled exception.
+    ' StartupNextInstance: Raised when launching a single-instance application and the application is already active. 
+    ' NetworkAvailabilityChanged: Raised when the network connection is connected or disconnected.
+    Partial Friend Class MyApplication
+
+        ''' <summary>
+        ''' ExitApplication keeps its default of True, so the application still closes after this
+        ''' message; this event is not raised while a debugger is attached.
+        ''' </summary>
+        Private Sub MyApplication_UnhandledException(ByVal sender As Object, ByVal e As Microsoft.VisualBasic.ApplicationServices.UnhandledExceptionEventArgs) Handles Me.UnhandledException
+            ' ToString includes the type, message, stack trace and any inner exceptions.
+            MessageBox.Show("Application crashed due to the following unhandled exception. " & e.Exception.ToString())
+        End Sub
+    End Class
+End Namespace

@@ -1,0 +1,3 @@
+Public Class Checklist
+
+End Class
