@@ -26,7 +26,7 @@ Partial Public Class Chat
     Dim chatuserIP_i As String = ""
     Dim chatuserEmail_i As String = ""
     Dim chatuserHost_i As String = ""
-    Dim chattab As New XtraTabControl
+    Friend chattab As New XtraTabControl
     Dim ds_op As New DataSet
     Dim ds_op_get_chat As New DataSet
     Dim ds_vl As New DataSet
@@ -130,6 +130,7 @@ Partial Public Class Chat
             addtoGroup()
             setPanelVisibility()
             common.checkLogsSettings(My.Settings.Logs)
+            ListAllEvents()
         Catch ex As Exception
         End Try
 
@@ -368,6 +369,7 @@ Partial Public Class Chat
         Else
             updateOPStatus(1)
         End If
+        btnOnline.Enabled = True : btnAway.Enabled = True : btnOffline.Enabled = True
 
         ' Both grids are put in unbound mode before ClearItems, so the loaders refill them without
         ' a prior data source.

@@ -32,7 +32,7 @@ Partial Public Class Chat
                     End Try
                 End If
 
-                Dim cmd As New MySqlCommand("SP_LoadVisitorRequest(@m_id)", connect_vl_request)
+                Dim cmd As New MySqlCommand("call SP_LoadVisitorRequest(@m_id)", connect_vl_request)
                 cmd.Parameters.AddWithValue("@m_id", m_id)
                 Dim data As New MySqlDataAdapter
                 ' Cleared before filling so a failed Fill leaves no tables and no rows are applied
@@ -105,7 +105,7 @@ Partial Public Class Chat
     End Sub
     Private Sub loadingVL_DoWork(ByVal sender As System.Object, ByVal e As System.ComponentModel.DoWorkEventArgs) Handles loadingVL.DoWork
 
-        Dim cmd As New MySqlCommand("SP_LoadVisitor(@m_id)", connect_vl)
+        Dim cmd As New MySqlCommand("call SP_LoadVisitor(@m_id)", connect_vl)
         cmd.Parameters.AddWithValue("@m_id", common.m_id)
         Dim data As New MySqlDataAdapter
 

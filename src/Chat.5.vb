@@ -307,6 +307,7 @@ Partial Public Class Chat
     Private Sub TransferChatDo_sub(ByVal args As Object)
 
         Dim values() As String = args
+        _worder_transfer_chat = Nothing
 
         If values.Length = 0 Then Exit Sub
 

@@ -12,13 +12,13 @@ Partial Public Class Chat
 
 #Region "Menu toolbar function and events"
 
-    Private Sub btnfeedback_Click(ByVal sender As System.Object, ByVal e As Janus.Windows.Ribbon.CommandEventArgs) Handles btnfeedback.Click
+    Private Sub btnfeedback_Click(ByVal sender As System.Object, ByVal e As Janus.Windows.Ribbon.CommandEventArgs) Handles btnfeedback.Click, btnfeedback_file.Click
         FeedbackForm.Show()
     End Sub
-    Private Sub btnCheckUpdates_Click(ByVal sender As System.Object, ByVal e As Janus.Windows.Ribbon.CommandEventArgs) Handles btnCheckUpdates.Click
+    Private Sub btnCheckUpdates_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnCheckUpdates.Click, CheckForUpdatesToolStripMenuItem.Click
         CheckForUpdate.Show()
     End Sub
-    Private Sub btnAbout_Click(ByVal sender As System.Object, ByVal e As Janus.Windows.Ribbon.CommandEventArgs) Handles btnAbout.Click
+    Private Sub btnAbout_Click(ByVal sender As System.Object, ByVal e As Janus.Windows.Ribbon.CommandEventArgs) Handles btnAbout.Click, btnAbout_file.Click
         AboutBox1.ShowDialog()
     End Sub
     Private Sub btnHelpIndex_Click(ByVal sender As System.Object, ByVal e As Janus.Windows.Ribbon.CommandEventArgs) Handles btnHelpIndex.Click
@@ -207,7 +207,7 @@ Partial Public Class Chat
         RemoveMessages.TextBox1.Text = "Logs"
         RemoveMessages.Show()
     End Sub
-    Private Sub ToolStripSplitButton1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ToolStripSplitButton1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripEportLog.ButtonClick
         ToolStripEportLog.ShowDropDown()
     End Sub
     Private Sub AstxtFileToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles AstxtFileToolStripMenuItem.Click

@@ -6,11 +6,8 @@ Imports System.Threading
 Partial Public Class Chat
     Inherits System.Windows.Forms.Form
 
-    Private Delegate Sub GetOPChatDo_del()
     Private Delegate Sub GetInternetStatus_del()
-    Private Delegate Sub UpdateOperatorDo_del()
     Private Delegate Sub LogoutApplicationDo_Del()
-    Private Delegate Sub TransferChatDo_del(ByVal args As Object)
     Private Delegate Sub LoadRequestDo_del()
     Private Delegate Sub ExitApplicationDo_del()
 
@@ -439,7 +436,7 @@ Partial Public Class Chat
     ''' <summary>
     ''' Restores the window state saved before it went to the tray.
     ''' </summary>
-    Private Sub Tray_MouseDoubleClick() Handles Tray.MouseDoubleClick
+    Private Sub Tray_MouseDoubleClick() Handles Tray.MouseDoubleClick, ShowConsoleToolStripMenuItem.Click
         ' setting all properties when dobuleclicked from tray icon
         popupChat.Close()
         Me.Show()

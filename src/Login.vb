@@ -172,13 +172,13 @@ Public Class Login
     Private Sub login_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
         Application.Exit()
     End Sub
-    Private Sub EditBox1_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs)
+    Private Sub EditBox1_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles txtusername.KeyDown
         If (e.KeyCode = Keys.Back) And (e.Control = True) Then e.SuppressKeyPress = True
     End Sub
-    Private Sub EditBox2_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs)
+    Private Sub EditBox2_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles txtoplogin.KeyDown
         If (e.KeyCode = Keys.Back) And (e.Control = True) Then e.SuppressKeyPress = True
     End Sub
-    Private Sub EditBox3_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs)
+    Private Sub EditBox3_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles txtoppass.KeyDown
         If (e.KeyCode = Keys.Back) And (e.Control = True) Then e.SuppressKeyPress = True
     End Sub
 

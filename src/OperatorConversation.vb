@@ -273,7 +273,7 @@ Public Class OperatorConversation
     ''' For ":smile:" this gives "&lt;img src=" &amp; siteurl &amp; "smilies/smile.gif height=19
     ''' width=19 border=0&gt;".
     ''' </summary>
-    Function returnImg(ByVal value As String) As String
+    Shared Function returnImg(ByVal value As String) As String
         Return ("<img src=" + siteurl) + "smilies/" + getSmilyName(value) + " height=19 width=19 border=0>"
     End Function
 #End Region
@@ -283,7 +283,7 @@ Public Class OperatorConversation
     ''' Strips the first and last character and appends ".gif". Input shorter than two characters
     ''' throws ArgumentOutOfRangeException.
     ''' </summary>
-    Public Function getSmilyName(ByRef str As String)
+    Public Shared Function getSmilyName(ByRef str As String)
         Dim abc As String = str.Remove(0, 1)
         abc = abc.Substring(0, abc.Length - 1)
         abc = abc & ".gif"

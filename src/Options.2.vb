@@ -23,6 +23,7 @@ Partial Public Class Options
     End Sub
     Private Sub options_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         loadme()
+        LoadColumns()
         TextBox1.Text = ""
     End Sub
     ''' <summary>

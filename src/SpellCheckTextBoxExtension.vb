@@ -16,6 +16,7 @@ Public Module SpellCheckTextBoxExtension
     ''' Repeat calls return the stored companion, and the added event fires only on the first
     ''' attachment.
     ''' </summary>
+    <System.Runtime.CompilerServices.Extension()>
     Public Function SpellCheck(sender As TextBoxBase) As SpellCheckTextBox
         If SpellCheckTextBoxes.ContainsKey(sender) Then
         Else

@@ -25,20 +25,19 @@ Public Class ViewMyMap
     Private Sub ToolStripButton5_Click(sender As System.Object, e As System.EventArgs) Handles ToolStripButton5.Click
         ' Each marker command runs on both maps so they stay in step.
         groBrowserLarge.Document.InvokeScript("clearOverlays")
-        Chat.groBrowser.Document.InvokeScript("clearOverlays")
+        Chat.geoBrowser.Document.InvokeScript("clearOverlays")
     End Sub
 
     Private Sub ToolStripButton9_Click(sender As System.Object, e As System.EventArgs) Handles ToolStripButton9.Click
         groBrowserLarge.Document.InvokeScript("showOverlays")
-        Chat.groBrowser.Document.InvokeScript("showOverlays")
+        Chat.geoBrowser.Document.InvokeScript("showOverlays")
     End Sub
 
     ''' <summary>
-    ''' Closing re-enables the chat window's toolbar and button and shows its map again.
+    ''' Closing re-enables the chat window's Geo Location tab and shows its map again.
     ''' </summary>
     Private Sub ViewMyMap_FormClosing(sender As System.Object, e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
-        Chat.ToolStrip4.Enabled = True
-        Chat.ToolStripButton10.Enabled = True
-        Chat.groBrowser.Show()
+        Chat.UiTabPage3.Enabled = True
+        Chat.geoBrowser.Show()
     End Sub
 End Class

@@ -1,0 +1,133 @@
+' Stand-in for SQL Server Compact (System.Data.SqlServerCe): only the members the program calls.
+' The .sdf file named by "Data Source=" is a SQLite database, opened through Mono.Data.Sqlite.
+' The SQL is turned into SQLite's dialect where SQL Server Compact differs: TOP n becomes LIMIT n,
+' and ALTER TABLE ... ALTER COLUMN does nothing.
+Imports System.Data
+Imports System.Data.Common
+Imports System.IO
+Imports System.Text.RegularExpressions
+Imports Mono.Data.Sqlite
+
+Namespace System.Data.SqlServerCe
+
+    Public Class SqlCeConnection
+        Friend ReadOnly Inner As SqliteConnection
+
+        Public Sub New(ByVal connectionString As String)
+            Dim b As New DbConnectionStringBuilder()
+            b.ConnectionString = connectionString
+            Dim file As String = CStr(b("Data Source"))
+            If Path.DirectorySeparatorChar = "/"c Then file = file.Replace("\"c, "/"c)
+            ' Connections are used from several threads: in WAL mode readers do not block the writer,
+            ' and a busy file is waited for (Default Timeout, seconds) instead of failing.
+            Inner = New SqliteConnection("Data Source=" & file & ";Version=3;Journal Mode=WAL;Default Timeout=30")
+        End Sub
+
+        Public ReadOnly Property State As ConnectionState
+            Get
+                Return Inner.State
+            End Get
+        End Property
+
+        Public Sub Open()
+            Inner.Open()
+        End Sub
+
+        Public Sub Close()
+            Inner.Close()
+        End Sub
+    End Class
+
+    Public Class SqlCeCommand
+        Private ReadOnly sql As String
+        Private ReadOnly conn As SqlCeConnection
+        Public ReadOnly Parameters As New SqlCeParameterCollection()
+
+        Private Shared ReadOnly topRx As New Regex("^\s*SELECT\s+(DISTINCT\s+)?TOP\s*\(?\s*(\d+)\s*\)?\s", RegexOptions.IgnoreCase)
+        Private Shared ReadOnly alterColumnRx As New Regex("^\s*ALTER\s+TABLE\s+\S+\s+ALTER\s+COLUMN\s", RegexOptions.IgnoreCase)
+
+        Public Sub New(ByVal commandText As String, ByVal connection As SqlCeConnection)
+            sql = commandText
+            conn = connection
+        End Sub
+
+        ' A new SQLite command for every execution, so one command may have several open readers.
+        Friend Function Build() As SqliteCommand
+            Dim text As String = sql.Trim().TrimEnd(";"c)
+            Dim m As Match = topRx.Match(text)
+            If m.Success Then text = "SELECT " & m.Groups(1).Value & text.Substring(m.Length) & " LIMIT " & m.Groups(2).Value
+            Dim c As New SqliteCommand(text, conn.Inner)
+            For Each p As KeyValuePair(Of String, Object) In Parameters.Items
+                c.Parameters.AddWithValue(p.Key, If(p.Value, DBNull.Value))
+            Next
+            Return c
+        End Function
+
+        Public Function ExecuteNonQuery() As Integer
+            ' SQLite has no ALTER COLUMN and does not enforce declared column sizes.
+            If alterColumnRx.IsMatch(sql) Then Return 0
+            Using c As SqliteCommand = Build()
+                Return c.ExecuteNonQuery()
+            End Using
+        End Function
+
+        Public Function ExecuteReader() As SqlCeDataReader
+            Return New SqlCeDataReader(Build().ExecuteReader())
+        End Function
+    End Class
+
+    Public Class SqlCeParameterCollection
+        Friend ReadOnly Items As New List(Of KeyValuePair(Of String, Object))
+
+        Public Sub AddWithValue(ByVal parameterName As String, ByVal value As Object)
+            Items.Add(New KeyValuePair(Of String, Object)(parameterName, value))
+        End Sub
+    End Class
+
+    Public Class SqlCeDataReader
+        Private ReadOnly r As SqliteDataReader
+
+        Friend Sub New(ByVal reader As SqliteDataReader)
+            r = reader
+        End Sub
+
+        Public Function Read() As Boolean
+            Return r.Read()
+        End Function
+
+        Public Sub Close()
+            r.Close()
+        End Sub
+
+        Default Public ReadOnly Property Item(ByVal ordinal As Integer) As Object
+            Get
+                Return r.GetValue(ordinal)
+            End Get
+        End Property
+
+        ' Throws on NULL, as SQL Server Compact does.
+        Public Function GetString(ByVal ordinal As Integer) As String
+            Return CStr(Item(ordinal))
+        End Function
+
+        ' SQLite gives COUNT as a 64-bit number; SQL Server Compact gives an int.
+        Public Function GetInt32(ByVal ordinal As Integer) As Integer
+            Return CInt(Item(ordinal))
+        End Function
+    End Class
+
+    Public Class SqlCeDataAdapter
+        Private ReadOnly cmd As SqlCeCommand
+
+        Public Sub New(ByVal selectCommand As SqlCeCommand)
+            cmd = selectCommand
+        End Sub
+
+        Public Function Fill(ByVal dataSet As DataSet, ByVal srcTable As String) As Integer
+            Using c As SqliteCommand = cmd.Build(), a As New SqliteDataAdapter(c)
+                Return a.Fill(dataSet, srcTable)
+            End Using
+        End Function
+    End Class
+
+End Namespace

@@ -1,0 +1,156 @@
+Imports System.Threading
+Imports System.Reflection
+Imports MySqlConnector
+
+<Assembly: CollectionBehavior(DisableTestParallelization:=True)>
+
+''' <summary>
+''' Runs the program's windows on one thread with a message loop, as its own UI thread does, and
+''' answers the message boxes it shows so that no test waits on a person.
+''' </summary>
+Public Module UI
+    Private host As Form
+    Private uiThread As Thread
+    ''' <summary>Texts of the message boxes shown since the last ClearMessages, oldest first.</summary>
+    Public ReadOnly Messages As New List(Of String)
+    ''' <summary>The button that the next message boxes are answered with.</summary>
+    Public Answer As DialogResult = DialogResult.OK
+
+    Private Sub EnsureStarted()
+        If uiThread IsNot Nothing AndAlso uiThread.IsAlive AndAlso host IsNot Nothing AndAlso Not host.IsDisposed Then Return
+        Dim ready As New ManualResetEvent(False)
+        uiThread = New Thread(Sub()
+                                  host = New Form With {.ShowInTaskbar = False}
+                                  Dim handle = host.Handle
+                                  Dim answerer As New System.Windows.Forms.Timer With {.Interval = 150}
+                                  AddHandler answerer.Tick, AddressOf AnswerMessageBoxes
+                                  answerer.Start()
+                                  ready.Set()
+                                  Application.Run()
+                              End Sub)
+        uiThread.SetApartmentState(ApartmentState.STA)
+        uiThread.IsBackground = True
+        uiThread.Start()
+        ready.WaitOne()
+    End Sub
+
+    Private Sub AnswerMessageBoxes(sender As Object, e As EventArgs)
+        For Each f As Form In Application.OpenForms.Cast(Of Form).ToList()
+            If f.GetType().Name <> "MessageBoxForm" Then Continue For
+            Dim text = f.GetType().GetField("msgbox_text", BindingFlags.Instance Or BindingFlags.NonPublic)
+            Dim answerWith = Answer
+            SyncLock Messages
+                Messages.Add(CStr(text?.GetValue(f)))
+            End SyncLock
+            f.BeginInvoke(Sub() f.DialogResult = answerWith)
+        Next
+    End Sub
+
+    Public Sub ClearMessages()
+        SyncLock Messages
+            Messages.Clear()
+        End SyncLock
+    End Sub
+
+    Public Function LastMessage() As String
+        SyncLock Messages
+            Return If(Messages.Count = 0, "", Messages(Messages.Count - 1))
+        End SyncLock
+    End Function
+
+    ''' <summary>Runs the action on the UI thread and rethrows what it throws.</summary>
+    Public Sub Run(action As Action)
+        Eval(Function()
+                 action()
+                 Return True
+             End Function)
+    End Sub
+
+    Public Function Eval(Of T)(f As Func(Of T)) As T
+        EnsureStarted()
+        Dim result As T
+        Dim err As Exception = Nothing
+        host.Invoke(Sub()
+                        Try
+                            result = f()
+                        Catch ex As Exception
+                            err = ex
+                        End Try
+                    End Sub)
+        If err IsNot Nothing Then Throw New Exception(err.GetType().Name & ": " & err.Message, err)
+        Return result
+    End Function
+
+    ''' <summary>Lets the UI thread work until the condition (read on that thread) holds.</summary>
+    Public Function WaitFor(condition As Func(Of Boolean), Optional seconds As Integer = 30) As Boolean
+        Dim until = Now.AddSeconds(seconds)
+        Do
+            If Eval(condition) Then Return True
+            Thread.Sleep(100)
+        Loop While Now < until
+        Return False
+    End Function
+
+    Public Function OpenForm(Of T As Form)() As T
+        Return Eval(Function() Application.OpenForms.OfType(Of T)().FirstOrDefault(Function(f) f.Visible))
+    End Function
+End Module
+
+''' <summary>The seeded account of the stand-in server, and the console logged in through Login.</summary>
+Public Module Session
+    Public Const Account As String = "demo"
+    Public Const OperatorLogin As String = "alice"
+    Public Const Password As String = "alice123"
+
+    ''' <summary>
+    ''' Logs in through the Login window as a person would, once per run, and returns the
+    ''' console that Login opens.
+    ''' </summary>
+    Public Function Console() As mivaRix.Chat
+        Dim open = UI.OpenForm(Of mivaRix.Chat)()
+        If open IsNot Nothing AndAlso mivaRix.common.m_id <> "" Then Return open
+        UI.Run(Sub()
+                   Dim login = mivaRix.Login
+                   login.Show()
+                   login.txtusername.Text = Account
+                   login.txtoplogin.Text = OperatorLogin
+                   login.txtoppass.Text = Password
+                   login.btnLogin.PerformClick()
+               End Sub)
+        Assert.True(UI.WaitFor(Function() mivaRix.Chat.Visible AndAlso mivaRix.common.m_id <> "", 60), "the console did not open: " & UI.LastMessage())
+        Return UI.Eval(Function() mivaRix.Chat)
+    End Function
+End Module
+
+''' <summary>The stand-in server's MariaDB database, and a website visitor played on it.</summary>
+Public Module Server
+    Public Function Query(sql As String, ParamArray values() As Object) As DataTable
+        Using conn As New MySqlConnection(mivaRix.My.Settings.connString_Server)
+            conn.Open()
+            Using cmd As New MySqlCommand(sql, conn)
+                For i = 0 To values.Length - 1
+                    cmd.Parameters.AddWithValue("@p" & i, values(i))
+                Next
+                Dim table As New DataTable
+                table.Load(cmd.ExecuteReader())
+                Return table
+            End Using
+        End Using
+    End Function
+
+    ''' <summary>Runs stubs/visitor.sh as the visitor with that sid, e.g. Visitor("v1", "ask", "Hello", "1").</summary>
+    Public Sub Visitor(sid As String, ParamArray args() As String)
+        Dim root = AppDomain.CurrentDomain.BaseDirectory
+        Do Until IO.File.Exists(IO.Path.Combine(root, "stubs", "visitor.sh"))
+            root = IO.Path.GetDirectoryName(root.TrimEnd("/"c))
+        Loop
+        Dim psi As New ProcessStartInfo("bash") With {.UseShellExecute = False, .RedirectStandardOutput = True, .RedirectStandardError = True}
+        psi.Arguments = """" & IO.Path.Combine(root, "stubs", "visitor.sh") & """ " & String.Join(" ", args.Select(Function(a) """" & a.Replace("""", "\""") & """"))
+        psi.EnvironmentVariables("SID") = sid
+        Using p = Process.Start(psi)
+            Dim output = p.StandardOutput.ReadToEnd() & p.StandardError.ReadToEnd()
+            p.WaitForExit()
+            Assert.True(p.ExitCode = 0, "visitor.sh " & String.Join(" ", args) & ": " & output)
+        End Using
+    End Sub
+End Module
