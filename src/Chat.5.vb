@@ -87,6 +87,7 @@ Partial Public Class Chat
                             tab_tmp.Name = sid
                             tab_tmp.Image = My.Resources.phone_animated
                             tab_tmp.Tooltip = "request"
+                            tab_tmp.TooltipTitle = vip
 
                             'visitors request.. disable others
                             For Each m_tab_tmp As DevExpress.XtraTab.XtraTabPage In Me.chattab.Controls

@@ -235,6 +235,101 @@ Partial Public Class Chat
         e.SuppressKeyPress = True
     End Sub
 
+    ''' <summary>
+    ''' The close button of a chat tab. A chat still open is ended on the server (as is a pending
+    ''' invitation) and its transcript saved, as the transfer path in Chat.8.vb does; request,
+    ''' refused and closed tabs are only removed.
+    ''' </summary>
+    Private Sub ChattabCloseButtonClick(sender As Object, e As ClosePageButtonEventArgs)
+        Dim page As XtraTabPage = CType(e.Page, XtraTabPage)
+        Dim chtab As CreateChat = TryCast(page.Controls("chat" & page.Name), CreateChat)
+        If chtab IsNot Nothing AndAlso page.Tooltip <> "chatisclosed" Then
+            chtab.stop_timer()
+            Try
+                If chtab.sidbox.Text <> "" Then addTranscripts(chtab.webb.DocumentText, chtab.sidbox.Text)
+            Catch ex As Exception
+            End Try
+            Dim endChatThread As New Thread(AddressOf EndChatDo)
+            endChatThread.IsBackground = True
+            endChatThread.Start(page.Name)
+            common.WriteEventLog("Chat ended with: " & page.Text, "logs_2")
+        ElseIf page.Tooltip = "request" Then
+            ' Closes the request popup of this visitor too.
+            common.UpdateNotification("1", page.Name)
+        End If
+        chattab.TabPages.Remove(page)
+        page.Dispose()
+        common.updateChatGUI(chattab.TabPages.Count)
+    End Sub
+
+    Private Sub EndChatDo(ByVal sid As Object)
+        Dim objwebService As New EndChat.endChat
+        objwebService.Url = siteurl + "console/server/endChat.php?wsdl"
+        Try
+            Dim reply As String = objwebService.remove(m_id, sid, oName)
+            If reply <> "1" Then common.WriteErrorMessage("", reply, "EndChatDo")
+        Catch wex As System.Net.WebException
+            WriteExceptionMessage(wex.Status, wex.Message, "EndChatDo - 1")
+        Catch iex As System.InvalidOperationException
+            WriteExceptionMessage(iex.Source, iex.Message, "EndChatDo - 2")
+        Finally
+            objwebService.Dispose()
+        End Try
+    End Sub
+
+    ''' <summary>
+    ''' Refuse on a request tab (ViewQuestion). One refusal runs at a time; False when one is
+    ''' still running.
+    ''' </summary>
+    Friend Function RefuseRequest(ByVal sid As String) As Boolean
+        If (_worker_refuse_chat IsNot Nothing) Then Return False
+        _worker_refuse_chat = New Thread(AddressOf RefuseRequestDo)
+        _worker_refuse_chat.IsBackground = True
+        _worker_refuse_chat.Start(sid)
+        Return True
+    End Function
+
+    Private Sub RefuseRequestDo(ByVal sid As Object)
+        Dim objwebService As New RefuseChat.refuseChat
+        objwebService.Url = siteurl + "console/server/refuseChat.php?wsdl"
+        dataRF = ""
+        Try
+            dataRF = objwebService.refuse(m_id, sid, oName)
+        Catch wex As System.Net.WebException
+            WriteExceptionMessage(wex.Status, wex.Message, "RefuseRequestDo - 1")
+        Catch iex As System.InvalidOperationException
+            WriteExceptionMessage(iex.Source, iex.Message, "RefuseRequestDo - 2")
+        Finally
+            objwebService.Dispose()
+        End Try
+        Me.Invoke(New RefuseRequestDo_del(AddressOf RefuseRequestDo_sub), New Object() {sid})
+    End Sub
+
+    Private Delegate Sub RefuseRequestDo_del(ByVal sid As Object)
+
+    ''' <summary>
+    ''' On the UI thread: a refused request's tab is removed; on failure the reason is shown and
+    ''' Refuse can be pressed again.
+    ''' </summary>
+    Private Sub RefuseRequestDo_sub(ByVal sid As Object)
+        _worker_refuse_chat = Nothing
+        For Each page As XtraTabPage In chattab.TabPages
+            If page.Name = sid AndAlso page.Tooltip = "request" Then
+                If dataRF = "1" Then
+                    common.UpdateNotification("1", sid)
+                    common.WriteEventLog("Visitor request refused for: " & page.Text, "logs_2")
+                    chattab.TabPages.Remove(page)
+                    page.Dispose()
+                Else
+                    Dim question As ViewQuestion = TryCast(page.Controls("chat" & page.Name), ViewQuestion)
+                    If question IsNot Nothing Then question.btnRefuse.Enabled = True
+                End If
+            End If
+        Next
+        common.updateChatGUI(chattab.TabPages.Count)
+        If dataRF <> "1" Then common.DisplayMessage(If(dataRF = "", "Request can not refuse. Please try again", dataRF), MessageBoxIcon.Error)
+    End Sub
+
     Private Sub InternetStatusStart()
         If Me._worker_internet_status Is Nothing Then
             Me._worker_internet_status = New Thread(AddressOf GetInternetStatus)

@@ -85,21 +85,21 @@ Public Class CreateChat
     Private Function readVisitor(ByVal sid As String) As String
         Dim status As String = ""
         Try
-            Using con As New SqlCeConnection(common.connString)
-                con.Open()
-                Dim cmd As New SqlCeCommand("SELECT vname, vip, email, hostname, reference, status FROM visitors WHERE sid = @sid", con)
-                cmd.Parameters.AddWithValue("@sid", sid)
-                Dim reader As SqlCeDataReader = cmd.ExecuteReader()
-                If reader.Read() Then
-                    If cvname.Text = "" Then cvname.Text = reader("vname").ToString
-                    If cvip.Text = "" Then cvip.Text = reader("vip").ToString
-                    If cvemail.Text = "" Then cvemail.Text = reader("email").ToString
-                    If cvhost.Text = "" Then cvhost.Text = reader("hostname").ToString
-                    If transreq.Text = "1" AndAlso refid.Text = "" Then refid.Text = reader("reference").ToString
-                    status = reader("status").ToString
-                End If
-                reader.Close()
-            End Using
+            Dim con As New SqlCeConnection(common.connString)
+            con.Open()
+            Dim cmd As New SqlCeCommand("SELECT vname, vip, email, hostname, reference, status FROM visitors WHERE sid = @sid", con)
+            cmd.Parameters.AddWithValue("@sid", sid)
+            Dim reader As SqlCeDataReader = cmd.ExecuteReader()
+            If reader.Read() Then
+                If cvname.Text = "" Then cvname.Text = reader("vname").ToString
+                If cvip.Text = "" Then cvip.Text = reader("vip").ToString
+                If cvemail.Text = "" Then cvemail.Text = reader("email").ToString
+                If cvhost.Text = "" Then cvhost.Text = reader("hostname").ToString
+                If transreq.Text = "1" AndAlso refid.Text = "" Then refid.Text = reader("reference").ToString
+                status = reader("status").ToString
+            End If
+            reader.Close()
+            con.Close()
         Catch ex As Exception
             common.WriteErrorMessage("", ex.Message, "CreateChat readVisitor")
         End Try
@@ -204,64 +204,68 @@ Public Class CreateChat
 
     Private Sub chatBg_RunWorkerCompleted(ByVal sender As System.Object, ByVal e As System.ComponentModel.RunWorkerCompletedEventArgs) Handles chatBg.RunWorkerCompleted
         If stopped OrElse IsDisposed Then Exit Sub
-        If e.Error IsNot Nothing Then
-            common.WriteErrorMessage("", e.Error.Message, "chatBg_RunWorkerCompleted")
-        Else
-            Dim r() As Object = e.Result
-            Dim mode As String = r(0)
-            Dim reply As String = r(2)
-            Dim state As String = r(5)
+        Try
+            If e.Error IsNot Nothing Then
+                common.WriteErrorMessage("", e.Error.Message, "chatBg_RunWorkerCompleted")
+            Else
+                Dim r() As Object = e.Result
+                Dim mode As String = r(0)
+                Dim reply As String = r(2)
+                Dim state As String = r(5)
 
-            ' Drops from the queue the lines that went out and the typing markers among them.
-            Dim lines As Integer = r(3)
-            For i As Integer = 1 To CInt(r(6))
-                If qlist.Items.Count = 0 Then Exit For
-                If CStr(qlist.Items(0)) <> "typingop" Then
-                    If lines = 0 Then Exit For
-                    lines -= 1
-                End If
-                qlist.Items.RemoveAt(0)
-            Next
-
-            If mode = "request" Then
-                If reply = "1" Then
-                    invitereq.Text = ""
-                    enableInput()
-                ElseIf reply <> "" Then
-                    ' Taken by another operator, or the visitor is gone: nothing to keep.
-                    writeNotice(reply)
-                    sidbox.Text = ""
-                    closeChat()
-                End If
-            ElseIf mode = "invite" Then
-                If state = "open" Then
-                    sidbox.Text = r(1)
-                    sidbox_temp.Text = r(1)
-                    invitereq.Text = ""
-                    readVisitor(r(1))
-                    Dim page As XtraTabPage = chatPage()
-                    If page IsNot Nothing Then
-                        page.Tooltip = page.Name
-                        page.Image = My.Resources.visitor1
+                ' Drops from the queue the lines that went out and the typing markers among them.
+                Dim lines As Integer = r(3)
+                For i As Integer = 1 To CInt(r(6))
+                    If qlist.Items.Count = 0 Then Exit For
+                    If CStr(qlist.Items(0)) <> "typingop" Then
+                        If lines = 0 Then Exit For
+                        lines -= 1
                     End If
-                    writeNotice("The visitor has accepted the invitation.")
-                    enableInput()
-                ElseIf state = "closed" Then
-                    Dim status As String = readVisitor(r(1))
-                    If status.Contains("Chat Refused") OrElse status.Contains("Left") Then
-                        writeNotice("The visitor did not accept the invitation.")
+                    qlist.Items.RemoveAt(0)
+                Next
+
+                If mode = "request" Then
+                    If reply = "1" Then
+                        invitereq.Text = ""
+                        enableInput()
+                    ElseIf reply <> "" Then
+                        ' Taken by another operator, or the visitor is gone: nothing to keep.
+                        writeNotice(reply)
+                        sidbox.Text = ""
+                        closeChat()
+                    End If
+                ElseIf mode = "invite" Then
+                    If state = "open" Then
+                        sidbox.Text = r(1)
+                        sidbox_temp.Text = r(1)
+                        invitereq.Text = ""
+                        readVisitor(r(1))
+                        Dim page As XtraTabPage = chatPage()
+                        If page IsNot Nothing Then
+                            page.Tooltip = page.Name
+                            page.Image = My.Resources.visitor1
+                        End If
+                        writeNotice("The visitor has accepted the invitation.")
+                        enableInput()
+                    ElseIf state = "closed" Then
+                        Dim status As String = readVisitor(r(1))
+                        If status.Contains("Chat Refused") OrElse status.Contains("Left") Then
+                            writeNotice("The visitor did not accept the invitation.")
+                            closeChat()
+                        End If
+                    End If
+                Else
+                    If reply <> "" Then writeNotice(reply)
+                    showLines(r(4))
+                    If state = "closed" Then
+                        writeNotice("Visitor has left the chat.")
                         closeChat()
                     End If
                 End If
-            Else
-                If reply <> "" Then writeNotice(reply)
-                showLines(r(4))
-                If state = "closed" Then
-                    writeNotice("Visitor has left the chat.")
-                    closeChat()
-                End If
             End If
-        End If
+        Catch ex As Exception
+            common.WriteErrorMessage("", ex.Message, "chatBg_RunWorkerCompleted")
+        End Try
         If Not stopped Then Timer1.Start()
     End Sub
 

@@ -118,56 +118,9 @@ Public Class newRequest
     End Sub
 
     Private Sub SimpleButton1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnAcceptChat.Click
-
-        ' Runs before the tab lookup, so it runs even when no tab matches the session id.
-        UpdateNotification("1", newsnid)
-
-        For Each page As DevExpress.XtraTab.XtraTabPage In Chat.chattab.TabPages
-            If page.Name = newsnid Then
-                Chat.chattab.SelectedTabPage = page
-                If Chat.chattab.SelectedTabPageIndex <> -1 Then
-                    ' The "request" tooltip marks a tab not yet accepted. It is replaced below, so
-                    ' a second accept does not rebuild the chat box.
-                    If Chat.chattab.SelectedTabPage.Tooltip = "request" Then
-
-                        'Fix bug for double chat box -> delete the old then create new empty chat box before adding control
-                        For Each i As Control In page.Controls
-                            i.Dispose()
-                        Next
-
-                        Dim nchat As New CreateChat
-                        With nchat
-                            .Name = "chat" & Chat.chattab.SelectedTabPage.Name
-                            .Dock = System.Windows.Forms.DockStyle.Fill
-                            .sidbox.Text = Chat.chattab.SelectedTabPage.Name
-                            .sidbox_temp.Text = Chat.chattab.SelectedTabPage.Name
-                            .invitereq.Text = "0"
-                            .cvname.Text = Chat.chattab.SelectedTabPage.Text 'name
-                            ' The IP is read from TooltipTitle here, before that field is cleared
-                            ' below.
-                            .cvip.Text = Chat.chattab.SelectedTabPage.TooltipTitle 'ip address
-                            .refid.Text = "" 'ref
-                            .display_question.Text = nquestion
-                        End With
-
-                        Chat.chattab.SelectedTabPage.TooltipTitle = ""
-                        Chat.chattab.SelectedTabPage.Tooltip = Chat.chattab.SelectedTabPage.Name
-                        Chat.chattab.SelectedTabPage.Image = My.Resources.visitor1
-                        Chat.chattab.SelectedTabPage.Controls.Add(nchat)
-
-                        ' Hide does not raise FormClosed, so this popup keeps its place in
-                        ' openForms until it is closed.
-                        Me.Hide()
-
-                    End If
-                End If
-            End If
-        Next
-        WriteEventLog("Visitor request accept for: " & newname, "logs_2")
-        If Chat.WindowState = FormWindowState.Minimized Then
-            popupChat.Close()
-            Chat.Show()
-            Chat.WindowState = currentWindowState
-        End If
+        ' The request tab's own Accept runs the same code (ViewQuestion.acceptChat).
+        ' Hide does not raise FormClosed, so this popup keeps its place in openForms until it is
+        ' closed.
+        If ViewQuestion.acceptChat(newsnid, newname, nquestion) Then Me.Hide()
     End Sub
 End Class

@@ -24,7 +24,7 @@ Partial Class popupChat
     Private Sub InitializeComponent()
         Me.components = New System.ComponentModel.Container()
         Me.lblCount = New System.Windows.Forms.Label()
-        Me.lnkShowConsole = New System.Windows.Forms.LinkLabel()
+        Me.btnShowConsole = New System.Windows.Forms.Button()
         Me.countTimer = New System.Windows.Forms.Timer(Me.components)
         Me.SuspendLayout()
         '
@@ -38,15 +38,13 @@ Partial Class popupChat
         Me.lblCount.Text = "Total 0 Visitor(s)"
         Me.lblCount.TextAlign = System.Drawing.ContentAlignment.MiddleCenter
         '
-        'lnkShowConsole
+        'btnShowConsole
         '
-        Me.lnkShowConsole.Location = New System.Drawing.Point(6, 32)
-        Me.lnkShowConsole.Name = "lnkShowConsole"
-        Me.lnkShowConsole.Size = New System.Drawing.Size(188, 18)
-        Me.lnkShowConsole.TabIndex = 1
-        Me.lnkShowConsole.TabStop = True
-        Me.lnkShowConsole.Text = "Show Console"
-        Me.lnkShowConsole.TextAlign = System.Drawing.ContentAlignment.MiddleCenter
+        Me.btnShowConsole.Location = New System.Drawing.Point(50, 30)
+        Me.btnShowConsole.Name = "btnShowConsole"
+        Me.btnShowConsole.Size = New System.Drawing.Size(100, 24)
+        Me.btnShowConsole.TabIndex = 1
+        Me.btnShowConsole.Text = "Show Console"
         '
         'countTimer
         '
@@ -56,9 +54,9 @@ Partial Class popupChat
         '
         Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 13.0!)
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
-        Me.ClientSize = New System.Drawing.Size(200, 58)
+        Me.ClientSize = New System.Drawing.Size(200, 62)
         Me.Controls.Add(Me.lblCount)
-        Me.Controls.Add(Me.lnkShowConsole)
+        Me.Controls.Add(Me.btnShowConsole)
         Me.Font = New System.Drawing.Font("Tahoma", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.FormBorderStyle = System.Windows.Forms.FormBorderStyle.FixedToolWindow
         Me.MaximizeBox = False
@@ -72,6 +70,6 @@ Partial Class popupChat
 
     End Sub
     Friend WithEvents lblCount As System.Windows.Forms.Label
-    Friend WithEvents lnkShowConsole As System.Windows.Forms.LinkLabel
+    Friend WithEvents btnShowConsole As System.Windows.Forms.Button
     Friend WithEvents countTimer As System.Windows.Forms.Timer
 End Class

@@ -1,5 +1,5 @@
 ''' <summary>
-''' Small window shown while the console sits in the tray: the live visitor count and a link back
+''' Small window shown while the console sits in the tray: the live visitor count and a button back
 ''' to the console.
 ''' </summary>
 Public Class popupChat
@@ -39,7 +39,7 @@ Public Class popupChat
     ''' <summary>
     ''' Restores the console as the tray icon's double-click does.
     ''' </summary>
-    Private Sub lnkShowConsole_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles lnkShowConsole.LinkClicked
+    Private Sub btnShowConsole_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnShowConsole.Click
         Me.Close()
         Chat.Show()
         Chat.WindowState = currentWindowState

@@ -120,6 +120,9 @@ Namespace Mono.WebKit
         Public Sub Deactivate()
         End Sub
 
+        Public Sub FocusIn(focus As FocusOption)
+        End Sub
+
         Public Sub FocusOut()
         End Sub
 
@@ -167,12 +170,16 @@ Namespace Mono.WebKit
             Throw NS()
         End Sub
 
-        Public Sub NoAction() Implements IWindow.Focus, INavigation.Home, INavigation.Reload, INavigation.Stop
+        Public Sub NoAction() Implements IWindow.Focus, INavigation.Home, INavigation.Stop
             Throw NS()
         End Sub
 
-        Public Sub NoReload(opt As ReloadOption) Implements INavigation.Reload
-            Throw NS()
+        ' WinForms reloads a browser whose window is disabled or enabled again (a modal dialog opens or
+        ' closes): the text is already in place, so there is nothing to do.
+        Public Sub Reload() Implements INavigation.Reload
+        End Sub
+
+        Public Sub Reload(opt As ReloadOption) Implements INavigation.Reload
         End Sub
 
         Public Sub NoGo(index As Integer) Implements INavigation.Go

@@ -18,6 +18,9 @@ Public Module UI
 
     Private Sub EnsureStarted()
         If uiThread IsNot Nothing AndAlso uiThread.IsAlive AndAlso host IsNot Nothing AndAlso Not host.IsDisposed Then Return
+        ' The program finds its schema files and dictionaries beside its exe; under the test host
+        ' that is this folder.
+        mivaRix.common.appPath = AppDomain.CurrentDomain.BaseDirectory.TrimEnd("/"c, "\"c)
         Dim ready As New ManualResetEvent(False)
         uiThread = New Thread(Sub()
                                   host = New Form With {.ShowInTaskbar = False}
@@ -91,6 +94,13 @@ Public Module UI
         Return False
     End Function
 
+    ''' <summary>The program's default form instances (My.Forms) of the UI thread: use inside Run/Eval.</summary>
+    Friend ReadOnly Property Forms As mivaRix.My.MyProject.MyForms
+        Get
+            Return mivaRix.My.MyProject.Forms
+        End Get
+    End Property
+
     Public Function OpenForm(Of T As Form)() As T
         Return Eval(Function() Application.OpenForms.OfType(Of T)().FirstOrDefault(Function(f) f.Visible))
     End Function
@@ -110,15 +120,15 @@ Public Module Session
         Dim open = UI.OpenForm(Of mivaRix.Chat)()
         If open IsNot Nothing AndAlso mivaRix.common.m_id <> "" Then Return open
         UI.Run(Sub()
-                   Dim login = mivaRix.Login
+                   Dim login = UI.Forms.Login
                    login.Show()
                    login.txtusername.Text = Account
                    login.txtoplogin.Text = OperatorLogin
                    login.txtoppass.Text = Password
                    login.btnLogin.PerformClick()
                End Sub)
-        Assert.True(UI.WaitFor(Function() mivaRix.Chat.Visible AndAlso mivaRix.common.m_id <> "", 60), "the console did not open: " & UI.LastMessage())
-        Return UI.Eval(Function() mivaRix.Chat)
+        Assert.True(UI.WaitFor(Function() UI.Forms.Chat.Visible AndAlso mivaRix.common.m_id <> "", 60), "the console did not open: " & UI.LastMessage())
+        Return UI.Eval(Function() UI.Forms.Chat)
     End Function
 End Module
 

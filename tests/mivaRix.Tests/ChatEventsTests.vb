@@ -1,0 +1,298 @@
+Imports System.Reflection
+Imports Janus.Windows.Ribbon
+
+''' <summary>
+''' Issue 11: the console's ribbon, control box, tray and grid menus, the task panel layout, the
+''' status buttons, and the parts joined with them (visitor list, requests, logs, geo map).
+''' </summary>
+Public Class ChatEventsTests
+
+    Private Shared Sub Click(cmd As CommandBase)
+        UI.Run(Sub() cmd.InvokeOnClick())
+    End Sub
+
+    ''' <summary>Clicks a command whose handler shows a modal window, so the test can go on.</summary>
+    Private Shared Sub ClickLater(chat As mivaRix.Chat, cmd As CommandBase)
+        UI.Run(Sub() chat.BeginInvoke(New Action(AddressOf cmd.InvokeOnClick)))
+    End Sub
+
+    Private Shared Function Opened(Of T As Form)() As T
+        Assert.True(UI.WaitFor(Function() UI.OpenForm(Of T)() IsNot Nothing, 10), GetType(T).Name & " did not open: " & UI.LastMessage())
+        Return UI.OpenForm(Of T)()
+    End Function
+
+    Private Shared Sub CloseAll(Of T As Form)()
+        UI.Run(Sub()
+                   For Each f In Application.OpenForms.OfType(Of T)().ToList()
+                       f.Close()
+                   Next
+               End Sub)
+    End Sub
+
+    ''' <summary>Right-clicks the grid's row as the operator would, and tells whether the menu showed.</summary>
+    Private Shared Function RightClick(grid As Janus.Windows.GridEX.GridEX, row As Integer, menu As ContextMenuStrip) As Boolean
+        Return UI.Eval(Function()
+                           menu.Close()
+                           grid.Row = row
+                           Dim dgv = grid.Controls.OfType(Of DataGridView)().First()
+                           Dim r = dgv.GetCellDisplayRectangle(0, row, False)
+                           Dim args As New MouseEventArgs(MouseButtons.Right, 1, r.X + 2, r.Y + 2, 0)
+                           GetType(Control).GetMethod("OnMouseUp", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(grid, {args})
+                           Return menu.Visible
+                       End Function)
+    End Function
+
+    Private Shared Function RowOf(grid As Janus.Windows.GridEX.GridEX, column As String, value As String) As Integer
+        Return UI.Eval(Function() Enumerable.Range(0, grid.RowCount).Where(Function(i) grid.GetRow(i).Cells(column).Text = value).DefaultIfEmpty(-1).First())
+    End Function
+
+    Private Shared Function Available() As String
+        Dim t = Server.Query("select available, inchat from adminsessions where mid = 1 and adminid = @p0", Session.OperatorLogin)
+        Return If(t.Rows.Count = 0, "", t.Rows(0)(0).ToString() & "/" & t.Rows(0)(1).ToString())
+    End Function
+
+    <Fact>
+    Public Sub VisitorList_FillsAndChatRequestsArrive()
+        Server.Visitor("h11-req", "arrive", "Rita Request")
+        Dim chat = Session.Console()
+        Assert.True(UI.WaitFor(Function() chat.GetQuickRowIndexes("h11-req") <> -1), "the visitor is not listed")
+        Server.Visitor("h11-req", "ask", "Can you help?", "1")
+        Assert.True(UI.WaitFor(Function() chat.chattab.TabPages.Cast(Of DevExpress.XtraTab.XtraTabPage).Any(Function(p) p.Name = "h11-req" AndAlso p.Tooltip = "request")), "no request tab")
+        Server.Visitor("h11-req", "leave")
+        UI.Run(Sub()
+                   For Each p In chat.chattab.TabPages.Cast(Of DevExpress.XtraTab.XtraTabPage).Where(Function(x) x.Name = "h11-req").ToList()
+                       chat.chattab.TabPages.Remove(p)
+                   Next
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub StatusButtons_SetTheStatusTheHeartbeatSends()
+        Dim chat = Session.Console()
+        Assert.True(UI.Eval(Function() chat.btnOnline.Enabled AndAlso chat.btnAway.Enabled AndAlso chat.btnOffline.Enabled))
+        Click(chat.btnAway)
+        Assert.Equal("2", mivaRix.common.opStatus)
+        Assert.True(UI.WaitFor(Function() chat.status.Text = "Status: Away"))
+        Assert.True(UI.WaitFor(Function() Available() = "2/1", 15), "server has " & Available())
+        Click(chat.btnOffline)
+        Assert.True(UI.WaitFor(Function() Available() = "0/0", 15), "server has " & Available())
+        Click(chat.btnOnline)
+        Assert.True(UI.WaitFor(Function() Available() = "1/1" AndAlso chat.status.Text = "Status: Online", 15), "server has " & Available())
+    End Sub
+
+    <Fact>
+    Public Sub TaskPanel_LayoutIsStoredAndReplayedAtStart()
+        Dim chat = Session.Console()
+        Click(chat.btnvsLeft)
+        Assert.True(UI.Eval(Function() chat.uiPanel1.Visible AndAlso chat.uiPanel1.Dock = DockStyle.Left AndAlso chat.btnvsLeft.Checked AndAlso Not chat.btnvsBottom.Checked))
+        ' As at a restart: the settings are read back from disk and the console replays them.
+        UI.Run(Sub()
+                   mivaRix.My.Settings.Reload()
+                   chat.uiPanel1.Dock = DockStyle.Bottom
+                   GetType(mivaRix.Chat).GetMethod("setPanelVisibility", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(chat, Nothing)
+               End Sub)
+        Assert.Equal("Left", UI.Eval(Function() mivaRix.My.Settings.panelLocation))
+        Assert.Equal(DockStyle.Left, UI.Eval(Function() chat.uiPanel1.Dock))
+        Click(chat.btnNone)
+        Assert.False(UI.Eval(Function() chat.uiPanel1.Visible))
+        Assert.Equal("", UI.Eval(Function() mivaRix.My.Settings.panelLocation))
+        For Each cmd In {chat.btnvsTop, chat.btnvsRight, chat.btnvsBottom}
+            Click(cmd)
+            Assert.True(UI.Eval(Function() chat.uiPanel1.Visible AndAlso chat.uiPanel1.Dock.ToString() = cmd.Text AndAlso mivaRix.My.Settings.panelLocation = cmd.Text))
+        Next
+    End Sub
+
+    <Fact>
+    Public Sub RibbonAndTray_OpenTheirWindows()
+        Dim chat = Session.Console()
+        For Each open In {New Action(AddressOf chat.btnOptions.InvokeOnClick), AddressOf chat.btnoption.InvokeOnClick, AddressOf chat.OptionsToolStripMenuItem.PerformClick}
+            UI.Run(open)
+            Dim options = Opened(Of mivaRix.Options)()
+            ' The Visitor Information tab lists the visitor grid's columns to pick from.
+            Assert.True(UI.Eval(Function() options.vtinfo.Controls.OfType(Of Janus.Windows.EditControls.UICheckBox).Count() > 0))
+            CloseAll(Of mivaRix.Options)()
+        Next
+        For Each cmd In {chat.btnViewReports, chat.btnReports}
+            Click(cmd)
+            Assert.True(UI.WaitFor(Function() UI.OpenForm(Of mivaRix.ChatReport)() IsNot Nothing OrElse UI.OpenForm(Of mivaRix.Synchronize)() IsNot Nothing, 10))
+            CloseAll(Of mivaRix.ChatReport)()
+            CloseAll(Of mivaRix.Synchronize)()
+        Next
+        Dim windows As New List(Of Tuple(Of CommandBase, Type)) From {
+            Tuple.Create(Of CommandBase, Type)(chat.btnOfflineMessage, GetType(mivaRix.OfflineMessageAll)),
+            Tuple.Create(Of CommandBase, Type)(chat.btnMsg_file, GetType(mivaRix.OfflineMessageAll)),
+            Tuple.Create(Of CommandBase, Type)(chat.btnOperatorConversation, GetType(mivaRix.OperatorConversation)),
+            Tuple.Create(Of CommandBase, Type)(chat.btnVisitorArchive, GetType(mivaRix.ArchiveVisitorAll)),
+            Tuple.Create(Of CommandBase, Type)(chat.btnArchieve_file, GetType(mivaRix.ArchiveVisitorAll)),
+            Tuple.Create(Of CommandBase, Type)(chat.BtnOpProfile, GetType(mivaRix.OperatorProfile)),
+            Tuple.Create(Of CommandBase, Type)(chat.btnOpProfile_file, GetType(mivaRix.OperatorProfile)),
+            Tuple.Create(Of CommandBase, Type)(chat.btnfeedback_file, GetType(mivaRix.FeedbackForm))}
+        For Each w In windows
+            Click(w.Item1)
+            Assert.True(UI.WaitFor(Function() Application.OpenForms.Cast(Of Form).Any(Function(f) f.GetType() Is w.Item2 AndAlso f.Visible), 10), w.Item1.Key)
+            UI.Run(Sub() Application.OpenForms.Cast(Of Form).First(Function(f) f.GetType() Is w.Item2).Close())
+        Next
+        Click(chat.BtnOpProfile)
+        Assert.Equal(Session.OperatorLogin, UI.Eval(Function() Opened(Of mivaRix.OperatorProfile)().lblLogin.Text))
+        CloseAll(Of mivaRix.OperatorProfile)()
+        UI.Run(Sub() chat.CheckForUpdatesToolStripMenuItem.PerformClick())
+        Opened(Of mivaRix.CheckForUpdate)()
+        CloseAll(Of mivaRix.CheckForUpdate)()
+        ClickLater(chat, chat.btnAbout_file)
+        Opened(Of mivaRix.AboutBox1)()
+        CloseAll(Of mivaRix.AboutBox1)()
+    End Sub
+
+    <Fact>
+    Public Sub CannedResponses_OwnRepliesAreAddedAndRemoved()
+        Dim chat = Session.Console()
+        ClickLater(chat, chat.btnCannedResponse_file)
+        Dim canned = Opened(Of mivaRix.CannedResponses)()
+        UI.ClearMessages()
+        UI.Run(Sub()
+                   canned.txtResponse.Text = "Hello %n%"
+                   canned.btnAdd.PerformClick()
+               End Sub)
+        Assert.True(UI.WaitFor(Function() UI.LastMessage() = "Please enter a name for the response"))
+        UI.Run(Sub()
+                   canned.txtName.Text = "h11 greet"
+                   canned.btnAdd.PerformClick()
+                   canned.Close()
+               End Sub)
+        Assert.True(UI.WaitFor(Function() chat.cannedMessage.Items.Cast(Of Object).Any(Function(i) i.ToString().Contains("h11 greet"))), "the chat panel's list was not refreshed")
+        ClickLater(chat, chat.btnCannedResponse_file)
+        canned = Opened(Of mivaRix.CannedResponses)()
+        Dim kinds = UI.Eval(Function() canned.ResponseList.Items.Cast(Of ListViewItem).Select(Function(i) i.Text & ":" & i.SubItems(2).Text).ToList())
+        Assert.Contains("h11 greet:Own", kinds)
+        Assert.Contains(kinds, Function(k) k.EndsWith(":Global"))
+        ' Global replies belong to the account and cannot be removed here; own ones can.
+        UI.Run(Sub() canned.ResponseList.Items.Cast(Of ListViewItem).First(Function(i) i.SubItems(2).Text = "Global").Selected = True)
+        Assert.False(UI.Eval(Function() canned.btnRemove.Enabled))
+        UI.Run(Sub()
+                   canned.ResponseList.SelectedItems.Clear()
+                   canned.ResponseList.Items.Cast(Of ListViewItem).First(Function(i) i.Text = "h11 greet").Selected = True
+                   canned.btnRemove.PerformClick()
+               End Sub)
+        Assert.DoesNotContain(UI.Eval(Function() canned.ResponseList.Items.Cast(Of ListViewItem).Select(Function(i) i.Text).ToList()), Function(n) n = "h11 greet")
+        UI.Run(Sub() canned.Close())
+    End Sub
+
+    <Fact>
+    Public Sub VisitorAndOperatorMenus_ActOnTheRowUnderTheMouse()
+        Server.Visitor("h11-menu", "arrive", "Mona Menu")
+        Dim chat = Session.Console()
+        Click(chat.btnvsBottom)
+        UI.Run(Sub() chat.UiTab1.SelectedTab = chat.UiTabPage2)
+        Assert.True(UI.WaitFor(Function() chat.GetQuickRowIndexes("h11-menu") <> -1), "the visitor is not listed")
+        Dim row = RowOf(chat.VisitorsGrid, "sid", "h11-menu")
+        Assert.True(RightClick(chat.VisitorsGrid, row, chat.vistorMenu), "no visitor menu")
+        UI.Run(Sub() chat.ViewDetailsToolStripMenuItem.PerformClick())
+        Assert.Equal("Mona Menu", UI.Eval(Function() Opened(Of mivaRix.VisitorInfo)().lvDetails.Items(0).SubItems(1).Text))
+        CloseAll(Of mivaRix.VisitorInfo)()
+        RightClick(chat.VisitorsGrid, RowOf(chat.VisitorsGrid, "sid", "h11-menu"), chat.vistorMenu)
+        UI.Run(Sub() chat.FootprintsToolStripMenuItem.PerformClick())
+        Opened(Of mivaRix.ShowFootprints)()
+        CloseAll(Of mivaRix.ShowFootprints)()
+        UI.Run(Sub() chat.WebsitePuchToolStripMenuItem.PerformClick())
+        Opened(Of mivaRix.WebsitePush)()
+        CloseAll(Of mivaRix.WebsitePush)()
+
+        UI.Run(Sub() chat.UiTab1.SelectedTab = chat.UiTabPage1)
+        Assert.True(UI.WaitFor(Function() RowOf(chat.GridOperators, "login", "bob") <> -1), "bob is not listed")
+        Assert.True(RightClick(chat.GridOperators, RowOf(chat.GridOperators, "login", Session.OperatorLogin), chat.operatorMenu))
+        Assert.False(UI.Eval(Function() chat.InviteToChatToolStripMenuItem.Enabled))
+        Assert.True(RightClick(chat.GridOperators, RowOf(chat.GridOperators, "login", "bob"), chat.operatorMenu))
+        Assert.True(UI.Eval(Function() chat.InviteToChatToolStripMenuItem.Enabled))
+        UI.Run(Sub() chat.InviteToChatToolStripMenuItem.PerformClick())
+        Assert.Equal("bob", UI.Eval(Function() Opened(Of mivaRix.StartOperatorChat)().chattingwith.Text))
+        UI.Run(Sub() chat.SendOfflineMessageToolStripMenuItem.PerformClick())
+        Assert.Equal("bob", UI.Eval(Function() Opened(Of mivaRix.SendOperatorMessage)().TextBox1.Text))
+        UI.Run(Sub() chat.ViewProfielToolStripMenuItem.PerformClick())
+        Assert.Equal("bob", UI.Eval(Function() Opened(Of mivaRix.OperatorProfile)().lblLogin.Text))
+        CloseAll(Of mivaRix.SendOperatorMessage)()
+        CloseAll(Of mivaRix.OperatorProfile)()
+        UI.Run(Sub()
+                   mivaRix.common.formIsClosed = True
+                   CloseAll(Of mivaRix.StartOperatorChat)()
+                   mivaRix.common.formIsClosed = False
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub WebButtons_OpenTheSitePages()
+        ' A stand-in for the desktop's URL opener records what it is given.
+        Dim dir = IO.Path.Combine(IO.Path.GetTempPath(), "h11-opener")
+        Dim log = IO.Path.Combine(dir, "opened.txt")
+        IO.Directory.CreateDirectory(dir)
+        IO.File.WriteAllText(IO.Path.Combine(dir, "xdg-open"), "#!/bin/sh" & vbLf & "echo ""$1"" >> " & log & vbLf)
+        Process.Start("chmod", "+x " & IO.Path.Combine(dir, "xdg-open")).WaitForExit()
+        IO.File.Delete(log)
+        Environment.SetEnvironmentVariable("PATH", dir & ":" & Environment.GetEnvironmentVariable("PATH"))
+        Dim chat = Session.Console()
+        For Each cmd In {chat.btnVisitHome, chat.btnVisitHomeHelp, chat.btnvisithome_file, chat.btnFAQ}
+            Click(cmd)
+        Next
+        Assert.True(UI.WaitFor(Function() IO.File.Exists(log) AndAlso IO.File.ReadAllLines(log).Length = 4, 10), "no page opened")
+        Dim site = mivaRix.common.siteurl
+        Assert.Equal({site, site, site, site & "faq.php"}, IO.File.ReadAllLines(log))
+    End Sub
+
+    <Fact>
+    Public Sub Session_TrayAndLogoutButtons()
+        Dim chat = Session.Console()
+        Click(chat.btnMoveTray)
+        Assert.False(UI.Eval(Function() chat.Visible))
+        UI.Run(Sub() chat.ShowConsoleToolStripMenuItem.PerformClick())
+        Assert.True(UI.Eval(Function() chat.Visible))
+        ' Saying No to the question changes nothing.
+        UI.Answer = DialogResult.No
+        Try
+            For Each ask In {New Tuple(Of Action, String)(AddressOf chat.ExitToolStripMenuItem.PerformClick, "Are you sure you want to exit"),
+                             New Tuple(Of Action, String)(AddressOf chat.btnClose_file.InvokeOnClick, "Are you sure, you want to log out"),
+                             New Tuple(Of Action, String)(AddressOf chat.btnLogout.InvokeOnClick, "Are you sure, you want to log out")}
+                UI.ClearMessages()
+                UI.Run(Sub() chat.BeginInvoke(ask.Item1))
+                Assert.True(UI.WaitFor(Function() UI.LastMessage() = ask.Item2, 10), "asked: " & UI.LastMessage())
+                Assert.True(UI.Eval(Function() chat.Visible) AndAlso mivaRix.common.m_id <> "")
+            Next
+            UI.Answer = DialogResult.Yes
+            UI.Run(Sub() chat.BeginInvoke(New Action(AddressOf chat.btnLogout.InvokeOnClick)))
+            Assert.True(UI.WaitFor(Function() mivaRix.common.m_id = "" AndAlso Application.OpenForms.OfType(Of mivaRix.Login)().Any(Function(f) f.Visible), 20), "not logged out")
+            Assert.True(UI.WaitFor(Function() Available() = "", 10))
+        Finally
+            UI.Answer = DialogResult.OK
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub SmallJoins_LogsGeoMapLoginKeysAndExportButton()
+        Dim chat = Session.Console()
+        ' The Logs tab is filled at start with today's events (the login is one).
+        Assert.True(UI.Eval(Function() chat.GridEventlogs.RowCount) > 0 OrElse Not mivaRix.My.Settings.Logs)
+        ' The export button opens its menu.
+        UI.Run(Sub()
+                   chat.UiTab1.SelectedTab = chat.UiTabPage5
+                   chat.ToolStripEportLog.Enabled = True
+                   chat.ToolStripEportLog.PerformButtonClick()
+               End Sub)
+        Assert.True(UI.Eval(Function() chat.ToolStripEportLog.DropDown.Visible))
+        UI.Run(Sub() chat.ToolStripEportLog.HideDropDown())
+        ' The Geo Location tab shows the map; a double click on its header opens the large one.
+        Assert.True(UI.Eval(Function() chat.UiTab1.TabPages.Contains(chat.UiTabPage3) AndAlso chat.geoBrowser.Url IsNot Nothing AndAlso chat.geoBrowser.Url.ToString().Contains("geolocation/index.php?account=demo")))
+        UI.Run(Sub()
+                   chat.UiTab1.SelectedTab = chat.UiTabPage3
+                   GetType(Control).GetMethod("OnMouseDoubleClick", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(chat.UiTab1, {New MouseEventArgs(MouseButtons.Left, 2, 5, 5, 0)})
+               End Sub)
+        Dim map = Opened(Of mivaRix.ViewMyMap)()
+        Assert.False(UI.Eval(Function() chat.UiTabPage3.Enabled))
+        UI.Run(Sub() map.Close())
+        Assert.True(UI.Eval(Function() chat.UiTabPage3.Enabled AndAlso chat.geoBrowser.Visible))
+        ' Ctrl+Backspace in the login boxes is swallowed.
+        Dim login = UI.Eval(Function() New mivaRix.Login())
+        For Each box In {login.txtusername, login.txtoplogin, login.txtoppass}
+            Dim e As New KeyEventArgs(Keys.Back Or Keys.Control)
+            UI.Run(Sub() GetType(Control).GetMethod("OnKeyDown", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(box, {e}))
+            Assert.True(e.SuppressKeyPress, box.Name)
+        Next
+    End Sub
+End Class

@@ -1,0 +1,47 @@
+''' <summary>Logging in through the Login window against the stand-in server.</summary>
+Public Class LoginTests
+    <Fact>
+    Public Sub AnEmptyFieldTakesTheFocusAndSendsNothing()
+        UI.ClearMessages()
+        Dim focused = UI.Eval(Function()
+                                  Dim login As New mivaRix.Login
+                                  login.Show()
+                                  login.txtusername.Text = Session.Account
+                                  login.txtoplogin.Text = ""
+                                  login.txtoppass.Text = "x"
+                                  login.btnLogin.PerformClick()
+                                  Dim result = login.txtoplogin.Focused AndAlso login.Panel2.Dock <> DockStyle.Fill
+                                  login.Dispose()
+                                  Return result
+                              End Function)
+        Assert.True(focused)
+        Assert.Empty(UI.Messages)
+    End Sub
+
+    <Fact>
+    Public Sub AWrongPasswordShowsTheServersRefusal()
+        UI.ClearMessages()
+        Dim login As mivaRix.Login = Nothing
+        UI.Run(Sub()
+                   login = New mivaRix.Login
+                   login.Show()
+                   login.txtusername.Text = Session.Account
+                   login.txtoplogin.Text = Session.OperatorLogin
+                   login.txtoppass.Text = "wrong"
+                   login.btnLogin.PerformClick()
+               End Sub)
+        Assert.True(UI.WaitFor(Function() UI.Messages.Count > 0))
+        Assert.Contains("password", UI.LastMessage(), StringComparison.OrdinalIgnoreCase)
+        UI.Run(Sub() login.Dispose())
+    End Sub
+
+    <Fact>
+    Public Sub LoggingInOpensTheConsoleWithTheOperatorsOfTheAccount()
+        Dim console = Session.Console()
+        Assert.True(UI.WaitFor(Function() console.GridOperators.RowCount >= 2))
+        Dim logins = UI.Eval(Function() Enumerable.Range(0, console.GridOperators.RowCount).Select(Function(i) CStr(console.GridOperators.GetRow(i).Cells("login").Value)).ToList())
+        Assert.Contains("alice", logins)
+        Assert.Contains("bob", logins)
+        Assert.True(UI.WaitFor(Function() console.GridDepartments.RowCount = 2))
+    End Sub
+End Class

@@ -1,0 +1,132 @@
+Imports System.Reflection
+Imports DevExpress.XtraTab
+
+''' <summary>Chatting with a visitor: request tab, accept, lines both ways, refuse, end (issue 10).</summary>
+Public Class VisitorChatTests
+    Private Shared Function Page(console As mivaRix.Chat, sid As String) As XtraTabPage
+        Return console.chattab.TabPages.Cast(Of XtraTabPage)().FirstOrDefault(Function(p) p.Name = sid)
+    End Function
+
+    Private Shared Function ChatOf(console As mivaRix.Chat, sid As String) As mivaRix.CreateChat
+        Dim p = Page(console, sid)
+        Return If(p Is Nothing, Nothing, TryCast(p.Controls("chat" & sid), mivaRix.CreateChat))
+    End Function
+
+    Private Shared Function Status(sid As String) As String
+        Return CStr(Server.Query("select status from usersessions where mid = 1 and sid = @p0", sid).Rows(0)(0))
+    End Function
+
+    Private Shared Function OperatorLines(sid As String) As List(Of String)
+        Return Server.Query("select message from chatmessages where mid = 1 and sid = @p0 and sender = 'operator' and message <> 'typingop'", sid).
+            Rows.Cast(Of DataRow)().Select(Function(r) CStr(r(0))).ToList()
+    End Function
+
+    ''' <summary>A visitor asks for a chat; returns the console once the request tab is there.</summary>
+    Private Shared Function Ask(sid As String, name As String) As mivaRix.Chat
+        Dim console = Session.Console()
+        ' The request popup (newRequest) is not part of this; the tab is.
+        Dim popup = mivaRix.My.MySettings.Default.ShowNtf1
+        mivaRix.My.MySettings.Default.ShowNtf1 = False
+        Server.Visitor(sid, "arrive", name, name.ToLower() & "@example.org")
+        Server.Visitor(sid, "ask", "Do you ship to " & name & "?", "0")
+        Assert.True(UI.WaitFor(Function() Page(console, sid) IsNot Nothing AndAlso Page(console, sid).Tooltip = "request"), "no request tab")
+        mivaRix.My.MySettings.Default.ShowNtf1 = popup
+        ' The operator picks the tab first.
+        UI.Run(Sub() console.chattab.SelectedTabPage = Page(console, sid))
+        Return console
+    End Function
+
+    Private Shared Sub Accept(console As mivaRix.Chat, sid As String)
+        UI.Run(Sub() CType(Page(console, sid).Controls("chat" & sid), mivaRix.ViewQuestion).btnAccept.PerformClick())
+        Assert.True(UI.WaitFor(Function() ChatOf(console, sid) IsNot Nothing AndAlso ChatOf(console, sid).invitereq.Text = "" AndAlso console.split1.Panel2.Enabled), "chat not started")
+    End Sub
+
+    Private Shared Sub CloseTab(console As mivaRix.Chat, sid As String)
+        UI.Run(Sub() GetType(mivaRix.Chat).GetMethod("ChattabCloseButtonClick", BindingFlags.NonPublic Or BindingFlags.Instance).
+                   Invoke(console, {console.chattab, New ClosePageButtonEventArgs(Page(console, sid))}))
+    End Sub
+
+    Private Shared Sub Send(console As mivaRix.Chat, text As String)
+        UI.Run(Sub()
+                   console.rtb.Text = text
+                   console.sendBtn.PerformClick()
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub AcceptedChat_CarriesLinesBothWaysAndClosingEndsItIntoTheArchive()
+        Const sid = "h10-anna"
+        Dim console = Ask(sid, "Anna")
+        Assert.Equal("Do you ship to Anna?", UI.Eval(Function() CType(Page(console, sid).Controls("chat" & sid), mivaRix.ViewQuestion).lblquestion.Text))
+        Accept(console, sid)
+        Assert.Equal("Chatting """ & Session.OperatorLogin & """", Status(sid))
+        Assert.Equal("192.0.2.55", UI.Eval(Function() ChatOf(console, sid).cvip.Text))
+
+        Send(console, "Hello Anna")
+        Assert.True(UI.WaitFor(Function() OperatorLines(sid).Any(Function(m) m.Contains("Hello Anna"))), "line not sent")
+        ' A harmless mistake: an empty line sends nothing.
+        Send(console, "   ")
+        Threading.Thread.Sleep(3000)
+        Assert.Equal(1, OperatorLines(sid).Count)
+
+        Server.Visitor(sid, "say", "Yes, to Berlin?")
+        Assert.True(UI.WaitFor(Function() ChatOf(console, sid).webb.DocumentText.Contains("Yes, to Berlin?")), "visitor line not shown")
+        Assert.Contains("Anna:", UI.Eval(Function() ChatOf(console, sid).webb.DocumentText))
+
+        CloseTab(console, sid)
+        Assert.Null(UI.Eval(Function() Page(console, sid)))
+        Assert.True(UI.WaitFor(Function() Status(sid) = "Browsing"), "chat not ended on the server")
+        Dim archived = UI.Eval(Function()
+                                   Dim con As New System.Data.SqlServerCe.SqlCeConnection(mivaRix.common.connString)
+                                   con.Open()
+                                   Dim cmd As New System.Data.SqlServerCe.SqlCeCommand("select pid from archive where name = 'Anna'", con)
+                                   Dim reader = cmd.ExecuteReader()
+                                   Assert.True(reader.Read(), "no archive row")
+                                   Dim pid = CStr(reader(0))
+                                   con.Close()
+                                   Return IO.File.ReadAllText(mivaRix.common.op_path & "\Transcipts\" & pid)
+                               End Function)
+        Assert.Contains("Hello Anna", archived)
+        Assert.Contains("Yes, to Berlin?", archived)
+    End Sub
+
+    <Fact>
+    Public Sub VisitorLeaving_ClosesTheChatTab()
+        Const sid = "h10-ben"
+        Dim console = Ask(sid, "Ben")
+        Accept(console, sid)
+        Server.Visitor(sid, "leave")
+        Assert.True(UI.WaitFor(Function() Page(console, sid).Tooltip = "chatisclosed"), "tab not closed")
+        Assert.False(UI.Eval(Function() console.split1.Panel2.Enabled))
+        Assert.Equal("", UI.Eval(Function() ChatOf(console, sid).sidbox.Text))
+        CloseTab(console, sid)
+    End Sub
+
+    <Fact>
+    Public Sub Refuse_MarksTheRequestRefusedAndDropsTheTab()
+        Const sid = "h10-cleo"
+        Dim console = Ask(sid, "Cleo")
+        UI.Run(Sub() CType(Page(console, sid).Controls("chat" & sid), mivaRix.ViewQuestion).btnRefuse.PerformClick())
+        Assert.True(UI.WaitFor(Function() Page(console, sid) Is Nothing), "tab not dropped")
+        Assert.Equal("Chat Refused", Status(sid))
+    End Sub
+
+    <Fact>
+    Public Sub Invitation_WaitsForTheVisitorThenBecomesAChat()
+        Const sid = "h10-dora"
+        Dim console = Session.Console()
+        Server.Visitor(sid, "arrive", "Dora", "")
+        UI.Run(Sub()
+                   Dim invite As New mivaRix.SendInvitation(sid, "Dora", "192.0.2.55", "", "")
+                   invite.Show()
+                   invite.btnsendNow.PerformClick()
+               End Sub)
+        Assert.True(UI.WaitFor(Function() ChatOf(console, sid) IsNot Nothing AndAlso ChatOf(console, sid).invitereq.Text = "1"), "no waiting invitation")
+        Assert.Equal("Requested Chat", Status(sid))
+        ' The website's side: the visitor takes up the invitation.
+        Server.Query("update usersessions set status = @p1, adminid = @p2 where mid = 1 and sid = @p0", sid, "Chatting """ & Session.OperatorLogin & """", Session.OperatorLogin)
+        Assert.True(UI.WaitFor(Function() ChatOf(console, sid).sidbox.Text = sid AndAlso ChatOf(console, sid).invitereq.Text = ""), "invitation not answered")
+        CloseTab(console, sid)
+        Assert.True(UI.WaitFor(Function() Status(sid) = "Browsing"))
+    End Sub
+End Class

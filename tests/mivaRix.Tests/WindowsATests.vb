@@ -1,0 +1,211 @@
+Imports System.Reflection
+Imports System.Data.SqlServerCe
+
+''' <summary>
+''' The windows of issue 9, part A: visitor details and footprints, an offline message and its
+''' reply, all archives, the tray pop-up, the pop-up alerts and the logout window.
+''' </summary>
+Public Class WindowsATests
+
+    ''' <summary>Double-clicks a row of a grid as the operator would.</summary>
+    Private Shared Sub DoubleClickRow(grid As Janus.Windows.GridEX.GridEX, index As Integer)
+        Dim dgv = grid.Controls.OfType(Of DataGridView)().First()
+        GetType(DataGridView).GetMethod("OnCellDoubleClick", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(dgv, {New DataGridViewCellEventArgs(0, index)})
+    End Sub
+
+    ''' <summary>Clicks a button even where the toolkit finds it not selectable (a pop-up that
+    ''' never takes the focus), where PerformClick would do nothing.</summary>
+    Private Shared Sub Click(button As Button)
+        GetType(Button).GetMethod("OnClick", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(button, {EventArgs.Empty})
+    End Sub
+
+    Private Shared Function RowOf(grid As Janus.Windows.GridEX.GridEX, column As String, value As String) As Integer
+        For i = 0 To grid.RowCount - 1
+            If grid.GetRow(i).Cells(column).Text = value Then Return i
+        Next
+        Return -1
+    End Function
+
+    Private Shared Function LocalQuery(sql As String, ParamArray values() As Object) As DataTable
+        Dim conn As New SqlCeConnection(mivaRix.common.connString)
+        conn.Open()
+        Dim cmd As New SqlCeCommand(sql, conn)
+        For i = 0 To values.Length - 1
+            cmd.Parameters.AddWithValue("@p" & i, values(i))
+        Next
+        Dim ds As New DataSet
+        Call New SqlCeDataAdapter(cmd).Fill(ds, "t")
+        conn.Close()
+        Return If(ds.Tables.Count > 0, ds.Tables(0), Nothing)
+    End Function
+
+    <Fact>
+    Public Sub VisitorInfo_FromNewVisitorAlert_ShowsTheRowsDetails()
+        Server.Visitor("h9a-info", "arrive", "Vera Info", "vera@example.org")
+        Dim chat = Session.Console()
+        Assert.True(UI.WaitFor(Function() chat.GetQuickRowIndexes("h9a-info") <> -1), "the visitor is not listed")
+        UI.Run(Sub()
+                   Dim alert As New mivaRix.newVisitorAlert
+                   CType(alert, Form).Show()
+                   alert.snid.Text = "h9a-info"
+                   Click(alert.btnView)
+                   alert.Close()
+               End Sub)
+        Dim info = UI.OpenForm(Of mivaRix.VisitorInfo)()
+        Assert.True(info IsNot Nothing, "no details window: " & UI.LastMessage())
+        Dim details = UI.Eval(Function() info.lvDetails.Items.Cast(Of ListViewItem).ToDictionary(Function(i) i.Text, Function(i) i.SubItems(1).Text))
+        Assert.Equal("Vera Info", details("Name"))
+        Assert.Equal("vera@example.org", details("E-mail"))
+        Assert.Equal("192.0.2.55", details("IP Address"))
+        Assert.Equal("Firefox 115", details("Browser"))
+        Assert.Equal("Germany", details("Country"))
+        Assert.Equal("live chat", details("Keywords"))
+        Assert.Matches("^\d\d:\d\d:\d\d$", details("Time on Site"))
+        Assert.Equal("details", UI.Eval(Function() info.TextBox1.Text))
+        ' A row that is no longer there opens an empty window saying so.
+        Dim gone = UI.Eval(Function()
+                               info.Close()
+                               Dim f As New mivaRix.VisitorInfo(-1)
+                               f.Show()
+                               Return f
+                           End Function)
+        Assert.Equal("Visitor is not available.", UI.Eval(Function() gone.lvDetails.Items(0).Text))
+        UI.Run(Sub() gone.Close())
+    End Sub
+
+    <Fact>
+    Public Sub ShowFootprints_ListsThePagesTheVisitorWentThrough()
+        Server.Visitor("h9a-fp", "arrive", "Fay Print")
+        Server.Visitor("h9a-fp", "browse", "http://www.demo.example/pricing.html", "Pricing")
+        Session.Console()
+        Dim fp = UI.Eval(Function()
+                             Dim f As New mivaRix.ShowFootprints("h9a-fp")
+                             f.Show()
+                             Return f
+                         End Function)
+        Assert.True(UI.WaitFor(Function() fp.lvPrints.Items.Count = 2), UI.Eval(Function() fp.lblStatus.Text))
+        Dim pages = UI.Eval(Function() fp.lvPrints.Items.Cast(Of ListViewItem).Select(Function(i) i.SubItems(1).Text & "|" & i.SubItems(2).Text).ToArray())
+        Assert.Equal({"http://www.demo.example/|Home", "http://www.demo.example/pricing.html|Pricing"}, pages)
+        Assert.Equal("footprints", UI.Eval(Function() fp.TextBox1.Text))
+        UI.Run(Sub() fp.Close())
+    End Sub
+
+    <Fact>
+    Public Sub OfflineMessage_ArrivesWithAlert_OpensMarkedRead_AndIsAnswered()
+        Server.Visitor("h9a-off", "arrive", "Olga Offline", "olga@example.org")
+        Session.Console()
+        Server.Visitor("h9a-off", "offline", "alice", "Opening hours", "When do you open?")
+        Assert.True(UI.WaitFor(Function() Application.OpenForms.OfType(Of mivaRix.offlineMessageAlert).Any(Function(a) a.lblMessage.Text = "Offline Message from - Olga Offline")), "no offline message alert")
+        Dim rows = LocalQuery("SELECT id, status FROM messages WHERE name = @p0 ORDER BY id DESC", "Olga Offline")
+        Assert.Equal("unread", rows.Rows(0)("status").ToString())
+        Dim id = rows.Rows(0)("id").ToString()
+
+        ' Opened as the all-messages window opens it: a double-click on its row.
+        UI.Run(Sub()
+                   UI.Forms.OfflineMessageAll.Show()
+                   DoubleClickRow(UI.Forms.OfflineMessageAll.GridOfflineAll, RowOf(UI.Forms.OfflineMessageAll.GridOfflineAll, "id", id))
+               End Sub)
+        Dim msg = UI.OpenForm(Of mivaRix.OfflineMessageVisitor)()
+        Assert.NotNull(msg)
+        Assert.Equal(id, UI.Eval(Function() msg.TextBox1.Text))
+        Assert.Equal("When do you open?", UI.Eval(Function() msg.txtMessage.Text))
+        Assert.Equal("read", LocalQuery("SELECT status FROM messages WHERE id = @p0", CInt(id)).Rows(0)(0).ToString())
+
+        ' An empty reply sends nothing and says so.
+        UI.ClearMessages()
+        UI.Run(Sub()
+                   msg.txtReply.Text = "   "
+                   msg.btnSend.PerformClick()
+               End Sub)
+        Assert.Equal("Reply cannot be blank. Nothing has been sent.", UI.LastMessage())
+        Assert.True(UI.Eval(Function() msg.Visible))
+
+        UI.Run(Sub()
+                   msg.txtReply.Text = "We open at 9."
+                   msg.btnSend.PerformClick()
+               End Sub)
+        Assert.True(UI.WaitFor(Function() msg.IsDisposed), UI.LastMessage())
+        Assert.Equal("Your reply has been sent to olga@example.org", UI.LastMessage())
+        UI.Run(Sub() UI.Forms.OfflineMessageAll.Close())
+    End Sub
+
+    <Fact>
+    Public Sub ArchiveVisitorAll_ListsEveryArchive_AndOpensOneInArchiveVisitor()
+        Session.Console()
+        Dim pid = "h9a-arch_" & Now.Ticks
+        LocalQuery("INSERT INTO archive (pid, mid, name, ip, email, operator, department, host, date, time, remove) VALUES (@p0, @p1, 'Archie Ve', '192.0.2.77', 'archie@example.org', 'alice', 'Sales', 'h.example', '01-02-2020', '10:00:00', 'Remove')", pid, mivaRix.common.m_id)
+        Try
+            UI.Run(Sub() UI.Forms.ArchiveVisitorAll.Show())
+            Dim all = UI.OpenForm(Of mivaRix.ArchiveVisitorAll)()
+            Dim index = UI.Eval(Function() RowOf(all.GridArchiveAll, "pid", pid))
+            Assert.NotEqual(-1, index)
+            UI.Run(Sub() DoubleClickRow(all.GridArchiveAll, index))
+            Dim view = UI.OpenForm(Of mivaRix.ArchiveVisitor)()
+            Assert.NotNull(view)
+            Assert.Equal("Archie Ve", UI.Eval(Function() view.TextBox1.Text))
+            UI.Run(Sub() view.Close())
+            ' The archive windows refresh the list after a removal.
+            LocalQuery("DELETE FROM archive WHERE pid = @p0", pid)
+            UI.Run(Sub() all.loadArvhiveXmlAll())
+            Assert.Equal(-1, UI.Eval(Function() RowOf(all.GridArchiveAll, "pid", pid)))
+            UI.Run(Sub() all.Close())
+        Finally
+            LocalQuery("DELETE FROM archive WHERE pid = @p0", pid)
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub PopupChat_ShowsVisitorCountInTray_AndBringsTheConsoleBack()
+        Dim chat = Session.Console()
+        Try
+            UI.Run(Sub()
+                       mivaRix.My.Settings.HideConsoleTrayClose = True
+                       mivaRix.My.Settings.ShowVisitorCount = True
+                       ' The window's close box, as the console takes it once its close mode is set.
+                       mivaRix.common.closeMyApplication = "close"
+                       chat.Close()
+                   End Sub)
+            Assert.True(UI.WaitFor(Function() UI.Forms.popupChat.Visible AndAlso Not chat.Visible), "the pop-up did not replace the console")
+            Assert.Equal("Total " & UI.Eval(Function() chat.VisitorsGrid.RowCount) & " Visitor(s)", UI.Eval(Function() UI.Forms.popupChat.lblCount.Text))
+            UI.Run(Sub() UI.Forms.popupChat.btnShowConsole.PerformClick())
+            Assert.True(UI.WaitFor(Function() chat.Visible AndAlso Application.OpenForms.OfType(Of mivaRix.popupChat).Count = 0))
+        Finally
+            UI.Run(Sub()
+                       mivaRix.My.Settings.HideConsoleTrayClose = False
+                       mivaRix.My.Settings.ShowVisitorCount = False
+                       chat.Show()
+                   End Sub)
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub Alerts_ShowTheirTextAndCloseAfterTheirLifetime()
+        Session.Console()
+        Dim transfer = UI.Eval(Function()
+                                   Dim a As New mivaRix.notificationAlert
+                                   a.Show(500, "Tara Transfer", "192.0.2.9", "Need help with my order", "h9a-t")
+                                   Return a
+                               End Function)
+        Dim offline = UI.Eval(Function()
+                                  Dim a As New mivaRix.offlineMessageAlert
+                                  a.Show(500, "Offline Message from - Tara")
+                                  Return a
+                              End Function)
+        Assert.Equal("Tara Transfer", UI.Eval(Function() transfer.lblName.Text))
+        Assert.Equal("Need help with my order", UI.Eval(Function() transfer.lblText.Text))
+        Assert.Equal("Offline Message from - Tara", UI.Eval(Function() offline.lblMessage.Text))
+        Assert.True(UI.Eval(Function() transfer.Visible AndAlso offline.Visible))
+        Assert.True(UI.WaitFor(Function() transfer.IsDisposed AndAlso offline.IsDisposed, 10))
+    End Sub
+
+    <Fact>
+    Public Sub Logout_OkLeadsBackToLogin()
+        Session.Console()
+        UI.Run(Sub() UI.Forms.Logout.Show())
+        Assert.NotNull(UI.OpenForm(Of mivaRix.Logout)())
+        UI.Run(Sub() UI.Forms.Logout.btnOK.PerformClick())
+        Assert.True(UI.Eval(Function() UI.Forms.Login.Visible))
+        Assert.Null(UI.OpenForm(Of mivaRix.Logout)())
+        UI.Run(Sub() UI.Forms.Login.Hide())
+    End Sub
+End Class
