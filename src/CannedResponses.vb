@@ -18,9 +18,12 @@ Public Class CannedResponses
         MyBase.OnClosed(e)
     End Sub
 
+    ''' <summary>
+    ''' Spelled as the chat window spells it (trailing backslash): Mono caches a key per spelling.
+    ''' </summary>
     Private ReadOnly Property ownKey() As String
         Get
-            Return "SOFTWARE\" + folder + "\" + mName + "\" + oName + "\Response"
+            Return "SOFTWARE\" + folder + "\" + mName + "\" + oName + "\Response\"
         End Get
     End Property
 
@@ -34,7 +37,7 @@ Public Class CannedResponses
     Private Sub loadList()
         ResponseList.Items.Clear()
         addValues(ownKey, "Own")
-        addValues(ownKey + "\Global", "Global")
+        addValues(ownKey + "Global", "Global")
         btnRemove.Enabled = False
     End Sub
 

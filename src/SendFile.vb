@@ -116,14 +116,19 @@ Public Class SendFile
         ' Chat.sendNow writes the operator's own lines.
         Dim link As String = "File: <a href='" & dataSF & "' target='_blank'>" & System.Web.HttpUtility.HtmlEncode(Path.GetFileName(e.Result)) & "</a>"
         currentChatTab.qlist.Items.Add(link)
-        Dim op As String = ""
-        If currentChatTab.lastmessage.Text <> "1" Then
-            op = "<br><div style='margin-bottom: 5px;'><span style='border-bottom: 1px solid Blue;'><font face='Arial' color='Blue' size='2'><b>" & opFullName & ":</b></font></span></div>"
-        End If
-        Dim nd As String = " <font face='Arial' color='Gray' size='1'>" & "[" & Now().ToString(My.Settings.dateformat) & "]" & "</font> "
-        currentChatTab.docs.write(op & "<div style='line-height: 18px;'><font face='Arial' color='Black' size='2'>" & nd & link & "</font></div>")
-        currentChatTab.webb.Document.Window.ScrollTo(0, 1000000)
-        currentChatTab.lastmessage.Text = "1"
+        ' The line is queued already, so a transcript that cannot be written is only logged.
+        Try
+            Dim op As String = ""
+            If currentChatTab.lastmessage.Text <> "1" Then
+                op = "<br><div style='margin-bottom: 5px;'><span style='border-bottom: 1px solid Blue;'><font face='Arial' color='Blue' size='2'><b>" & opFullName & ":</b></font></span></div>"
+            End If
+            Dim nd As String = " <font face='Arial' color='Gray' size='1'>" & "[" & Now().ToString(My.Settings.dateformat) & "]" & "</font> "
+            currentChatTab.docs.write(op & "<div style='line-height: 18px;'><font face='Arial' color='Black' size='2'>" & nd & link & "</font></div>")
+            currentChatTab.lastmessage.Text = "1"
+            currentChatTab.webb.Document.Window.ScrollTo(0, 1000000)
+        Catch ex As Exception
+            WriteErrorMessage("", ex.Message, "uploadBG_RunWorkerCompleted")
+        End Try
         Me.Close()
     End Sub
 

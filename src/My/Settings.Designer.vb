@@ -286,7 +286,7 @@ Namespace My
 
         <Global.System.Configuration.UserScopedSettingAttribute(), _
          Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), _
-         Global.System.Configuration.DefaultSettingValueAttribute("")> _
+         Global.System.Configuration.DefaultSettingValueAttribute("Bottom")> _
         Public Property panelLocation() As String
             Get
                 Return CType(Me("panelLocation"),String)

@@ -6,15 +6,13 @@ Imports System.Reflection
 ''' </summary>
 Public Class WindowsPartBTests
 
-    ' The program's default instances (SendFile, ConnectionTest, ...), as its own code reaches them.
-    Private Shared ReadOnly Property Forms As mivaRix.My.MyProject.MyForms
-        Get
-            Return mivaRix.My.MyProject.Forms
-        End Get
-    End Property
-
-    ''' <summary>Opens a chat tab for sid the way newRequest does after an accept, and selects it.</summary>
-    Private Function OpenChatTab(chat As mivaRix.Chat, sid As String, name As String) As mivaRix.CreateChat
+    ''' <summary>
+    ''' A visitor in a chat with this operator, and its chat tab opened as the console opens a
+    ''' transferred chat (Chat.5.vb), selected.
+    ''' </summary>
+    Private Function StartChat(chat As mivaRix.Chat, sid As String, name As String) As mivaRix.CreateChat
+        Server.Visitor(sid, "arrive", name)
+        Server.Query("update usersessions set status = concat('Chatting ""', @p1, '""'), adminid = @p1 where mid = 1 and sid = @p0", sid, Session.OperatorLogin)
         Return UI.Eval(Function()
                            Dim page As New DevExpress.XtraTab.XtraTabPage() With {.Name = sid, .Text = name, .Tooltip = sid}
                            Dim cc As New mivaRix.CreateChat() With {.Name = "chat" & sid, .Dock = DockStyle.Fill}
@@ -33,27 +31,25 @@ Public Class WindowsPartBTests
     Public Sub SendFile_UploadsTheFileAndSendsItsLinkToTheVisitor()
         Dim chat = Session.Console()
         Const sid As String = "h9bfile"
-        Server.Visitor(sid, "arrive", "Fiona")
-        Server.Query("update usersessions set status = concat('Chatting ""', @p1, '""'), adminid = @p1 where mid = 1 and sid = @p0", sid, Session.OperatorLogin)
         Dim path = IO.Path.Combine(IO.Path.GetTempPath(), "h9b price list.txt")
         IO.File.WriteAllText(path, "prices for the visitor")
-        OpenChatTab(chat, sid, "Fiona")
+        StartChat(chat, sid, "Fiona")
 
         ' The chat's Upload button opens the window for the selected chat.
         UI.Run(Sub() chat.BeginInvoke(Sub() chat.btnUpload.PerformClick()))
-        Assert.True(UI.WaitFor(Function() Forms.SendFile.Visible))
-        Assert.Equal(sid, UI.Eval(Function() Forms.SendFile.set_current_snid))
+        Assert.True(UI.WaitFor(Function() UI.Forms.SendFile.Visible))
+        Assert.Equal(sid, UI.Eval(Function() UI.Forms.SendFile.set_current_snid))
 
         ' Harmless mistake: Send with no file chosen sends nothing.
         UI.ClearMessages()
-        UI.Run(Sub() Forms.SendFile.btnSend.PerformClick())
+        UI.Run(Sub() UI.Forms.SendFile.btnSend.PerformClick())
         Assert.Equal("Please select a file to send", UI.LastMessage())
 
         UI.Run(Sub()
-                   Forms.SendFile.txtFile.Text = path
-                   Forms.SendFile.btnSend.PerformClick()
+                   UI.Forms.SendFile.txtFile.Text = path
+                   UI.Forms.SendFile.btnSend.PerformClick()
                End Sub)
-        Assert.True(UI.WaitFor(Function() Not Forms.SendFile.Visible), UI.LastMessage())
+        Assert.True(UI.WaitFor(Function() Not UI.Forms.SendFile.Visible), UI.LastMessage())
 
         ' The chat sends the queued line; the link gives the visitor the file.
         Dim line As String = ""
@@ -72,19 +68,19 @@ Public Class WindowsPartBTests
         Dim chat = Session.Console()
         ' F8 in the console (KeyPreview) opens ConnectionTest.
         UI.Run(Sub() chat.BeginInvoke(Sub() GetType(Control).GetMethod("OnKeyUp", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(chat, {New KeyEventArgs(Keys.F8)})))
-        Assert.True(UI.WaitFor(Function() Forms.ConnectionTest.Visible AndAlso Forms.ConnectionTest.lblResult.Text <> "Checking...", 60))
-        Dim result = UI.Eval(Function() Forms.ConnectionTest.lblResult.Text)
+        Assert.True(UI.WaitFor(Function() UI.Forms.ConnectionTest.Visible AndAlso UI.Forms.ConnectionTest.lblResult.Text <> "Checking...", 60))
+        Dim result = UI.Eval(Function() UI.Forms.ConnectionTest.lblResult.Text)
         Assert.Contains("Internet (ping " & mivaRix.common.INetUrl & "): Reached", result)
         Assert.Contains("Web server (" & mivaRix.common.siteurl & "): Reached", result)
         Assert.Contains("Database server: Reached", result)
-        UI.Run(Sub() Forms.ConnectionTest.btnClose.PerformClick())
-        Assert.True(UI.WaitFor(Function() Not Forms.ConnectionTest.Visible))
+        UI.Run(Sub() UI.Forms.ConnectionTest.btnClose.PerformClick())
+        Assert.True(UI.WaitFor(Function() Not UI.Forms.ConnectionTest.Visible))
 
         ' Clicking the status-bar indicator opens InternetStatus with the same checks.
         UI.Run(Sub() chat.lblInternet.InvokeOnClick())
-        Assert.True(UI.WaitFor(Function() Forms.InternetStatus.Visible AndAlso Forms.InternetStatus.lblResult.Text <> "Checking...", 60))
-        Assert.Contains("Database server: Reached", UI.Eval(Function() Forms.InternetStatus.lblResult.Text))
-        UI.Run(Sub() Forms.InternetStatus.btnClose.PerformClick())
+        Assert.True(UI.WaitFor(Function() UI.Forms.InternetStatus.Visible AndAlso UI.Forms.InternetStatus.lblResult.Text <> "Checking...", 60))
+        Assert.Contains("Database server: Reached", UI.Eval(Function() UI.Forms.InternetStatus.lblResult.Text))
+        UI.Run(Sub() UI.Forms.InternetStatus.btnClose.PerformClick())
     End Sub
 
     Private Function OpenProfile(login As String) As mivaRix.OperatorProfile
@@ -172,7 +168,7 @@ Public Class WindowsPartBTests
     Public Sub LiveCall_FlashMissingShowsFlashError_FlashPresentOpensTheCallWindows()
         Dim chat = Session.Console()
         Const sid As String = "h9bcall"
-        OpenChatTab(chat, sid, "Carl")
+        StartChat(chat, sid, "Carl")
         Dim flash = Microsoft.Win32.Registry.LocalMachine.OpenSubKey("SOFTWARE\Macromedia\FlashPlayer")
         Assert.Null(flash)
 
@@ -183,9 +179,9 @@ Public Class WindowsPartBTests
                    chat.btnLivecCall.Enabled = True
                    chat.BeginInvoke(Sub() chat.btnLivecCall.PerformClick())
                End Sub)
-        Assert.True(UI.WaitFor(Function() Forms.FlashError.Visible))
-        Assert.Contains("Flash Player 10 or later", UI.Eval(Function() Forms.FlashError.Label1.Text))
-        UI.Run(Sub() Forms.FlashError.btnOK.PerformClick())
+        Assert.True(UI.WaitFor(Function() UI.Forms.FlashError.Visible))
+        Assert.Contains("Flash Player 10 or later", UI.Eval(Function() UI.Forms.FlashError.Label1.Text))
+        UI.Run(Sub() UI.Forms.FlashError.btnOK.PerformClick())
 
         ' With Flash Player 10 registered, the call buttons open the call windows for that sid.
         Microsoft.Win32.Registry.LocalMachine.CreateSubKey("SOFTWARE\Macromedia\FlashPlayer").SetValue("CurrentVersion", "10,1,85,3")
