@@ -12,7 +12,6 @@ Imports DevExpress.XtraTab
 ''' whose refid names the transferred conversation (op_path\Transfer\refid).
 ''' </summary>
 Public Class CreateChat
-    Public docs As HtmlDocument
     ' Id of the last visitor record shown; loadVisitors answers only newer ones.
     Private lastid As String = "0"
     Private started As Boolean = False
@@ -25,7 +24,6 @@ Public Class CreateChat
 
         ' The page exists at once, so a line can be written before the tab is first shown.
         webb.DocumentText = "<html" & If(My.Settings.isrtl, " dir='rtl'", "") & "><head><meta http-equiv=""Content-Type"" content=""text/html; charset=utf-8"" /></head><body></body></html>"
-        docs = webb.Document
         ' The callers set the text holders right after New, before the first tick.
         Timer1.Start()
     End Sub
@@ -35,8 +33,22 @@ Public Class CreateChat
         Chat.VSManager.AddControl(Me, True)
     End Sub
 
-    Private Sub webb_DocumentCompleted(ByVal sender As Object, ByVal e As WebBrowserDocumentCompletedEventArgs) Handles webb.DocumentCompleted
-        docs = webb.Document
+    ''' <summary>
+    ''' The page the chat is written into (sendNow writes the operator's lines through it).
+    ''' </summary>
+    Public ReadOnly Property docs() As HtmlDocument
+        Get
+            keepDocument()
+            Return webb.Document
+        End Get
+    End Property
+
+    ''' <summary>
+    ''' Mono drops the document object when the control is moved into its tab; the page text is
+    ''' still there, and loading it again brings the document back.
+    ''' </summary>
+    Private Sub keepDocument()
+        If webb.Document Is Nothing Then webb.DocumentText = webb.DocumentText
     End Sub
 
     ''' <summary>
@@ -65,6 +77,7 @@ Public Class CreateChat
     End Function
 
     Private Sub writeChat(ByVal html As String)
+        keepDocument()
         webb.Document.Window.ScrollTo(0, 1000000)
         docs.Write(html)
         webb.Document.Window.ScrollTo(0, 1000000)
@@ -127,7 +140,12 @@ Public Class CreateChat
 
     Private Sub Timer1_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Timer1.Tick
         If stopped OrElse chatBg.IsBusy OrElse common.m_id = "" Then Exit Sub
-        If Not started Then startChat()
+        Try
+            keepDocument()
+            If Not started Then startChat()
+        Catch ex As Exception
+            common.WriteErrorMessage("", ex.Message, "CreateChat Timer1_Tick")
+        End Try
         Dim sid As String = chatSid()
         If sid = "" Then Exit Sub
         Dim mode As String = "chat"

@@ -112,7 +112,8 @@ Public Class StartOperatorChat
 
             _response = "<div style='" + style1 + "'>" + fromX + _response + "</div>"
             If Not opchat.Focused Then
-                FlashWindow(Me.Handle, 1)
+                ' user32 is absent under Mono; the taskbar flash is only a hint.
+                Try : FlashWindow(Me.Handle, 1) : Catch ex As TypeLoadException : End Try
             End If
             ' Scrolls to the bottom using a y far past any page height, both before and after the
             ' write, so the new block is in view.
@@ -541,7 +542,7 @@ Public Class StartOperatorChat
                     My.Computer.Audio.Play(stream, AudioPlayMode.Background)
                 End If
                 If Not opchat.Focused Then
-                    FlashWindow(Me.Handle, 1)
+                    Try : FlashWindow(Me.Handle, 1) : Catch ex As TypeLoadException : End Try
                 End If
                 startChat.Document.Window.ScrollTo(0, 1000000)
                 docs.Write(_acc + STR_Br)

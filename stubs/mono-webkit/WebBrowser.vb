@@ -175,11 +175,13 @@ Namespace Mono.WebKit
         End Sub
 
         ' WinForms reloads a browser whose window is disabled or enabled again (a modal dialog opens or
-        ' closes): the text is already in place, so there is nothing to do.
+        ' closes) and waits for the load to finish: the text is already in place, so it is reported at once.
         Public Sub Reload() Implements INavigation.Reload
+            Done(doc.Url)
         End Sub
 
         Public Sub Reload(opt As ReloadOption) Implements INavigation.Reload
+            Done(doc.Url)
         End Sub
 
         Public Sub NoGo(index As Integer) Implements INavigation.Go

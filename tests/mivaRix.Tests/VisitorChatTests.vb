@@ -48,6 +48,7 @@ Public Class VisitorChatTests
 
     Private Shared Sub Send(console As mivaRix.Chat, text As String)
         UI.Run(Sub()
+                   console.soundBtn.Checked = False
                    console.rtb.Text = text
                    console.sendBtn.PerformClick()
                End Sub)

@@ -1,0 +1,173 @@
+Imports System.Reflection
+Imports System.Data.SqlServerCe
+Imports DevExpress.XtraTab
+
+''' <summary>
+''' Operators among themselves: operator chat, past conversations, offline messages to an
+''' operator, chat transfers both ways, and the operators of a department.
+''' </summary>
+Public Class OperatorJobsTests
+    Private Const Other As String = "bob"
+
+    ''' <summary>Bob's console is logged in, as far as the server can tell.</summary>
+    Private Shared Sub OtherOnline(Optional available As Integer = 1)
+        Server.Query("delete from adminsessions where mid = 1 and adminid = @p0; insert into adminsessions set mid = 1, adminid = @p0, intime = UNIX_TIMESTAMP(), usertime = UNIX_TIMESTAMP(), available = @p1, inchat = 1, randomkey = 'other'", Other, available)
+    End Sub
+
+    Private Shared Function Local(sql As String, ParamArray values() As Object) As DataTable
+        Return UI.Eval(Function()
+                           Dim con As New SqlCeConnection(mivaRix.common.connString)
+                           con.Open()
+                           Dim cmd As New SqlCeCommand(sql, con)
+                           For i = 0 To values.Length - 1
+                               cmd.Parameters.AddWithValue("@p" & i, values(i))
+                           Next
+                           Dim ds As New DataSet
+                           Dim adapter As New SqlCeDataAdapter(cmd)
+                           adapter.Fill(ds, "t")
+                           con.Close()
+                           Return ds.Tables(0)
+                       End Function)
+    End Function
+
+    Private Shared Function Opened(Of T As Form)(Optional where As Func(Of T, Boolean) = Nothing) As T
+        Dim found As T = Nothing
+        Assert.True(UI.WaitFor(Function()
+                                   found = Application.OpenForms.OfType(Of T)().FirstOrDefault(Function(f) f.Visible AndAlso (where Is Nothing OrElse where(f)))
+                                   Return found IsNot Nothing
+                               End Function, 20), GetType(T).Name & " did not open: " & UI.LastMessage())
+        Return found
+    End Function
+
+    ''' <summary>Clicks a cell of a Janus grid's record row as the mouse would.</summary>
+    Private Shared Sub ClickCell(grid As Janus.Windows.GridEX.GridEX, row As Integer, column As String)
+        UI.Run(Sub()
+                   Dim dgv = grid.Controls.OfType(Of DataGridView)().First()
+                   Dim col = dgv.Columns(column).Index
+                   Dim r = dgv.GetCellDisplayRectangle(col, row, False)
+                   Cursor.Position = dgv.PointToScreen(New Point(r.X + 3, r.Y + 3))
+                   GetType(DataGridView).GetMethod("OnCellClick", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(dgv, {New DataGridViewCellEventArgs(col, row)})
+               End Sub)
+    End Sub
+
+    Private Shared Function RowOf(grid As Janus.Windows.GridEX.GridEX, column As String, value As String) As Integer
+        Return UI.Eval(Function() Enumerable.Range(0, grid.RowCount).Where(Function(i) grid.GetRow(i).RowType = Janus.Windows.GridEX.RowType.Record AndAlso grid.GetRow(i).Cells(column).Text = value).DefaultIfEmpty(-1).First())
+    End Function
+
+    Private Shared Function Page(console As mivaRix.Chat, sid As String) As XtraTabPage
+        Return console.chattab.TabPages.Cast(Of XtraTabPage)().FirstOrDefault(Function(p) p.Name = sid AndAlso p.Tooltip <> "chatisclosed")
+    End Function
+
+
+    ''' <summary>Answers the save dialog that the action opens with the given file.</summary>
+    Private Shared Sub SaveAs(open As Action, file As String)
+        UI.Run(Sub() UI.Forms.Chat.BeginInvoke(open))
+        Dim dialog As Form = Nothing
+        Assert.True(UI.WaitFor(Function()
+                                   dialog = Application.OpenForms.Cast(Of Form).FirstOrDefault(Function(f) f.Visible AndAlso f.GetType().Namespace = "System.Windows.Forms" AndAlso f.GetType().Name <> "MessageBoxForm")
+                                   Return dialog IsNot Nothing
+                               End Function, 20), "no save dialog")
+        UI.Run(Sub()
+                   Dim all As New List(Of Control)
+                   Dim walk As Action(Of Control) = Sub(c)
+                                                        all.Add(c)
+                                                        For Each x As Control In c.Controls
+                                                            walk(x)
+                                                        Next
+                                                    End Sub
+                   walk(dialog)
+                   Throw New Exception(dialog.GetType().FullName & ": " & String.Join(" | ", all.Select(Function(c) c.GetType().Name & "/" & c.Name & "/" & c.Text)))
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub OperatorChat_IncomingLineOpensTheWindowAndTheReplyGoesBack()
+        OtherOnline()
+        Dim console = Session.Console()
+        ' The sound resources do not load under this build (reported), so the window stays silent.
+        mivaRix.My.Settings.playSoundInOps = False
+        mivaRix.My.Settings.playSoundOutOps = False
+        UI.Run(Sub()
+                   mivaRix.common.formIsClosed = True
+                   For Each f In Application.OpenForms.OfType(Of mivaRix.StartOperatorChat)().ToList()
+                       f.Close()
+                   Next
+                   mivaRix.common.formIsClosed = False
+                   mivaRix.common.removeOperator(Other)
+               End Sub)
+        Server.Query("delete from imsg where mid = 1 and (`from` = @p0 or `to` = @p0)", Other)
+        ' As bob's console writes a line for alice.
+        Server.Query("insert into imsg set mid = 1, `to` = @p0, `from` = @p1, datestamp = UNIX_TIMESTAMP(), message = @p2", Session.OperatorLogin, Other, "Are you free at 3?")
+        Dim chat = Opened(Of mivaRix.StartOperatorChat)(Function(f) f.chattingwith.Text = Other)
+        Assert.True(UI.WaitFor(Function() chat.startChat.DocumentText.Contains("Are you free at 3?")), "line not shown")
+        Assert.Contains("Bob Baker", UI.Eval(Function() chat.Text & chat.startChat.DocumentText))
+        ' The line is handed over once, and a later one shows in the same window.
+        Assert.True(UI.WaitFor(Function() Server.Query("select id from imsg where mid = 1 and `from` = @p0", Other).Rows.Count = 0), "line not taken")
+        Server.Query("insert into imsg set mid = 1, `to` = @p0, `from` = @p1, datestamp = UNIX_TIMESTAMP(), message = @p2", Session.OperatorLogin, Other, "Or at 4?")
+        Assert.True(UI.WaitFor(Function() chat.startChat.DocumentText.Contains("Or at 4?")), "second line not shown")
+        Assert.Equal(1, UI.Eval(Function() Application.OpenForms.OfType(Of mivaRix.StartOperatorChat)().Count(Function(f) f.chattingwith.Text = Other)))
+
+        UI.Run(Sub()
+                   chat.opchat.Text = "Yes, see you"
+                   chat.SimpleButton1.PerformClick()
+               End Sub)
+        Assert.True(UI.WaitFor(Function() Server.Query("select id from imsg where mid = 1 and `from` = @p0 and `to` = @p1 and message = 'Yes, see you'", Session.OperatorLogin, Other).Rows.Count = 1), "reply not written for bob")
+        Assert.Contains("Yes, see you", UI.Eval(Function() chat.startChat.DocumentText))
+        Dim kept = Local("select opfrom, message from operators where dated = @p0 and (opfrom = @p1 or opto = @p1) order by id", mivaRix.common.system_date("short", ""), Other).Rows.Cast(Of DataRow).Select(Function(r) r(0) & ":" & r(1)).ToList()
+        Assert.Contains("bob:Are you free at 3?", kept)
+        Assert.Contains("bob:Or at 4?", kept)
+        Assert.Contains(Session.OperatorLogin & ":Yes, see you", kept)
+        Server.Query("delete from imsg where mid = 1 and (`from` = @p0 or `to` = @p0)", Other)
+    End Sub
+
+    <Fact>
+    Public Sub OperatorConversation_ListsViewsMailsExportsAndRemovesADay()
+        Const partner = "ta_carl", day = "01-02-2025"
+        Dim console = Session.Console()
+        Dim stamp = mivaRix.common.GetUnixTimestamp().ToString()
+        Local("delete from operators where opfrom = @p0 or opto = @p0", partner)
+        ' As StartOperatorChat keeps a conversation.
+        Local("insert into operators (opfrom, opto, message, dated, timed, sendfrom, opfromfullname) values (@p0, @p1, 'Lunch today?', @p2, @p3, @p0, 'Me')", Session.OperatorLogin, partner, day, stamp)
+        Local("insert into operators (opfrom, opto, message, dated, timed, sendfrom, opfromfullname) values (@p1, @p0, 'Sure, at noon', @p2, @p3, @p1, 'Carl')", Session.OperatorLogin, partner, day, stamp)
+        UI.Run(Sub() console.btnOperatorConversation.InvokeOnClick())
+        Dim list = Opened(Of mivaRix.OperatorConversation)()
+        Dim grid = list.GridOPConversation
+        Dim row = RowOf(grid, "opto", partner)
+        Assert.True(row >= 0, "conversation not listed")
+
+        ClickCell(grid, row, "viewrecord")
+        Dim thread = Opened(Of mivaRix.ViewOPChatThread)(Function(f) f.TextBox1.Text = partner)
+        Assert.Contains("Lunch today?", UI.Eval(Function() thread.webbOPThread.DocumentText))
+        Assert.Contains("Sure, at noon", UI.Eval(Function() thread.webbOPThread.DocumentText))
+        UI.ClearMessages()
+        UI.Run(Sub()
+                   thread.btnEmail.PerformClick()
+                   thread.txtemailaddress.Text = "boss@example.org"
+                   thread.txtsubject.Text = "Lunch & more"
+                   thread.btnSend.PerformClick()
+               End Sub)
+        Assert.Equal("Special characters '&' and '#' are not allowed in subject line", UI.LastMessage())
+        UI.Run(Sub()
+                   thread.txtsubject.Text = "Lunch"
+                   thread.btnSend.PerformClick()
+               End Sub)
+        Assert.True(UI.WaitFor(Function() UI.LastMessage() = "Mail has been sent to boss@example.org."), "mail: " & UI.LastMessage())
+        UI.Run(Sub() thread.Close())
+
+        Dim file = IO.Path.Combine(IO.Path.GetTempPath(), "ta-conversation.html")
+        IO.File.Delete(file)
+        SaveAs(Sub() ClickCell(grid, row, "export"), file)
+        Assert.True(UI.WaitFor(Function() UI.LastMessage() = "Conversation has been successfully exported"))
+        Assert.Contains("Sure, at noon", IO.File.ReadAllText(file))
+
+        UI.Answer = DialogResult.Yes
+        Try
+            ClickCell(grid, row, "removed")
+        Finally
+            UI.Answer = DialogResult.OK
+        End Try
+        Assert.Equal(-1, RowOf(grid, "opto", partner))
+        Assert.Equal(0, Local("select id from operators where opfrom = @p0 or opto = @p0", partner).Rows.Count)
+        UI.Run(Sub() list.Close())
+    End Sub
+End Class

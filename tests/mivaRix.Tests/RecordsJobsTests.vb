@@ -1,0 +1,386 @@
+Imports System.Reflection
+Imports System.Data.SqlServerCe
+Imports DevExpress.XtraTab
+
+''' <summary>
+''' The console's records: archives and their transcripts (view, save, mail, remove), removing by
+''' date, the event log and its export, the offline-message lists, the reports after a sync, and
+''' the reference chat of a transferred chat.
+''' </summary>
+Public Class RecordsJobsTests
+    Private Const Flags As BindingFlags = BindingFlags.Instance Or BindingFlags.NonPublic
+
+    ''' <summary>The operator's local database; the report tables are in the report database.</summary>
+    Private Shared Function LocalQuery(sql As String, ParamArray values() As Object) As DataTable
+        Dim conn As New SqlCeConnection(If(sql.Contains("reports_"), "Data Source=" & mivaRix.common.op_path & "\Database\eprorpt.sdf", mivaRix.common.connString))
+        conn.Open()
+        Dim cmd As New SqlCeCommand(sql, conn)
+        For i = 0 To values.Length - 1
+            cmd.Parameters.AddWithValue("@p" & i, values(i))
+        Next
+        Dim ds As New DataSet
+        Call New SqlCeDataAdapter(cmd).Fill(ds, "t")
+        conn.Close()
+        Return If(ds.Tables.Count > 0, ds.Tables(0), New DataTable)
+    End Function
+
+    Private Shared Function RowOf(grid As Janus.Windows.GridEX.GridEX, column As String, value As String) As Integer
+        Return UI.Eval(Function() Enumerable.Range(0, grid.RowCount).Where(Function(i) CStr(grid.GetRow(i).Cells(column).Value) = value).DefaultIfEmpty(-1).First())
+    End Function
+
+    Private Shared Function Inner(grid As Janus.Windows.GridEX.GridEX) As DataGridView
+        Return grid.Controls.OfType(Of DataGridView)().First()
+    End Function
+
+    Private Shared Sub DoubleClickRow(grid As Janus.Windows.GridEX.GridEX, row As Integer)
+        UI.Run(Sub() GetType(DataGridView).GetMethod("OnCellDoubleClick", Flags).Invoke(Inner(grid), {New DataGridViewCellEventArgs(0, row)}))
+    End Sub
+
+    ''' <summary>Clicks the row's link cell ("remove") as the operator would.</summary>
+    Private Shared Sub ClickLink(grid As Janus.Windows.GridEX.GridEX, row As Integer, column As String)
+        UI.Run(Sub() GetType(DataGridView).GetMethod("OnCellClick", Flags).Invoke(Inner(grid), {New DataGridViewCellEventArgs(grid.RootTable.Columns(column).Index, row)}))
+    End Sub
+
+    Private Shared Sub PressEnter(box As ToolStripTextBox, text As String)
+        UI.Run(Sub()
+                   box.Text = text
+                   GetType(Control).GetMethod("OnKeyDown", Flags).Invoke(box.TextBox, {New KeyEventArgs(Keys.Enter)})
+               End Sub)
+    End Sub
+
+    ''' <summary>
+    ''' Call on the UI thread right before the click that opens a file dialog: the dialog is
+    ''' answered with this file name and file type as the operator would type and pick them.
+    ''' </summary>
+    Private Shared Sub AnswerFileDialog(fileName As String, Optional filterIndex As Integer = 1)
+        Dim t As New Timer With {.Interval = 200}
+        AddHandler t.Tick, Sub()
+                               Dim form = Application.OpenForms.Cast(Of Form).FirstOrDefault(Function(f) f.GetType().Name = "DialogForm")
+                               If form Is Nothing Then Return
+                               t.Stop()
+                               Dim fd = CType(form.GetType().GetField("owner", Flags).GetValue(form), FileDialog)
+                               CType(GetType(FileDialog).GetField("fileTypeComboBox", Flags).GetValue(fd), ComboBox).SelectedIndex = filterIndex - 1
+                               CType(GetType(FileDialog).GetField("fileNameComboBox", Flags).GetValue(fd), ComboBox).Text = fileName
+                               GetType(FileDialog).GetMethod("OnClickOpenSaveButton", Flags).Invoke(fd, {Nothing, EventArgs.Empty})
+                           End Sub
+        t.Start()
+    End Sub
+
+    ''' <summary>A visitor comes and is listed (so the console keeps the visitor's details).</summary>
+    Private Shared Function Arrive(sid As String, name As String) As mivaRix.Chat
+        Server.Visitor(sid, "arrive", name, name.Split(" "c)(0).ToLower() & "@example.org")
+        Dim chat = Session.Console()
+        Assert.True(UI.WaitFor(Function() LocalQuery("select sid from visitors where sid = @p0", sid).Rows.Count > 0), "visitor not listed")
+        Return chat
+    End Function
+
+    ''' <summary>A finished chat saved as the console saves it when the chat ends; returns the pid.</summary>
+    Private Shared Function Archive(sid As String, name As String, html As String) As String
+        UI.Run(Sub() mivaRix.common.addTranscripts(html, sid))
+        Return CStr(LocalQuery("select pid from archive where name = @p0 order by pid desc", name).Rows(0)(0))
+    End Function
+
+    Private Shared Function TodayText() As String
+        Return Date.Today.ToString("MM-dd-yyyy")
+    End Function
+
+    <Fact>
+    Public Sub ArchiveTab_DateSearchOpenSaveAndRemove()
+        Dim chat = Arrive("tb-arch", "Rita Record")
+        Dim pid = Archive("tb-arch", "Rita Record", "<html><body><b>Rita:</b> Where&nbsp;is my parcel?<br>" & vbLf & "<b>alice:</b> On its way.</body></html>")
+        Assert.True(IO.File.Exists(mivaRix.common.op_path & "\Transcipts\" & pid))
+
+        ' Another day shows nothing; Today lists the new archive; a search finds it by e-mail.
+        UI.Run(Sub() chat.archiveCalender.Value = Date.Today.AddDays(-3))
+        Assert.Equal("0 Archive Found", UI.Eval(Function() chat.ToolStripLabel1.Text))
+        UI.Run(Sub() chat.ToolStripTodayArchive.PerformClick())
+        Assert.NotEqual(-1, RowOf(chat.GridArchive, "pid", pid))
+        PressEnter(chat.ToolStripSearchArchieve, "rita@example")
+        Assert.Equal(1, UI.Eval(Function() chat.GridArchive.RowCount))
+        DoubleClickRow(chat.GridArchive, 0)
+        Dim view = UI.OpenForm(Of mivaRix.ArchiveVisitor)()
+        Assert.Equal("Visitor Archive - 'Rita Record'", UI.Eval(Function() view.Text))
+        Assert.True(UI.WaitFor(Function() CType(view.Controls.Find("webbArchive", True)(0), WebBrowser).DocumentText.Contains("On its way.")), "transcript not shown")
+
+        ' Save as html keeps the page; as txt gives the text without tags.
+        Dim dir = IO.Directory.CreateDirectory(IO.Path.Combine(IO.Path.GetTempPath(), "tb-save-" & Now.Ticks)).FullName
+        For Each kind In {1, 2}
+            Dim file = IO.Path.Combine(dir, "rita." & If(kind = 1, "html", "txt"))
+            UI.ClearMessages()
+            UI.Run(Sub()
+                       AnswerFileDialog(file, kind)
+                       view.SimpleButton2.PerformClick()
+                   End Sub)
+            Assert.Equal("Your archive saved successfully.", UI.LastMessage())
+            Dim saved = IO.File.ReadAllText(file)
+            If kind = 1 Then Assert.Contains("<b>Rita:</b> Where&nbsp;is my parcel?", saved)
+            If kind = 2 Then Assert.Equal("Rita: Where is my parcel?" & vbLf & "alice: On its way.", saved.Replace(vbCr, "").Trim())
+        Next
+        IO.Directory.Delete(dir, True)
+
+        ' The remove link asks first; No keeps it, Yes removes row, file and the tab's line.
+        UI.Answer = DialogResult.No
+        ClickLink(view.GridArchiveView, 0, "remove")
+        Assert.Equal(1, LocalQuery("select pid from archive where pid = @p0", pid).Rows.Count)
+        UI.Answer = DialogResult.Yes
+        Try
+            ClickLink(view.GridArchiveView, 0, "remove")
+        Finally
+            UI.Answer = DialogResult.OK
+        End Try
+        Assert.Equal(0, LocalQuery("select pid from archive where pid = @p0", pid).Rows.Count)
+        Assert.False(IO.File.Exists(mivaRix.common.op_path & "\Transcipts\" & pid))
+        Assert.Equal(-1, RowOf(chat.GridArchive, "pid", pid))
+        Assert.Equal(1, LocalQuery("select dates from eventlogs where messages = 'Archive remove for: Rita Record'").Rows.Count)
+        UI.Run(Sub() view.Close())
+    End Sub
+
+    <Fact>
+    Public Sub ArchiveEmail_SendsTheTranscriptThroughTheServer()
+        Dim chat = Arrive("tb-mail", "Mia Mail")
+        Dim pid = Archive("tb-mail", "Mia Mail", "<html><body><b>Mia:</b> Send me this chat please.</body></html>")
+        Assert.True(UI.WaitFor(Function() mivaRix.common.internetCurrentStatus), "offline")
+        UI.Run(Sub()
+                   Dim view As New mivaRix.ArchiveVisitor("Mia Mail", "192.0.2.55", pid, "")
+                   view.Show()
+                   view.SimpleButton3.PerformClick()
+               End Sub)
+        Dim mail = UI.OpenForm(Of mivaRix.MailTranscripts)()
+        Assert.Equal("Visitor transcripts sent by alice", UI.Eval(Function() mail.txtsubject.Text))
+        ' A harmless mistake: a wrong address is refused before anything is sent.
+        UI.ClearMessages()
+        UI.Run(Sub()
+                   mail.txttrans.Text = "abc"
+                   mail.btnSend.PerformClick()
+               End Sub)
+        Assert.Equal("Please enter valid email address", UI.LastMessage())
+
+        Dim root = AppDomain.CurrentDomain.BaseDirectory
+        Do Until IO.Directory.Exists(IO.Path.Combine(root, "stubs"))
+            root = IO.Path.GetDirectoryName(root.TrimEnd("/"c))
+        Loop
+        Dim outbox = IO.Path.Combine(root, "stubs/server/bin/Debug/net48/data/outbox")
+        Dim before = IO.Directory.GetFiles(outbox)
+        UI.Run(Sub()
+                   mail.txttrans.Text = "mia@example.org"
+                   mail.txtaddtional.Text = "Here is our chat."
+                   mail.btnSend.PerformClick()
+               End Sub)
+        Assert.True(UI.WaitFor(Function() mail.IsDisposed), "mail window still open: " & UI.LastMessage())
+        Assert.Equal("Mail has been sent to mia@example.org.", UI.LastMessage())
+        Dim eml = IO.File.ReadAllText(IO.Directory.GetFiles(outbox).Except(before).Single())
+        Assert.Contains("To: mia@example.org", eml)
+        Assert.Contains("Visitor transcripts sent by alice", eml)
+        Assert.Contains(pid & ".html", eml)
+        Assert.False(IO.File.Exists(mivaRix.common.op_path & "\Temp\" & pid & ".html"))
+        Assert.Equal(1, LocalQuery("select dates from eventlogs where messages = 'Transcript tb-mail email to mia@example.org'").Rows.Count)
+        UI.Run(Sub() UI.OpenForm(Of mivaRix.ArchiveVisitor)().Close())
+    End Sub
+
+    <Fact>
+    Public Sub RemoveMessages_YesterdayKeepsTodaysRows_TodayRemovesThem()
+        Dim chat = Arrive("tb-rm", "Rob Remove")
+        UI.Run(Sub() mivaRix.common.WriteEventLog("tb remove probe", "logs_1"))
+        Archive("tb-rm", "Rob Remove", "<html><body>bye</body></html>")
+        Server.Visitor("tb-rm", "offline", Session.OperatorLogin, "Remove me", "A message to remove")
+        Assert.True(UI.WaitFor(Function() LocalQuery("select id from messages where name = 'Rob Remove'").Rows.Count > 0), "no offline message")
+        ' The log rows of today are put back at the end, for the Logs tab of the other tests.
+        Dim logs = LocalQuery("select dates, times, messages from eventlogs where dates = @p0", TodayText())
+        Try
+            Dim kinds = {Tuple.Create("Logs", chat.ToolStripRmoveLog, "select * from eventlogs where messages = 'tb remove probe'"),
+                         Tuple.Create("Archive", chat.ToolStripRemoveArchive, "select * from archive where name = 'Rob Remove'"),
+                         Tuple.Create("Messages", chat.ToolStripRemoveMessage, "select * from messages where name = 'Rob Remove'")}
+            For Each k In kinds
+                Dim count = LocalQuery(k.Item3).Rows.Count
+                Assert.NotEqual(0, count)
+                UI.Run(Sub() k.Item2.PerformClick())
+                Dim remove = UI.OpenForm(Of mivaRix.RemoveMessages)()
+                Assert.Equal("Remove " & k.Item1, UI.Eval(Function() remove.Text))
+                ' A date without rows: nothing is asked or removed.
+                UI.ClearMessages()
+                UI.Run(Sub()
+                           remove.UiRadioButton6.Checked = True
+                           remove.dateRange.Value = New Date(2001, 1, 1)
+                           remove.btnRemove.PerformClick()
+                           remove.rdYesterday.Checked = True
+                           remove.btnRemove.PerformClick()
+                       End Sub)
+                Assert.Equal({"'0' " & k.Item1 & " Found", "'0' " & k.Item1 & " Found"}, UI.Messages.ToArray())
+                Assert.Equal(count, LocalQuery(k.Item3).Rows.Count)
+
+                UI.ClearMessages()
+                UI.Answer = DialogResult.Yes
+                Try
+                    UI.Run(Sub()
+                               remove.rdToday.Checked = True
+                               remove.btnRemove.PerformClick()
+                           End Sub)
+                Finally
+                    UI.Answer = DialogResult.OK
+                End Try
+                Assert.Matches("^'\d+' record\(s\) found\. Do you want to remove\?$", UI.Messages(0))
+                Assert.Equal("Selected Record(s) Removed", UI.LastMessage())
+                Assert.Equal(0, LocalQuery(k.Item3).Rows.Count)
+                UI.Run(Sub() remove.Close())
+            Next
+            Assert.Equal("0 Records Found", UI.Eval(Function() chat.ToolStripCountRows.Text))
+            Assert.Equal("0 Archive Found", UI.Eval(Function() chat.ToolStripLabel1.Text))
+            Assert.Equal("0 Message Found", UI.Eval(Function() chat.ToolStripCountRMsg.Text))
+        Finally
+            For Each r As DataRow In logs.Rows
+                LocalQuery("insert into eventlogs (dates, times, messages) values (@p0, @p1, @p2)", r(0), r(1), r(2))
+            Next
+            UI.Run(Sub() chat.ToolStripTodayLog.PerformClick())
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub EventLog_ListsTodaysEvents_FiltersByDate_AndExports()
+        Dim chat = Session.Console()
+        UI.Run(Sub()
+                   chat.eventCalender.Value = Date.Today.AddDays(-3)
+               End Sub)
+        Assert.Equal("0 Records Found", UI.Eval(Function() chat.ToolStripCountRows.Text))
+        Assert.False(UI.Eval(Function() chat.ToolStripEportLog.Enabled))
+        UI.Run(Sub() chat.ToolStripTodayLog.PerformClick())
+        Dim login = "Operator alice enters operator console"
+        Assert.NotEqual(-1, RowOf(chat.GridEventlogs, "messages", login))
+        Assert.Equal(UI.Eval(Function() chat.GridEventlogs.RowCount) & " Records Found", UI.Eval(Function() chat.ToolStripCountRows.Text))
+        Assert.Equal(TodayText(), UI.Eval(Function() chat.mydate1.Text))
+
+        Dim dir = IO.Directory.CreateDirectory(IO.Path.Combine(IO.Path.GetTempPath(), "tb-log-" & Now.Ticks)).FullName
+        UI.ClearMessages()
+        UI.Run(Sub()
+                   AnswerFileDialog(IO.Path.Combine(dir, "log.txt"))
+                   chat.AstxtFileToolStripMenuItem.PerformClick()
+                   AnswerFileDialog(IO.Path.Combine(dir, "log.xml"))
+                   chat.AsxmlFileToolStripMenuItem.PerformClick()
+               End Sub)
+        Assert.StartsWith("Log has been successfully exported", UI.Messages(0))
+        Assert.StartsWith("Log successfully export", UI.LastMessage())
+        Dim txt = IO.File.ReadAllLines(IO.Path.Combine(dir, "log.txt"))
+        Assert.StartsWith("Logs of Operator alice on ", txt(0))
+        Assert.Contains(txt, Function(l) l.StartsWith(TodayText() & " ") AndAlso l.EndsWith(login))
+        Dim doc = Xml.Linq.XDocument.Load(IO.Path.Combine(dir, "log.xml"))
+        Dim rows = doc.Root.Elements("Logs").ToList()
+        Assert.Equal(UI.Eval(Function() chat.GridEventlogs.RowCount), rows.Count)
+        Assert.Contains(rows, Function(r) r.Element("Event").Value = login AndAlso r.Element("Date").Value = TodayText())
+        IO.Directory.Delete(dir, True)
+    End Sub
+
+    <Fact>
+    Public Sub OfflineMessages_DateSearchAndRemoveInTheTabAndTheAllWindow()
+        Dim chat = Arrive("tb-off", "Otto Offline")
+        Server.Visitor("tb-off", "offline", Session.OperatorLogin, "First question", "Do you deliver on Sunday?")
+        Server.Visitor("tb-off", "offline", Session.OperatorLogin, "Second question", "Can I pay by card?")
+        Assert.True(UI.WaitFor(Function() LocalQuery("select id from messages where name = 'Otto Offline'").Rows.Count = 2), "offline messages not received")
+        Dim ids = LocalQuery("select id, subject from messages where name = 'Otto Offline'").Rows.Cast(Of DataRow).ToDictionary(Function(r) CStr(r(1)), Function(r) CStr(r(0)))
+
+        UI.Run(Sub() chat.messageCalender.Value = Date.Today.AddDays(-3))
+        Assert.Equal(-1, RowOf(chat.GridOffline, "id", ids("First question")))
+        UI.Run(Sub() chat.ToolStripTodayMessage.PerformClick())
+        Assert.NotEqual(-1, RowOf(chat.GridOffline, "id", ids("First question")))
+        PressEnter(chat.ToolStripSearchMsg, "deliver on sunday")
+        Assert.Equal(1, UI.Eval(Function() chat.GridOffline.RowCount))
+        PressEnter(chat.ToolStripSearchMsg, "no such words")
+        Assert.Equal("0 Message Found", UI.Eval(Function() chat.ToolStripCountRMsg.Text))
+        UI.Run(Sub() chat.ToolStripTodayMessage.PerformClick())
+
+        ' The tab's remove link.
+        UI.Answer = DialogResult.Yes
+        Try
+            ClickLink(chat.GridOffline, RowOf(chat.GridOffline, "id", ids("First question")), "remove")
+            Assert.Equal(0, LocalQuery("select id from messages where id = @p0", CInt(ids("First question"))).Rows.Count)
+            Assert.Equal(-1, RowOf(chat.GridOffline, "id", ids("First question")))
+
+            ' The all-messages window: search, show all, remove link (the tab follows).
+            UI.Run(Sub() UI.Forms.OfflineMessageAll.Show())
+            Dim all = UI.OpenForm(Of mivaRix.OfflineMessageAll)()
+            PressEnter(all.ToolStripTextBox2, "pay by card")
+            Assert.Equal(1, UI.Eval(Function() all.GridOfflineAll.RowCount))
+            UI.Run(Sub() all.ToolStripButton7.PerformClick())
+            Assert.Equal(LocalQuery("select id from messages").Rows.Count, UI.Eval(Function() all.GridOfflineAll.RowCount))
+            ClickLink(all.GridOfflineAll, RowOf(all.GridOfflineAll, "id", ids("Second question")), "remove")
+            Assert.Equal(0, LocalQuery("select id from messages where name = 'Otto Offline'").Rows.Count)
+            Assert.Equal(-1, RowOf(all.GridOfflineAll, "id", ids("Second question")))
+            Assert.Equal(-1, RowOf(chat.GridOffline, "id", ids("Second question")))
+            UI.Run(Sub() all.Close())
+        Finally
+            UI.Answer = DialogResult.OK
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub Reports_FirstUseSynchronizes_ThenCountsFollowRangeAndDomain()
+        Dim chat = Session.Console()
+        ' Rows as the server's report tables hold them (seeded): two scans, one day apart.
+        Dim scans = Server.Query("select scan_dated, adminid, chat_accept from reports_chats where mid = 1 order by scan_dated").Rows
+        Dim first = CLng(scans(0)(0)), last = CLng(scans(scans.Count - 1)(0))
+        UI.Run(Sub() chat.btnViewReports.InvokeOnClick())
+        Assert.True(UI.WaitFor(Function() UI.OpenForm(Of mivaRix.Synchronize)() IsNot Nothing), "no sync window")
+        Dim sync = UI.OpenForm(Of mivaRix.Synchronize)()
+        UI.Run(Sub() sync.btnStartSync.PerformClick())
+        Assert.True(UI.WaitFor(Function() UI.OpenForm(Of mivaRix.ChatReport)() IsNot Nothing, 60), "no report after sync: " & UI.LastMessage())
+        Dim report = UI.OpenForm(Of mivaRix.ChatReport)()
+        Assert.True(sync.IsDisposed)
+        Assert.Equal(Server.Query("select id from reports_visitor where mid = 1").Rows.Count,
+                     LocalQuery("select id from reports_visitor where mid = '1'").Rows.Count)
+        Assert.StartsWith("Last Sync - " & Date.Today.ToLongDateString(), UI.Eval(Function() report.Label5.Text))
+
+        Dim epoch As New Date(1970, 1, 1, 0, 0, 0, DateTimeKind.Utc)
+        Dim overview = Function(fromTime As Long, toTime As Long) As String()
+                           Assert.True(UI.WaitFor(Function() Not report.LoadDataBG.IsBusy))
+                           UI.Run(Sub()
+                                      report.domain_name_list.SelectedIndex = -1
+                                      report.date_from.Value = epoch.AddSeconds(fromTime).ToLocalTime()
+                                      report.date_to.Value = epoch.AddSeconds(toTime).ToLocalTime()
+                                      report.SimpleButton1.PerformClick()
+                                  End Sub)
+                           Assert.True(UI.WaitFor(Function() Not report.LoadDataBG.IsBusy AndAlso report.ScrollCtl.Controls.OfType(Of Panel).Any()))
+                           Return UI.Eval(Function() report.ScrollCtl.Controls.OfType(Of Panel).Single().Controls.OfType(Of Label).Select(Function(l) l.Text).ToArray())
+                       End Function
+        Dim all = overview(first - 60, last + 60)
+        Assert.Equal({"www.demo.example", "19", "Chat Accept - 8 / Chat Declined - 1 / Chat Missed - 3 / Chat Invite - 4"}, all)
+        Dim lastDay = overview(last - 60, last + 60)
+        Assert.Equal({"www.demo.example", "7", "Chat Accept - 3 / Chat Declined - 0 / Chat Missed - 1 / Chat Invite - 1"}, lastDay)
+
+        ' The domain's Detail button: browsers of the range, then the chat summary with own counts.
+        overview(first - 60, last + 60)
+        UI.Run(Sub() report.ScrollCtl.Controls.OfType(Of Panel).Single().Controls.OfType(Of DevExpress.XtraEditors.SimpleButton).Single().PerformClick())
+        Assert.Equal(1, UI.Eval(Function() report.TabC.SelectedIndex))
+        Assert.Equal({"Chrome 50.00%", "Firefox 50.00%"}, UI.Eval(Function() report.GridTopBrowsers.Rows.Cast(Of DataGridViewRow).Where(Function(r) Not r.IsNewRow).Select(Function(r) r.Cells(0).Value & " " & r.Cells(1).Value).OrderBy(Function(s) s).ToArray()))
+        UI.Run(Sub() report.ServiceType.SelectedValue = 9)
+        Assert.Equal({"8", "5"}, UI.Eval(Function() {report.TotalChatAccept.Text, report.MyChatAccept.Text}))
+        UI.Run(Sub() report.Close())
+    End Sub
+
+    <Fact>
+    Public Sub ReferenceChat_ShowsTheConversationATransferredChatCameFrom()
+        Const sid = "tb-ref"
+        Dim chat = Arrive(sid, "Tom Transfer")
+        ' What another operator's transfer leaves on the server (as startTransOperators does).
+        Server.Query("insert into transferchat set mid = 1, sid = @p0, opfrom = 'bob', opto = @p1, department = 'Sales', trans = '<p><b>Tom</b>: My order 42 is late.</p>', dated = UNIX_TIMESTAMP()", sid, Session.OperatorLogin)
+        Dim id = Server.Query("select max(id) from transferchat where sid = @p0", sid).Rows(0)(0)
+        Server.Query("update usersessions set status = 'Chat Transfered', adminid = @p1, transferred = @p2 where mid = 1 and sid = @p0", sid, Session.OperatorLogin, id)
+        Dim page As Func(Of XtraTabPage) = Function() chat.chattab.TabPages.Cast(Of XtraTabPage)().FirstOrDefault(Function(p) p.Name = sid AndAlso p.Tooltip = "transfer")
+        Assert.True(UI.WaitFor(Function() page() IsNot Nothing AndAlso CType(page().Controls("chat" & sid), mivaRix.CreateChat).refid.Text <> ""), "no transfer tab")
+        UI.Run(Sub() chat.chattab.SelectedTabPage = page())
+        UI.Run(Sub() chat.btnReference.PerformClick())
+        Dim ref = UI.OpenForm(Of mivaRix.LoadReferenceChat)()
+        Assert.NotNull(ref)
+        Assert.Equal("Tom Transfer", UI.Eval(Function() ref.TextBox1.Text))
+        Assert.True(UI.WaitFor(Function() ref.refWeb.DocumentText.Contains("My order 42 is late.")), "conversation not shown")
+        UI.Run(Sub() ref.Close())
+        ' Without its file the window says so.
+        IO.File.Delete(mivaRix.common.op_path & "\Transfer\" & id.ToString())
+        UI.ClearMessages()
+        UI.Run(Sub() chat.btnReference.PerformClick())
+        Assert.Equal("Error : No Conversation Found", UI.LastMessage())
+        UI.Run(Sub()
+                   UI.OpenForm(Of mivaRix.LoadReferenceChat)().Close()
+                   page().Controls.OfType(Of mivaRix.CreateChat).Single().stop_timer()
+                   chat.chattab.TabPages.Remove(page())
+               End Sub)
+        Server.Visitor(sid, "leave")
+    End Sub
+End Class
