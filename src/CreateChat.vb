@@ -104,12 +104,12 @@ Public Class CreateChat
             cmd.Parameters.AddWithValue("@sid", sid)
             Dim reader As SqlCeDataReader = cmd.ExecuteReader()
             If reader.Read() Then
-                If cvname.Text = "" Then cvname.Text = reader("vname").ToString
-                If cvip.Text = "" Then cvip.Text = reader("vip").ToString
-                If cvemail.Text = "" Then cvemail.Text = reader("email").ToString
-                If cvhost.Text = "" Then cvhost.Text = reader("hostname").ToString
-                If transreq.Text = "1" AndAlso refid.Text = "" Then refid.Text = reader("reference").ToString
-                status = reader("status").ToString
+                If cvname.Text = "" Then cvname.Text = reader(0).ToString
+                If cvip.Text = "" Then cvip.Text = reader(1).ToString
+                If cvemail.Text = "" Then cvemail.Text = reader(2).ToString
+                If cvhost.Text = "" Then cvhost.Text = reader(3).ToString
+                If transreq.Text = "1" AndAlso refid.Text = "" Then refid.Text = reader(4).ToString
+                status = reader(5).ToString
             End If
             reader.Close()
             con.Close()

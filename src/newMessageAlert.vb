@@ -37,7 +37,7 @@ Public Class newMessageAlert
         newsid = new_sidbox
         Label1.Text = Label1.Text & " - " & verify_name(newvn, 15)
         Label3.Text = newsid
-        ShowWindow(Me.Handle, 4)
+        Try : ShowWindow(Me.Handle, 4) : Catch ex As TypeLoadException : Visible = True : End Try
         Me.animator = New FormAnimator(Me, FormAnimator.AnimationMethod.Slide, FormAnimator.AnimationDirection.Up, 200)
         Me.Location = New Point(System.Windows.Forms.Screen.PrimaryScreen.WorkingArea.Width - Me.Width - 5, System.Windows.Forms.Screen.PrimaryScreen.WorkingArea.Height - Me.Height - 5)
         ' Each earlier alert moves up one slot so this one takes the bottom slot. With a height of

@@ -45,7 +45,7 @@ Public Class newRequest
         Label2.Text = newsnid
         lblquestionsmall.Text = common.verify_name(nquestion, 70)
 
-        ShowWindow(Me.Handle, 4) '(to show the form without activating it)
+        Try : ShowWindow(Me.Handle, 4) : Catch ex As TypeLoadException : Visible = True : End Try '(to show the form without activating it)
         animator = New FormAnimator(Me, FormAnimator.AnimationMethod.Slide, FormAnimator.AnimationDirection.Up, 200)
         ' Bottom-right corner of the primary working area with a 5 px margin. For a 1920x1040 area
         ' and a 221x94 form this gives (1694, 941).

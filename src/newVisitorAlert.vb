@@ -45,7 +45,7 @@ Public Class newVisitorAlert
 
         ' Me.Handle creates the window handle if needed, and this call shows the pop-up without
         ' taking focus away from the operator's current window.
-        ShowWindow(Me.Handle, 4) 'SW_SHOWNOACTIVATE = 4	Displays a window in its most recent size and position. The active window remains active.
+        Try : ShowWindow(Me.Handle, 4) : Catch ex As TypeLoadException : Visible = True : End Try 'SW_SHOWNOACTIVATE = 4	Displays a window in its most recent size and position. The active window remains active.
 
         animator = New FormAnimator(Me, FormAnimator.AnimationMethod.Slide, _
             FormAnimator.AnimationDirection.Up, 200)

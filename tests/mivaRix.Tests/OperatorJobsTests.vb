@@ -26,7 +26,7 @@ Public Class OperatorJobsTests
                            Dim adapter As New SqlCeDataAdapter(cmd)
                            adapter.Fill(ds, "t")
                            con.Close()
-                           Return ds.Tables(0)
+                           Return If(ds.Tables.Count = 0, New DataTable, ds.Tables(0))
                        End Function)
     End Function
 
@@ -58,7 +58,6 @@ Public Class OperatorJobsTests
         Return console.chattab.TabPages.Cast(Of XtraTabPage)().FirstOrDefault(Function(p) p.Name = sid AndAlso p.Tooltip <> "chatisclosed")
     End Function
 
-
     ''' <summary>Answers the save dialog that the action opens with the given file.</summary>
     Private Shared Sub SaveAs(open As Action, file As String)
         UI.Run(Sub() UI.Forms.Chat.BeginInvoke(open))
@@ -67,6 +66,7 @@ Public Class OperatorJobsTests
                                    dialog = Application.OpenForms.Cast(Of Form).FirstOrDefault(Function(f) f.Visible AndAlso f.GetType().Namespace = "System.Windows.Forms" AndAlso f.GetType().Name <> "MessageBoxForm")
                                    Return dialog IsNot Nothing
                                End Function, 20), "no save dialog")
+        ' Mono's own dialog: the file name box is the combo box that does not list file types.
         UI.Run(Sub()
                    Dim all As New List(Of Control)
                    Dim walk As Action(Of Control) = Sub(c)
@@ -76,7 +76,8 @@ Public Class OperatorJobsTests
                                                         Next
                                                     End Sub
                    walk(dialog)
-                   Throw New Exception(dialog.GetType().FullName & ": " & String.Join(" | ", all.Select(Function(c) c.GetType().Name & "/" & c.Name & "/" & c.Text)))
+                   all.OfType(Of ComboBox).First(Function(c) c.GetType() Is GetType(ComboBox) AndAlso Not c.Text.Contains("files")).Text = file
+                   all.OfType(Of Button).First(Function(b) b.Text = "Save").PerformClick()
                End Sub)
     End Sub
 
@@ -84,9 +85,6 @@ Public Class OperatorJobsTests
     Public Sub OperatorChat_IncomingLineOpensTheWindowAndTheReplyGoesBack()
         OtherOnline()
         Dim console = Session.Console()
-        ' The sound resources do not load under this build (reported), so the window stays silent.
-        mivaRix.My.Settings.playSoundInOps = False
-        mivaRix.My.Settings.playSoundOutOps = False
         UI.Run(Sub()
                    mivaRix.common.formIsClosed = True
                    For Each f In Application.OpenForms.OfType(Of mivaRix.StartOperatorChat)().ToList()
@@ -117,6 +115,16 @@ Public Class OperatorJobsTests
         Assert.Contains("bob:Are you free at 3?", kept)
         Assert.Contains("bob:Or at 4?", kept)
         Assert.Contains(Session.OperatorLogin & ":Yes, see you", kept)
+        ' Bob goes offline: the window says so and keeps the next line back.
+        Server.Query("update adminsessions set available = 0, inchat = 0 where mid = 1 and adminid = @p0", Other)
+        Assert.True(UI.WaitFor(Function() chat.lblreconnect.Text = "Operator '" & Other & "' has left the conversation."), "not told")
+        UI.ClearMessages()
+        UI.Run(Sub()
+                   chat.opchat.Text = "Hello?"
+                   chat.SimpleButton1.PerformClick()
+               End Sub)
+        Assert.Equal("Unable to send message. Operator '" & Other & "' is currently offline.", UI.LastMessage())
+        OtherOnline()
         Server.Query("delete from imsg where mid = 1 and (`from` = @p0 or `to` = @p0)", Other)
     End Sub
 
@@ -169,5 +177,143 @@ Public Class OperatorJobsTests
         Assert.Equal(-1, RowOf(grid, "opto", partner))
         Assert.Equal(0, Local("select id from operators where opfrom = @p0 or opto = @p0", partner).Rows.Count)
         UI.Run(Sub() list.Close())
+    End Sub
+    <Fact>
+    Public Sub OfflineMessage_IsStoredForTheOtherOperator()
+        Dim console = Session.Console()
+        Assert.True(UI.WaitFor(Function() RowOf(console.GridOperators, "login", Other) >= 0), "bob is not listed")
+        Server.Query("delete from offlinemessage where mid = 1 and adminid = @p0", Other)
+        UI.Run(Sub()
+                   console.GridOperators.Row = RowOf(console.GridOperators, "login", Other)
+                   console.SendOfflineMessageToolStripMenuItem.PerformClick()
+               End Sub)
+        Dim form = Opened(Of mivaRix.SendOperatorMessage)()
+        UI.ClearMessages()
+        UI.Run(Sub()
+                   form.txtsubject.Text = " "
+                   form.btnSend.PerformClick()
+               End Sub)
+        Assert.Equal("Please enter subject line", UI.LastMessage())
+        UI.Run(Sub()
+                   form.txtsubject.Text = "Shift change"
+                   form.btnSend.PerformClick()
+               End Sub)
+        Assert.Equal("Message body cannot be blank", UI.LastMessage())
+        UI.Run(Sub()
+                   form.txtMsg.Text = "Can you take" & Environment.NewLine & "my Friday?"
+                   form.btnSend.PerformClick()
+               End Sub)
+        Assert.True(UI.WaitFor(Function() UI.LastMessage() = "Message has been sent." AndAlso form.IsDisposed), "reply: " & UI.LastMessage())
+        Dim stored = Server.Query("select subject, message from offlinemessage where mid = 1 and adminid = @p0", Other)
+        Assert.Equal("Shift change", stored.Rows(0)(0))
+        Assert.Equal("Can you take<br>my Friday?", stored.Rows(0)(1))
+        Server.Query("delete from offlinemessage where mid = 1 and adminid = @p0", Other)
+    End Sub
+
+    ''' <summary>Transfers the selected chat to bob through the Transfer button; returns the reply shown.</summary>
+    Private Shared Function TransferToOther(console As mivaRix.Chat, available As Integer) As String
+        OtherOnline()
+        UI.Run(Sub() console.BeginInvoke(New Action(AddressOf console.btnTransfer.PerformClick)))
+        Dim dialog = Opened(Of mivaRix.TransferChat)()
+        UI.ClearMessages()
+        UI.Run(Sub() dialog.transBtn.PerformClick())
+        Assert.Equal("Please select operator from above list", UI.LastMessage())
+        Dim grid = dialog.GridTransfer
+        Assert.True(UI.WaitFor(Function() RowOf(grid, "login", Other) >= 0), "bob is not offered")
+        UI.Run(Sub()
+                   grid.Row = RowOf(grid, "login", Other)
+                   Dim dgv = grid.Controls.OfType(Of DataGridView)().First()
+                   Dim r = dgv.GetCellDisplayRectangle(0, grid.Row, False)
+                   GetType(Control).GetMethod("OnMouseUp", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(grid, {New MouseEventArgs(MouseButtons.Left, 1, r.X + 2, r.Y + 2, 0)})
+                   dialog.selectDepartment.SelectedIndex = 0
+               End Sub)
+        Assert.Equal("Support", UI.Eval(Function() dialog.whichDep.Text))
+        ' What bob's console tells the server meanwhile: away, gone, or still there.
+        If available < 0 Then
+            Server.Query("delete from adminsessions where mid = 1 and adminid = @p0", Other)
+        Else
+            OtherOnline(available)
+        End If
+        UI.ClearMessages()
+        UI.Run(Sub() dialog.transBtn.PerformClick())
+        Assert.True(UI.WaitFor(Function() Not dialog.Visible AndAlso UI.LastMessage() <> ""), "dialog still open")
+        Return UI.LastMessage()
+    End Function
+
+    <Fact>
+    Public Sub Transfer_SaysWhyNotOrClosesTheTabAndKeepsTheTranscript()
+        Const sid = "ta-tom"
+        Dim console = Session.Console()
+        Dim popup = mivaRix.My.Settings.ShowNtf1
+        mivaRix.My.Settings.ShowNtf1 = False
+        Server.Visitor(sid, "arrive", "Tom", "tom@example.org")
+        Server.Visitor(sid, "ask", "Where is my parcel?", "0")
+        Assert.True(UI.WaitFor(Function() Page(console, sid) IsNot Nothing AndAlso Page(console, sid).Tooltip = "request"), "no request tab")
+        mivaRix.My.Settings.ShowNtf1 = popup
+        UI.Run(Sub()
+                   console.chattab.SelectedTabPage = Page(console, sid)
+                   CType(Page(console, sid).Controls("chat" & sid), mivaRix.ViewQuestion).btnAccept.PerformClick()
+               End Sub)
+        Assert.True(UI.WaitFor(Function() TypeOf Page(console, sid).Controls("chat" & sid) Is mivaRix.CreateChat AndAlso console.split1.Panel2.Enabled), "chat not started")
+        UI.Run(Sub()
+                   console.rtb.Text = "Let me look"
+                   console.sendBtn.PerformClick()
+               End Sub)
+        Assert.True(UI.WaitFor(Function() Server.Query("select id from chatmessages where mid = 1 and sid = @p0 and message like '%Let me look%'", sid).Rows.Count > 0), "line not sent")
+
+        Assert.Equal("Chat can not transfer when operator Away", TransferToOther(console, 2))
+        Assert.Equal("Chat can not transfer when operator Offline", TransferToOther(console, -1))
+        Assert.NotNull(UI.Eval(Function() Page(console, sid)))
+        Assert.Equal("chat successfully transferred to '" & Other & "'", TransferToOther(console, 1))
+        Assert.Null(UI.Eval(Function() Page(console, sid)))
+        Dim row = Server.Query("select status, adminid from usersessions where mid = 1 and sid = @p0", sid)
+        Assert.Equal("Chat Transfered", row.Rows(0)(0))
+        Assert.Equal(Other, row.Rows(0)(1))
+        Assert.Equal(1, Local("select pid from archive where name = 'Tom'").Rows.Count)
+        Server.Query("delete from transferchat where mid = 1 and sid = @p0", sid)
+        Server.Visitor(sid, "leave")
+    End Sub
+
+    <Fact>
+    Public Sub TransferredChats_ArriveAsTransferTabsEachTime()
+        Dim console = Session.Console()
+        For Each v In {"Rita", "Sam"}
+            Dim sid = "ta-" & v.ToLower()
+            Server.Visitor(sid, "arrive", v, "")
+            ' What another console's transfer leaves on the server for this operator.
+            Server.Query("delete from transferchat where mid = 1 and sid = @p0; insert into transferchat set mid = 1, sid = @p0, opfrom = @p1, opto = @p2, department = 'Support', trans = @p3, dated = UNIX_TIMESTAMP()", sid, Other, Session.OperatorLogin, "<p>" & v & ": I need a refund</p>")
+            Dim id = CInt(Server.Query("select id from transferchat where mid = 1 and sid = @p0", sid).Rows(0)(0))
+            Server.Query("update usersessions set status = 'Chat Transfered', adminid = @p1, transferred = @p2 where mid = 1 and sid = @p0", sid, Session.OperatorLogin, id)
+            Assert.True(UI.WaitFor(Function() Page(console, sid) IsNot Nothing AndAlso Page(console, sid).Tooltip = "transfer"), v & ": no transfer tab")
+            Assert.True(TypeOf UI.Eval(Function() Page(console, sid).Controls("chat" & sid)) Is mivaRix.CreateChat)
+            Assert.True(UI.WaitFor(Function() Server.Query("select id from transferchat where id = @p0", id).Rows.Count = 0))
+            Assert.Equal("Chatting """ & Session.OperatorLogin & """", Server.Query("select status from usersessions where mid = 1 and sid = @p0", sid).Rows(0)(0))
+            Assert.Contains("I need a refund", IO.File.ReadAllText(mivaRix.common.op_path & "\Transfer\" & id))
+            ' The alert's View button brings up that tab.
+            Dim alert = Opened(Of mivaRix.notificationAlert)(Function(a) a.lblName.Text = v)
+            UI.Run(Sub()
+                       console.chattab.SelectedTabPageIndex = 0
+                       alert.btnView.PerformClick()
+                   End Sub)
+            Assert.Equal(sid, UI.Eval(Function() console.chattab.SelectedTabPage.Name))
+        Next
+    End Sub
+
+    <Fact>
+    Public Sub DepartmentButton_ListsTheOperatorsOfThatDepartment()
+        Dim console = Session.Console()
+        UI.Run(Sub()
+                   console.btnvsBottom.InvokeOnClick()
+                   console.UiTab1.SelectedTab = console.UiTabPage4
+               End Sub)
+        Assert.True(UI.WaitFor(Function() RowOf(console.GridDepartments, "name", "Support") >= 0), "no departments")
+        For Each d In {"Support", "Sales"}
+            UI.Run(Sub() console.BeginInvoke(New Action(Sub() ClickCell(console.GridDepartments, RowOf(console.GridDepartments, "name", d), "operators"))))
+            Dim list = Opened(Of mivaRix.OpsDepList)()
+            Assert.Equal("Operator List - Department (" & d & ")", UI.Eval(Function() list.Text))
+            Assert.True(RowOf(list.GridOpDepList, "login", Session.OperatorLogin) >= 0)
+            Assert.Equal(d = "Support", RowOf(list.GridOpDepList, "login", Other) >= 0)
+            UI.Run(Sub() list.Close())
+        Next
     End Sub
 End Class

@@ -24,13 +24,16 @@ Public Class VisitorChatTests
     ''' <summary>A visitor asks for a chat; returns the console once the request tab is there.</summary>
     Private Shared Function Ask(sid As String, name As String) As mivaRix.Chat
         Dim console = Session.Console()
-        ' The request popup (newRequest) is not part of this; the tab is.
-        Dim popup = mivaRix.My.MySettings.Default.ShowNtf1
-        mivaRix.My.MySettings.Default.ShowNtf1 = False
+        ' The request popup (newRequest) and its ring are not part of this; the tab is.
+        Dim settings = mivaRix.My.MySettings.Default
+        Dim popup = settings.ShowNtf1, ring = settings.playSoundNtf1
+        settings.ShowNtf1 = False
+        settings.playSoundNtf1 = False
         Server.Visitor(sid, "arrive", name, name.ToLower() & "@example.org")
         Server.Visitor(sid, "ask", "Do you ship to " & name & "?", "0")
         Assert.True(UI.WaitFor(Function() Page(console, sid) IsNot Nothing AndAlso Page(console, sid).Tooltip = "request"), "no request tab")
-        mivaRix.My.MySettings.Default.ShowNtf1 = popup
+        settings.ShowNtf1 = popup
+        settings.playSoundNtf1 = ring
         ' The operator picks the tab first.
         UI.Run(Sub() console.chattab.SelectedTabPage = Page(console, sid))
         Return console
@@ -38,7 +41,10 @@ Public Class VisitorChatTests
 
     Private Shared Sub Accept(console As mivaRix.Chat, sid As String)
         UI.Run(Sub() CType(Page(console, sid).Controls("chat" & sid), mivaRix.ViewQuestion).btnAccept.PerformClick())
-        Assert.True(UI.WaitFor(Function() ChatOf(console, sid) IsNot Nothing AndAlso ChatOf(console, sid).invitereq.Text = "" AndAlso console.split1.Panel2.Enabled), "chat not started")
+        Assert.True(UI.WaitFor(Function() ChatOf(console, sid) IsNot Nothing AndAlso ChatOf(console, sid).invitereq.Text = ""), "chat not started")
+        ' Other requests arriving meanwhile may have taken the selection.
+        UI.Run(Sub() console.chattab.SelectedTabPage = Page(console, sid))
+        Assert.True(UI.Eval(Function() console.split1.Panel2.Enabled), "no input")
     End Sub
 
     Private Shared Sub CloseTab(console As mivaRix.Chat, sid As String)
