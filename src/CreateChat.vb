@@ -1,4 +1,3 @@
-Imports System.ComponentModel
 Imports System.Data.SqlServerCe
 Imports System.Web
 Imports DevExpress.XtraTab

@@ -102,11 +102,11 @@ Partial Public Class Options
             Chat.fontfamilylist.SelectedIndex = fontfamilylist.SelectedIndex
         End If
 
-        If fontsizelist.SelectedIndex <> My.Settings.fontsizelist Then
+        If Chat.fontsizelist.SelectedIndex <> My.Settings.fontsizelist Then
             Chat.fontsizelist.SelectedIndex = My.Settings.fontsizelist
         End If
 
-        If fontcolor.SelectedColor <> My.Settings.fontcolor Then
+        If Chat.fontcolor.SelectedColor <> My.Settings.fontcolor Then
             Chat.fontcolor.SelectedColor = My.Settings.fontcolor
         End If
 
@@ -125,13 +125,13 @@ Partial Public Class Options
                         ' ViewQuestion, other open tabs a CreateChat, and "chatisclosed" tabs are
                         ' skipped. The Try around each tab lets one failing tab leave the rest
                         ' still updated.
-                        Dim chatwindow As CreateChat = Chat.chattab.SelectedTabPage.Controls.Item("chat" & Chat.chattab.TabPages.Item(y).Name)
+                        Dim chatwindow As CreateChat = Chat.chattab.TabPages.Item(y).Controls.Item("chat" & Chat.chattab.TabPages.Item(y).Name)
                         chatwindow.webb.Document.GetElementsByTagName("HTML")(0).SetAttribute("dir", "rtl")
                         chatwindow.webb.Document.RightToLeft = True
                     End If
 
                     If Chat.chattab.TabPages.Item(y).Tooltip = "request" And Not Chat.chattab.TabPages.Item(y).Tooltip = "chatisclosed" Then
-                        Dim questionwindow As ViewQuestion = Chat.chattab.SelectedTabPage.Controls.Item("chat" & Chat.chattab.TabPages.Item(y).Name)
+                        Dim questionwindow As ViewQuestion = Chat.chattab.TabPages.Item(y).Controls.Item("chat" & Chat.chattab.TabPages.Item(y).Name)
                         questionwindow.DataGridView1.RightToLeft = Windows.Forms.RightToLeft.Yes
                     End If
                 Catch ex As Exception
@@ -150,13 +150,13 @@ Partial Public Class Options
 
                     If Not Chat.chattab.TabPages.Item(y).Tooltip = "request" And Not Chat.chattab.TabPages.Item(y).Tooltip = "chatisclosed" Then
 
-                        Dim chatwindow As CreateChat = Chat.chattab.SelectedTabPage.Controls.Item("chat" & Chat.chattab.TabPages.Item(y).Name)
+                        Dim chatwindow As CreateChat = Chat.chattab.TabPages.Item(y).Controls.Item("chat" & Chat.chattab.TabPages.Item(y).Name)
                         chatwindow.webb.Document.GetElementsByTagName("HTML")(0).SetAttribute("dir", "ltr")
                         chatwindow.webb.Document.RightToLeft = False
                     End If
 
                     If Chat.chattab.TabPages.Item(y).Tooltip = "request" And Not Chat.chattab.TabPages.Item(y).Tooltip = "chatisclosed" Then
-                        Dim questionwindow As ViewQuestion = Chat.chattab.SelectedTabPage.Controls.Item("chat" & Chat.chattab.TabPages.Item(y).Name)
+                        Dim questionwindow As ViewQuestion = Chat.chattab.TabPages.Item(y).Controls.Item("chat" & Chat.chattab.TabPages.Item(y).Name)
                         questionwindow.DataGridView1.RightToLeft = Windows.Forms.RightToLeft.No
                     End If
                 Catch ex As Exception
@@ -236,8 +236,8 @@ Partial Public Class Options
         Catch ex As Exception
 
         End Try
-        ' Restoring the saved font before Close makes the comparisons in FormClosing match the
-        ' settings, so Chat keeps its saved font.
+        ' Restoring the saved font before Close makes FormClosing give Chat the saved font, not
+        ' the cancelled choice.
         fontsizelist.SelectedIndex = My.Settings.fontsizelist
         fontcolor.SelectedColor = My.Settings.fontcolor
 

@@ -10,12 +10,13 @@ Namespace My
     Partial Friend Class MyApplication
 
         ''' <summary>
-        ''' ExitApplication keeps its default of True, so the application still closes after this
-        ''' message; this event is not raised while a debugger is attached.
+        ''' The crash window (SendReport) shows the error and ends the application when it closes;
+        ''' this event is not raised while a debugger is attached.
         ''' </summary>
         Private Sub MyApplication_UnhandledException(ByVal sender As Object, ByVal e As Microsoft.VisualBasic.ApplicationServices.UnhandledExceptionEventArgs) Handles Me.UnhandledException
             ' ToString includes the type, message, stack trace and any inner exceptions.
-            MessageBox.Show("Application crashed due to the following unhandled exception. " & e.Exception.ToString())
+            SendReport.rtbStack.Text = e.Exception.ToString()
+            SendReport.ShowDialog()
         End Sub
     End Class
 End Namespace

@@ -55,7 +55,7 @@ Namespace Utility.WinForms
         Public Shared Property DefaultDictionary As Dictionary
 
         Public Shared Sub LoadDefaultDictionary(lang As String)
-            Dim folder As String = Path.Combine(Application.StartupPath, "dictionary")
+            Dim folder As String = Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "dictionary")
             Dim dicFile As String = Path.Combine(folder, lang & ".dic")
             Dim affFile As String = Path.Combine(folder, lang & ".aff")
             If File.Exists(dicFile) AndAlso File.Exists(affFile) Then DefaultDictionary = New Dictionary(dicFile, affFile)

@@ -24,16 +24,9 @@ Public Class VisitorChatTests
     ''' <summary>A visitor asks for a chat; returns the console once the request tab is there.</summary>
     Private Shared Function Ask(sid As String, name As String) As mivaRix.Chat
         Dim console = Session.Console()
-        ' The request popup (newRequest) and its ring are not part of this; the tab is.
-        Dim settings = mivaRix.My.MySettings.Default
-        Dim popup = settings.ShowNtf1, ring = settings.playSoundNtf1
-        settings.ShowNtf1 = False
-        settings.playSoundNtf1 = False
         Server.Visitor(sid, "arrive", name, name.ToLower() & "@example.org")
         Server.Visitor(sid, "ask", "Do you ship to " & name & "?", "0")
         Assert.True(UI.WaitFor(Function() Page(console, sid) IsNot Nothing AndAlso Page(console, sid).Tooltip = "request"), "no request tab")
-        settings.ShowNtf1 = popup
-        settings.playSoundNtf1 = ring
         ' The operator picks the tab first.
         UI.Run(Sub() console.chattab.SelectedTabPage = Page(console, sid))
         Return console
@@ -54,7 +47,6 @@ Public Class VisitorChatTests
 
     Private Shared Sub Send(console As mivaRix.Chat, text As String)
         UI.Run(Sub()
-                   console.soundBtn.Checked = False
                    console.rtb.Text = text
                    console.sendBtn.PerformClick()
                End Sub)
@@ -98,10 +90,14 @@ Public Class VisitorChatTests
     End Sub
 
     <Fact>
-    Public Sub VisitorLeaving_ClosesTheChatTab()
+    Public Sub PopupAccept_OpensTheSameChat_AndTheVisitorLeavingClosesIt()
         Const sid = "h10-ben"
+        mivaRix.My.MySettings.Default.ShowNtf1 = True
         Dim console = Ask(sid, "Ben")
-        Accept(console, sid)
+        Assert.True(UI.WaitFor(Function() Application.OpenForms.OfType(Of mivaRix.newRequest)().Any(Function(f) f.Label2.Text = sid)), "no popup")
+        UI.Run(Sub() Application.OpenForms.OfType(Of mivaRix.newRequest)().First(Function(f) f.Label2.Text = sid).btnAcceptChat.PerformClick())
+        Assert.True(UI.WaitFor(Function() ChatOf(console, sid) IsNot Nothing AndAlso ChatOf(console, sid).invitereq.Text = ""), "chat not started")
+        Assert.Equal("Do you ship to Ben?", UI.Eval(Function() ChatOf(console, sid).display_question.Text))
         Server.Visitor(sid, "leave")
         Assert.True(UI.WaitFor(Function() Page(console, sid).Tooltip = "chatisclosed"), "tab not closed")
         Assert.False(UI.Eval(Function() console.split1.Panel2.Enabled))
@@ -135,5 +131,22 @@ Public Class VisitorChatTests
         Assert.True(UI.WaitFor(Function() ChatOf(console, sid).sidbox.Text = sid AndAlso ChatOf(console, sid).invitereq.Text = ""), "invitation not answered")
         CloseTab(console, sid)
         Assert.True(UI.WaitFor(Function() Status(sid) = "Browsing"))
+    End Sub
+
+    <Fact>
+    Public Sub TransferredChat_KeepsItsReferenceChatAndCarriesLines()
+        Const sid = "h10-finn"
+        Dim console = Session.Console()
+        Server.Visitor(sid, "arrive", "Finn", "")
+        Server.Visitor(sid, "say", "Hello, anyone?")
+        ' Another operator hands the chat over (what TransferChat asks the server for).
+        Dim ws As New mivaRix.StartTransOperators.startTransOP With {.Url = mivaRix.common.siteurl & "console/server/startTransOperators.php?wsdl"}
+        Assert.Equal("done", ws.startTransOperators(mivaRix.common.m_id, "bob", Session.OperatorLogin, "Global", sid, mivaRix.common.siteurl))
+        Assert.True(UI.WaitFor(Function() ChatOf(console, sid) IsNot Nothing AndAlso ChatOf(console, sid).sidbox.Text = sid), "no transferred chat")
+        Dim refid = UI.Eval(Function() ChatOf(console, sid).refid.Text)
+        Assert.True(IO.File.Exists(mivaRix.common.op_path & "\Transfer\" & refid), "no reference chat")
+        Server.Visitor(sid, "say", "Still there?")
+        Assert.True(UI.WaitFor(Function() ChatOf(console, sid).webb.DocumentText.Contains("Still there?")), "visitor line not shown")
+        CloseTab(console, sid)
     End Sub
 End Class
