@@ -25,7 +25,6 @@ Public Class SettingsJobsTests
     Private Shared Function Chatting(sid As String, name As String) As mivaRix.CreateChat
         Dim console = Session.Console()
         mivaRix.My.Settings.ShowNtf1 = False
-        mivaRix.My.Settings.playSoundNtf1 = False
         Server.Visitor(sid, "arrive", name)
         Server.Visitor(sid, "ask", "Hello?", "0")
         Assert.True(UI.WaitFor(Function() Page(console, sid) IsNot Nothing AndAlso Page(console, sid).Tooltip = "request"), "no request tab")
