@@ -237,6 +237,14 @@ Public Class ChatEventsTests
     <Fact>
     Public Sub Session_TrayAndLogoutButtons()
         Dim chat = Session.Console()
+        ' Logging out waits until every chat tab is closed: those of earlier tests go first.
+        UI.Run(Sub()
+                   While chat.chattab.TabPages.Count > 0
+                       Dim page = chat.chattab.TabPages(0)
+                       chat.chattab.TabPages.Remove(page)
+                       page.Dispose()
+                   End While
+               End Sub)
         Click(chat.btnMoveTray)
         Assert.False(UI.Eval(Function() chat.Visible))
         UI.Run(Sub() chat.ShowConsoleToolStripMenuItem.PerformClick())

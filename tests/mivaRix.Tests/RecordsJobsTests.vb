@@ -145,7 +145,7 @@ Public Class RecordsJobsTests
         Do Until IO.Directory.Exists(IO.Path.Combine(outbox, "stubs"))
             outbox = IO.Path.GetDirectoryName(outbox.TrimEnd("/"c))
         Loop
-        outbox = IO.Path.Combine(outbox, "stubs/server/bin/Debug/net48/data/outbox")
+        outbox = IO.Directory.CreateDirectory(IO.Path.Combine(outbox, "stubs/server/bin/Debug/net48/data/outbox")).FullName
         Dim before = IO.Directory.GetFiles(outbox)
         UI.Run(Sub()
                    mail.txttrans.Text = "mia@example.org"

@@ -234,7 +234,7 @@ Public Class SettingsJobsTests
         Assert.Equal("No report found.", UI.LastMessage())
         UI.Run(Sub() logs.Close())
         mivaRix.common.WriteErrorMessage("", "tc test entry", "SettingsJobsTests")
-        Dim outbox = IO.Path.Combine(ServerFolder(), "data", "outbox")
+        Dim outbox = IO.Directory.CreateDirectory(IO.Path.Combine(ServerFolder(), "data", "outbox")).FullName
         Dim before = IO.Directory.GetFiles(outbox)
         pressF9()
         logs = Opened(Of mivaRix.SendLogs)()
