@@ -328,8 +328,11 @@ Public Class RecordsJobsTests
         Assert.True(UI.WaitFor(Function() page() IsNot Nothing AndAlso CType(page().Controls("chat" & sid), mivaRix.CreateChat).refid.Text <> ""), "no transfer tab")
         UI.Run(Sub() chat.chattab.SelectedTabPage = page())
         UI.Run(Sub() chat.btnReference.PerformClick())
-        Dim ref = UI.OpenForm(Of mivaRix.LoadReferenceChat)()
-        Assert.True(UI.WaitFor(Function() ref.TextBox1.Text = "Tom Transfer" AndAlso ref.refWeb.DocumentText.Contains("My order 42 is late.")), "conversation not shown")
+        Dim ref As mivaRix.LoadReferenceChat = Nothing
+        Assert.True(UI.WaitFor(Function()
+                                   ref = Application.OpenForms.OfType(Of mivaRix.LoadReferenceChat)().FirstOrDefault(Function(f) f.Visible)
+                                   Return ref IsNot Nothing AndAlso ref.TextBox1.Text = "Tom Transfer" AndAlso ref.refWeb.DocumentText.Contains("My order 42 is late.")
+                               End Function), "conversation not shown")
         UI.Run(Sub() ref.Close())
         ' Without its file the window says so.
         IO.File.Delete(mivaRix.common.op_path & "\Transfer\" & id.ToString())
