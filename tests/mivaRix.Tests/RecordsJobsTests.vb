@@ -327,7 +327,7 @@ Public Class RecordsJobsTests
         Dim page As Func(Of XtraTabPage) = Function() chat.chattab.TabPages.Cast(Of XtraTabPage)().FirstOrDefault(Function(p) p.Name = sid AndAlso p.Tooltip = "transfer")
         Assert.True(UI.WaitFor(Function() page() IsNot Nothing AndAlso CType(page().Controls("chat" & sid), mivaRix.CreateChat).refid.Text <> ""), "no transfer tab")
         UI.Run(Sub() chat.chattab.SelectedTabPage = page())
-        UI.Run(Sub() chat.btnReference.PerformClick())
+        UI.Run(Sub() GetType(Control).GetMethod("OnClick", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(chat.btnReference, {EventArgs.Empty}))
         Dim ref As mivaRix.LoadReferenceChat = Nothing
         Assert.True(UI.WaitFor(Function()
                                    ref = Application.OpenForms.OfType(Of mivaRix.LoadReferenceChat)().FirstOrDefault(Function(f) f.Visible)
@@ -337,7 +337,7 @@ Public Class RecordsJobsTests
         ' Without its file the window says so.
         IO.File.Delete(mivaRix.common.op_path & "\Transfer\" & id.ToString())
         UI.ClearMessages()
-        UI.Run(Sub() chat.btnReference.PerformClick())
+        UI.Run(Sub() GetType(Control).GetMethod("OnClick", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(chat.btnReference, {EventArgs.Empty}))
         Assert.Equal("Error : No Conversation Found", UI.LastMessage())
         UI.Run(Sub()
                    UI.OpenForm(Of mivaRix.LoadReferenceChat)().Close()
