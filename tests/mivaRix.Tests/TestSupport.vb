@@ -117,6 +117,12 @@ Public Module Session
     ''' console that Login opens.
     ''' </summary>
     Public Function Console() As mivaRix.Chat
+        ' Mono's player reads a sound's stream after My.Computer.Audio.Play has closed it, on a
+        ' worker thread, which ends the test host: the tests run without sounds.
+        With mivaRix.My.MySettings.Default
+            .playSoundNtf1 = False : .playSoundNtf4 = False : .PlaySoundOut = False
+            .playSoundInOps = False : .playSoundOutOps = False : .playSoundIn = False
+        End With
         Dim open = UI.OpenForm(Of mivaRix.Chat)()
         If open IsNot Nothing AndAlso mivaRix.common.m_id <> "" Then Return open
         UI.Run(Sub()
