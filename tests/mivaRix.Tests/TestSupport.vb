@@ -125,13 +125,16 @@ Public Module Session
         End With
         Dim open = UI.OpenForm(Of mivaRix.Chat)()
         If open IsNot Nothing AndAlso mivaRix.common.m_id <> "" Then Return open
+        ' After a logout the old console closes on its worker thread: logging in again waits for it.
+        UI.WaitFor(Function() Not Application.OpenForms.OfType(Of mivaRix.Chat)().Any(), 15)
         UI.Run(Sub()
                    Dim login = UI.Forms.Login
                    login.Show()
                    login.txtusername.Text = Account
                    login.txtoplogin.Text = OperatorLogin
                    login.txtoppass.Text = Password
-                   login.btnLogin.PerformClick()
+                   ' As a click does (PerformClick does nothing while Mono finds the button not selectable).
+                   GetType(Control).GetMethod("OnClick", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(login.btnLogin, {EventArgs.Empty})
                End Sub)
         Assert.True(UI.WaitFor(Function() UI.Forms.Chat.Visible AndAlso mivaRix.common.m_id <> "", 60), "the console did not open: " & UI.LastMessage())
         Return UI.Eval(Function() UI.Forms.Chat)
