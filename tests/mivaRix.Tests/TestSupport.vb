@@ -101,6 +101,11 @@ Public Module UI
         End Get
     End Property
 
+    ''' <summary>Clicks as a person does; Mono's PerformClick does nothing while it finds the button not selectable.</summary>
+    Public Sub Click(button As Control)
+        GetType(Control).GetMethod("OnClick", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(button, {EventArgs.Empty})
+    End Sub
+
     Public Function OpenForm(Of T As Form)() As T
         Return Eval(Function() Application.OpenForms.OfType(Of T)().FirstOrDefault(Function(f) f.Visible))
     End Function

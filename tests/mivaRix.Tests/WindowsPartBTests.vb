@@ -177,11 +177,11 @@ Public Class WindowsPartBTests
         UI.Run(Sub()
                    chat.btnLivecCall.Visible = True
                    chat.btnLivecCall.Enabled = True
-                   chat.BeginInvoke(Sub() chat.btnLivecCall.PerformClick())
+                   chat.BeginInvoke(Sub() UI.Click(chat.btnLivecCall))
                End Sub)
         Assert.True(UI.WaitFor(Function() UI.Forms.FlashError.Visible))
         Assert.Contains("Flash Player 10 or later", UI.Eval(Function() UI.Forms.FlashError.Label1.Text))
-        UI.Run(Sub() UI.Forms.FlashError.btnOK.PerformClick())
+        UI.Run(Sub() UI.Click(UI.Forms.FlashError.btnOK))
 
         ' With Flash Player 10 registered, the call buttons open the call windows for that sid.
         Microsoft.Win32.Registry.LocalMachine.CreateSubKey("SOFTWARE\Macromedia\FlashPlayer").SetValue("CurrentVersion", "10,1,85,3")
@@ -191,19 +191,19 @@ Public Class WindowsPartBTests
             mivaRix.common.videochat = True
             For Each button In {"video", "audio"}
                 Dim b = button
-                UI.Run(Sub() chat.BeginInvoke(Sub() chat.btnLivecCall.PerformClick()))
+                UI.Run(Sub() chat.BeginInvoke(Sub() UI.Click(chat.btnLivecCall)))
                 Assert.True(UI.WaitFor(Function() UI.OpenForm(Of mivaRix.ShowLiveCall)() IsNot Nothing))
                 UI.Run(Sub()
                            Dim lc = UI.OpenForm(Of mivaRix.ShowLiveCall)()
-                           If b = "video" Then lc.btnVideoCall.PerformClick() Else lc.btnAudioCall.PerformClick()
+                           If b = "video" Then UI.Click(lc.btnVideoCall) Else UI.Click(lc.btnAudioCall)
                        End Sub)
             Next
             Assert.True(UI.WaitFor(Function() UI.OpenForm(Of mivaRix.VideoCall)() IsNot Nothing AndAlso UI.OpenForm(Of mivaRix.AudioCall)() IsNot Nothing))
             Assert.Equal("Video call with visitor 'h9bcall'.", UI.Eval(Function() UI.OpenForm(Of mivaRix.VideoCall)().lblCall.Text))
             Assert.Equal("Audio call with visitor 'h9bcall'.", UI.Eval(Function() UI.OpenForm(Of mivaRix.AudioCall)().lblCall.Text))
             UI.Run(Sub()
-                       UI.OpenForm(Of mivaRix.VideoCall)().btnEndCall.PerformClick()
-                       UI.OpenForm(Of mivaRix.AudioCall)().btnEndCall.PerformClick()
+                       UI.Click(UI.OpenForm(Of mivaRix.VideoCall)().btnEndCall)
+                       UI.Click(UI.OpenForm(Of mivaRix.AudioCall)().btnEndCall)
                    End Sub)
         Finally
             mivaRix.common.audiochat = saved(0)
