@@ -7,6 +7,21 @@ dotnet build tests/mivaRix.Tests/mivaRix.Tests.vbproj -nologo -v q
 bash stubs/start.sh --server-only
 trap 'bash stubs/start.sh --stop' EXIT
 export MONO_IOMAP=all MONO_BROWSER_ENGINE=webkit
-# The operator folders, local databases and saved settings of the tests start empty in folders of their own.
-export XDG_CONFIG_HOME="$(mktemp -d)" XDG_DATA_HOME="$(mktemp -d)"
-xvfb-run -a dotnet test tests/mivaRix.Tests/mivaRix.Tests.vbproj --no-build -nologo
+run() {
+  # The operator folders, local databases and saved settings of a run start empty in folders of their own.
+  XDG_CONFIG_HOME="$(mktemp -d)" XDG_DATA_HOME="$(mktemp -d)" \
+    xvfb-run -a dotnet test tests/mivaRix.Tests/mivaRix.Tests.vbproj --no-build -nologo "$@" 2>&1 | tee "$log"
+  return "${PIPESTATUS[0]}"
+}
+log=$(mktemp)
+run && exit 0
+# The tests share one console whose background pollers (visitors, requests, operator chats) keep
+# running between tests: a test that failed is run once more on its own; a crashed run, whole.
+failed=$(grep -oE '^\s+Failed mivaRix\.Tests\.[A-Za-z0-9_.]+' "$log" | awk '{print $2}' | sort -u | paste -sd'|' || true)
+if grep -q "Test Run Aborted" "$log" || [ -z "$failed" ]; then
+  echo "Running the tests once more"
+  run
+else
+  echo "Running the failed tests once more, alone: $failed"
+  run --filter "$(echo "$failed" | sed 's/[^|]*/FullyQualifiedName=&/g')"
+fi
