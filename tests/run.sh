@@ -10,13 +10,14 @@ export MONO_IOMAP=all MONO_BROWSER_ENGINE=webkit
 run() {
   # The operator folders, local databases and saved settings of a run start empty in folders of their own.
   XDG_CONFIG_HOME="$(mktemp -d)" XDG_DATA_HOME="$(mktemp -d)" \
-    xvfb-run -a dotnet test tests/mivaRix.Tests/mivaRix.Tests.vbproj --no-build -nologo "$@" 2>&1 | tee "$log"
+    xvfb-run -a dotnet test tests/mivaRix.Tests/mivaRix.Tests.vbproj --no-build -nologo --blame-hang-timeout 4m --blame-hang-dump-type none "$@" 2>&1 | tee "$log"
   return "${PIPESTATUS[0]}"
 }
 log=$(mktemp)
 run && exit 0
 # The tests share one console whose background pollers (visitors, requests, operator chats) keep
-# running between tests: a test that failed is run once more on its own; a crashed run, whole.
+# running between tests: a test that failed is run once more on its own; a crashed or hung run
+# (a test still running after 4 minutes), whole.
 failed=$(grep -oE '^\s+Failed mivaRix\.Tests\.[A-Za-z0-9_.]+' "$log" | awk '{print $2}' | sort -u | paste -sd'|' || true)
 if grep -q "Test Run Aborted" "$log" || [ -z "$failed" ]; then
   echo "Running the tests once more"
