@@ -23,6 +23,10 @@ if grep -q "Test Run Aborted" "$log" || [ -z "$failed" ]; then
   echo "Running the tests once more"
   run
 else
-  echo "Running the failed tests once more, alone: $failed"
-  run --filter "$(echo "$failed" | sed 's/[^|]*/FullyQualifiedName=&/g')"
+  rc=0
+  for t in ${failed//|/ }; do
+    echo "Running $t once more, alone"
+    run --filter "FullyQualifiedName=$t" || rc=1
+  done
+  exit $rc
 fi
