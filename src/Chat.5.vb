@@ -384,7 +384,7 @@ Partial Public Class Chat
 
             If My.Settings.ShowNtf3 = True Then
                 notificationAlertWindow = New mivaRix.notificationAlert()
-                notificationAlertWindow.Show(5000, name, question, text, values(0))
+                notificationAlertWindow.Show(5000, name, question, text, values(1))
             End If
 
             ' The window is brought back and the new tab selected only when the form is minimized.
