@@ -1,5 +1,5 @@
 <Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
-Partial Class VideoCall
+Partial Class LiveCall
     Inherits System.Windows.Forms.Form
 
     'Form overrides dispose to clean up the component list.
@@ -41,7 +41,7 @@ Partial Class VideoCall
         Me.btnEndCall.TabIndex = 1
         Me.btnEndCall.Text = "End Call"
         '
-        'VideoCall
+        'LiveCall
         '
         Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 13.0!)
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
@@ -50,9 +50,9 @@ Partial Class VideoCall
         Me.Controls.Add(Me.btnEndCall)
         Me.FormBorderStyle = System.Windows.Forms.FormBorderStyle.FixedSingle
         Me.MaximizeBox = False
-        Me.Name = "VideoCall"
+        Me.Name = "LiveCall"
         Me.StartPosition = System.Windows.Forms.FormStartPosition.CenterScreen
-        Me.Text = "Video Call"
+        Me.Text = "Live Call"
         Me.ResumeLayout(False)
 
     End Sub
