@@ -115,19 +115,20 @@ Partial Public Class Chat
     Private Function isRecord(ByVal grid As GridEX) As Boolean
         Return grid.CurrentRow IsNot Nothing AndAlso grid.CurrentRow.RowType = RowType.Record
     End Function
+    ''' <summary>
+    ''' The first open window of this type that matches, or Nothing.
+    ''' </summary>
+    Private Function openWindow(Of T As Form)(ByVal match As Func(Of T, Boolean)) As T
+        Return Application.OpenForms.OfType(Of T)().FirstOrDefault(match)
+    End Function
 
     ''' <summary>
     ''' As the chat panel's Details button: an open details window is replaced.
     ''' </summary>
     Private Sub ViewDetailsToolStripMenuItem_Click(ByVal sender As Object, ByVal e As EventArgs) Handles ViewDetailsToolStripMenuItem.Click
         If Not isRecord(VisitorsGrid) Then Exit Sub
-        For Each frm As Form In Application.OpenForms
-            If TypeOf frm Is VisitorInfo AndAlso CType(frm, VisitorInfo).TextBox1.Text = "details" Then
-                frm.Close()
-                frm.Dispose()
-                Exit For
-            End If
-        Next
+        Dim open As VisitorInfo = openWindow(Of VisitorInfo)(Function(f) f.TextBox1.Text = "details")
+        If open IsNot Nothing Then open.Close() : open.Dispose()
         Dim view As New VisitorInfo(VisitorsGrid.CurrentRow.RowIndex)
         view.Show()
     End Sub
@@ -136,12 +137,8 @@ Partial Public Class Chat
     ''' </summary>
     Private Sub FootprintsToolStripMenuItem_Click(ByVal sender As Object, ByVal e As EventArgs) Handles FootprintsToolStripMenuItem.Click
         If Not isRecord(VisitorsGrid) Then Exit Sub
-        For Each frm As Form In Application.OpenForms
-            If TypeOf frm Is ShowFootprints AndAlso CType(frm, ShowFootprints).TextBox1.Text = "footprints" Then
-                frm.BringToFront()
-                Exit Sub
-            End If
-        Next
+        Dim open As ShowFootprints = openWindow(Of ShowFootprints)(Function(f) f.TextBox1.Text = "footprints")
+        If open IsNot Nothing Then open.BringToFront() : Exit Sub
         Dim footprintsForm As New ShowFootprints(CStr(VisitorsGrid.CurrentRow.Cells("sid").Value))
         footprintsForm.Show()
     End Sub
@@ -160,14 +157,8 @@ Partial Public Class Chat
     Private Sub InviteToChatToolStripMenuItem_Click(ByVal sender As Object, ByVal e As EventArgs) Handles InviteToChatToolStripMenuItem.Click
         If Not isRecord(GridOperators) Then Exit Sub
         Dim login As String = CStr(GridOperators.CurrentRow.Cells("login").Value)
-        For Each frm As Form In Application.OpenForms
-            If TypeOf frm Is StartOperatorChat AndAlso CType(frm, StartOperatorChat).chattingwith.Text = login Then
-                CType(frm, StartOperatorChat).hideme.Text = ""
-                frm.Show()
-                frm.BringToFront()
-                Exit Sub
-            End If
-        Next
+        Dim open As StartOperatorChat = openWindow(Of StartOperatorChat)(Function(f) f.chattingwith.Text = login)
+        If open IsNot Nothing Then open.hideme.Text = "" : open.Show() : open.BringToFront() : Exit Sub
         If checkOperator(login) Is Nothing Then insertOperator(login, "1")
         Dim newchat As New StartOperatorChat(login, CStr(GridOperators.CurrentRow.Cells("fullname").Value), "", "", False)
         newchat.Show()
