@@ -27,12 +27,17 @@ Public Class ArchiveVisitorAll
         Try
             Dim con As New SqlServerCe.SqlCeConnection(connString)
             con.Open()
-            Dim cmd As New SqlServerCe.SqlCeCommand("SELECT pid, name, ip, email, operator, department, host, date, time FROM archive order by date desc, time desc", con)
+            Dim cmd As New SqlServerCe.SqlCeCommand("SELECT pid, name, ip, email, operator, department, host, date, time FROM archive", con)
             Dim ds As New DataSet
             Dim adp As New SqlServerCe.SqlCeDataAdapter(cmd)
             adp.Fill(ds, "archive")
             con.Close()
-            GridArchiveAll.DataSource = ds.Tables("archive")
+            ' Newest chat first: a pid ends with the Unix time its chat was saved at (sid_time).
+            Dim sorted As DataTable = ds.Tables("archive").Clone()
+            For Each row As DataRow In ds.Tables("archive").Select().OrderByDescending(Function(r) CStr(r("pid")).Substring(CStr(r("pid")).LastIndexOf("_"c) + 1))
+                sorted.ImportRow(row)
+            Next
+            GridArchiveAll.DataSource = sorted
             lblCount.Text = GridArchiveAll.RowCount.ToString() & " Archive Found"
         Catch ex As Exception
             WriteErrorMessage("", ex.Message, "loadArvhiveXmlAll")

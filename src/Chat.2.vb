@@ -298,10 +298,11 @@ Partial Public Class Chat
                 Application.Exit()
             Else
                 ' Setting "close" and calling Close again re-enters this handler, which then takes
-                ' the "close" branch.
+                ' the "close" branch; once this handler has returned, as Mono disposes a form
+                ' closed again from inside its FormClosing.
                 e.Cancel = True
                 common.closeMyApplication = "close"
-                Me.Close()
+                BeginInvoke(New MethodInvoker(AddressOf Me.Close))
             End If
 
         End If

@@ -125,7 +125,10 @@ Public Class CreateChat
     Private Sub startChat()
         started = True
         Dim sid As String = chatSid()
-        If transreq.Text = "1" AndAlso sidbox.Text = "" Then sidbox.Text = sid
+        If transreq.Text = "1" AndAlso sidbox.Text = "" Then
+            sidbox.Text = sid
+            enableInput()
+        End If
         If sidbox_temp.Text = "" Then sidbox_temp.Text = sidbox.Text
         If sidbox.Text = "" AndAlso invitereq.Text = "" Then
             invitereq.Text = "1"

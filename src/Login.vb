@@ -169,6 +169,10 @@ Public Class Login
     Private Sub lnkSignUp_LinkClicked(sender As Object, e As LinkLabelLinkClickedEventArgs) Handles lnkSignUp.LinkClicked
         openURL(AccUrl)
     End Sub
+    Private Sub Panel2_DockChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles Panel2.DockChanged
+        ' Mono keeps the filled width when the overlay goes back to the left: back to its strip.
+        If Panel2.Dock = DockStyle.Left Then Panel2.Width = 10
+    End Sub
     Private Sub login_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
         Application.Exit()
     End Sub

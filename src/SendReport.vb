@@ -45,7 +45,12 @@ Public Class SendReport
     End Sub
     Private Sub ReportBG_DoWork(ByVal sender As System.Object, ByVal e As System.ComponentModel.DoWorkEventArgs) Handles ReportBG.DoWork
         Try
-
+            ' The error text goes to the server as a file, the way SendLogs sends the error logs.
+            Dim report As String = IO.Path.Combine(IO.Path.GetTempPath(), common.mName & "_" & common.oName & "_report.txt")
+            IO.File.WriteAllText(report, rtbStack.Text)
+            Dim wc As New System.Net.WebClient
+            wc.UploadFile(common.siteurl & "console/server/SendLogs.php?account=" & common.mName & "&operator=" & common.oName, report)
+            IO.File.Delete(report)
         Catch ex As Exception
 
         End Try

@@ -43,8 +43,9 @@ if ! answers; then
 fi
 [ "$1" = --server-only ] && exit 0
 
-# The console
+# The console (it finds its temporary folder in Temp, as on Windows: the update's restart step)
 [ -n "$STARTED" ] && trap stop_server EXIT
+export Temp=${Temp:-${TMPDIR:-/tmp}}
 cd "$ROOT/src/bin/Debug/net48"
 if [ -z "$DISPLAY" ]; then XVFB="xvfb-run -a"; else XVFB=; fi
 MONO_IOMAP=all MONO_BROWSER_ENGINE=webkit $XVFB mono mivaRix.exe

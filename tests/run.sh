@@ -6,7 +6,7 @@ dotnet build stubs/server/server.vbproj -nologo -v q
 dotnet build tests/mivaRix.Tests/mivaRix.Tests.vbproj -nologo -v q
 bash stubs/start.sh --server-only
 trap 'bash stubs/start.sh --stop' EXIT
-export MONO_IOMAP=all MONO_BROWSER_ENGINE=webkit
+export MONO_IOMAP=all MONO_BROWSER_ENGINE=webkit Temp=${TMPDIR:-/tmp}
 run() {
   # The operator folders, local databases and saved settings of a run start empty in folders of their own.
   XDG_CONFIG_HOME="$(mktemp -d)" XDG_DATA_HOME="$(mktemp -d)" \

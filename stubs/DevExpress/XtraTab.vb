@@ -249,6 +249,7 @@ Namespace DevExpress.XtraTab
         Public Property SelectedTabPage As XtraTabPage
             Get
                 If _changing Then Return _lastPage
+                If SelectedIndex >= BasePages.Count Then Return Nothing
                 Return TryCast(SelectedTab, XtraTabPage)
             End Get
             Set(value As XtraTabPage)
@@ -278,6 +279,8 @@ Namespace DevExpress.XtraTab
         ''' switched); Cancel switches back.
         ''' </summary>
         Friend Sub CheckSelection()
+            ' Mono's TabControl can keep a removed page's index as its selection.
+            If SelectedIndex >= BasePages.Count Then SelectedIndex = BasePages.Count - 1
             Dim page As XtraTabPage = TryCast(SelectedTab, XtraTabPage)
             If page Is _lastPage OrElse _changing Then Return
             If _lastPage IsNot Nothing AndAlso BasePages.Contains(_lastPage) Then

@@ -1,5 +1,6 @@
 ' Stand-in for the Utility.WinForms spell-check library. Words are checked with the
-' WeCantSpell.Hunspell package against <exe folder>/dictionary/<lang>.dic and .aff.
+' WeCantSpell.Hunspell package against <exe folder>/dictionary/<lang>.dic and .aff (a downloaded
+' .dic alone takes the affix rules of /usr/share/hunspell/<lang>.aff).
 Imports System.Drawing
 Imports System.IO
 Imports System.Text.RegularExpressions
@@ -58,6 +59,9 @@ Namespace Utility.WinForms
             Dim folder As String = Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "dictionary")
             Dim dicFile As String = Path.Combine(folder, lang & ".dic")
             Dim affFile As String = Path.Combine(folder, lang & ".aff")
+            ' The program downloads only the .dic; Hunspell also needs the language's affix rules:
+            ' when none lie beside it, those of the system's Hunspell dictionaries are used.
+            If Not File.Exists(affFile) Then affFile = "/usr/share/hunspell/" & lang & ".aff"
             If File.Exists(dicFile) AndAlso File.Exists(affFile) Then DefaultDictionary = New Dictionary(dicFile, affFile)
         End Sub
 

@@ -202,6 +202,7 @@ Module Server
             Case "SendLogs.php"
                 Dim acc As DataTable = Rows("select email from accounts where name = @n", "@n", q("account"))
                 If acc.Rows.Count = 0 Then Return "Account not found."
+                If Not Upload(contentType, body).HasValue Then Return "No logs have arrived."
                 SaveMail(acc.Rows(0)("email"), acc.Rows(0)("email"), "Error logs of operator " & q("operator"), "Error logs of operator " & q("operator") & " (account " & q("account") & ").", Upload(contentType, body))
                 Return "Logs have been sent. Thank you."
             Case "sendTranscriptsEmail.php", "sendChatConversation.php"
@@ -217,7 +218,7 @@ Module Server
     ' No mail server here: each mail is written as an .eml file into the outbox folder.
     Sub SaveMail(ByVal from As String, ByVal mailto As String, ByVal subject As String, ByVal text As String, ByVal attach As KeyValuePair(Of String, Byte())?)
         Using msg As New Net.Mail.MailMessage(If(from = "", "console@localhost", from), mailto, If(subject, ""), text)
-            msg.BodyEncoding = Encoding.UTF8
+            msg.BodyEncoding = New UTF8Encoding(False)
             If attach.HasValue Then msg.Attachments.Add(New Net.Mail.Attachment(New MemoryStream(attach.Value.Value), attach.Value.Key))
             Dim smtp As New Net.Mail.SmtpClient() With {.DeliveryMethod = Net.Mail.SmtpDeliveryMethod.SpecifiedPickupDirectory, .PickupDirectoryLocation = Path.Combine(dataDir, "outbox")}
             smtp.Send(msg)

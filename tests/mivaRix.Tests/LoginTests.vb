@@ -32,6 +32,8 @@ Public Class LoginTests
                End Sub)
         Assert.True(UI.WaitFor(Function() UI.Messages.Count > 0))
         Assert.Contains("password", UI.LastMessage(), StringComparison.OrdinalIgnoreCase)
+        ' The "Connecting" overlay is back to its strip: the fields can be corrected.
+        Assert.True(UI.Eval(Function() Not login.Panel2.RectangleToScreen(login.Panel2.ClientRectangle).IntersectsWith(login.txtoppass.RectangleToScreen(login.txtoppass.ClientRectangle))))
         UI.Run(Sub() login.Dispose())
     End Sub
 

@@ -140,9 +140,16 @@ Public Class SettingsJobsTests
         Dim usDic = IO.Path.Combine(folder, "en_US.dic")
         UI.Run(Sub() console.btnOptions.InvokeOnClick())
         Dim options = Opened(Of mivaRix.Options)()
-        ' en_US is to come from the server; en_GB was installed by hand.
-        IO.File.Copy(usDic, IO.Path.Combine(folder, "en_GB.dic"), True)
+        ' en_US and en_GB are to come from the server.
         IO.File.Move(usDic, usDic & ".tc")
+        Dim dicts As mivaRix.Dictionaries = Nothing
+        Dim row = Function(lang As String) UI.Eval(Function() dicts.DataGridView1.Rows.Cast(Of DataGridViewRow).First(Function(r) CStr(r.Cells(1).Value) = lang).Index)
+        Dim cell = Function(lang As String) UI.Eval(Function() CStr(dicts.DataGridView1.Rows(row(lang)).Cells(2).Value))
+        Dim click = Sub(lang As String) UI.Run(Sub() Raise(dicts.DataGridView1, "OnCellContentClick", New DataGridViewCellEventArgs(2, row(lang))))
+        Dim download = Sub(lang As String) Assert.True(UI.WaitFor(Function()
+                                                                      If cell(lang) = "Download" Then click(lang)
+                                                                      Return cell(lang) = "Remove"
+                                                                  End Function), lang & " not downloaded: " & UI.LastMessage())
         Try
             ' A missing dictionary is offered for download; declined, the choice goes back.
             UI.Answer = DialogResult.No
@@ -152,44 +159,50 @@ Public Class SettingsJobsTests
             Assert.Equal("'French (France)' dictionary not found. Do you want to download now?", UI.Messages(0))
             Assert.Equal("en_US", UI.Eval(Function() options.default_dictionary.SelectedValue))
             UI.Run(Sub() Raise(options.LinkLabel2, "OnLinkClicked", New LinkLabelLinkClickedEventArgs(options.LinkLabel2.Links(0))))
-            Dim dicts = Opened(Of mivaRix.Dictionaries)()
-            Dim row = Function(lang As String) UI.Eval(Function() dicts.DataGridView1.Rows.Cast(Of DataGridViewRow).First(Function(r) CStr(r.Cells(1).Value) = lang).Index)
-            Dim cell = Function(lang As String) UI.Eval(Function() CStr(dicts.DataGridView1.Rows(row(lang)).Cells(2).Value))
-            Dim click = Sub(lang As String) UI.Run(Sub() Raise(dicts.DataGridView1, "OnCellContentClick", New DataGridViewCellEventArgs(2, row(lang))))
+            dicts = Opened(Of mivaRix.Dictionaries)()
             Assert.Equal(19, UI.Eval(Function() dicts.DataGridView1.Rows.Count))
-            Assert.Equal({"Download", "Remove", "Download"}, {cell("en_US"), cell("en_GB"), cell("en_AU")})
+            Assert.Equal({"Download", "Download", "Download"}, {cell("en_US"), cell("en_GB"), cell("en_AU")})
             ' The server has no en_AU: nothing is left behind and the next download runs.
             click("en_AU")
-            Assert.True(UI.WaitFor(Function()
-                                       If cell("en_US") = "Download" Then click("en_US")
-                                       Return cell("en_US") = "Remove"
-                                   End Function), "en_US not downloaded: " & UI.LastMessage())
+            download("en_US")
+            download("en_GB")
             Assert.True(IO.File.Exists(usDic))
             Assert.False(IO.File.Exists(IO.Path.Combine(folder, "en_AU.dic")))
             Assert.Equal("Download", cell("en_AU"))
             UI.ClearMessages()
             click("en_US")
             Assert.Equal("You can not delete 'English (United States)' language.", UI.LastMessage())
-            click("en_GB")
-            Assert.Equal("Download", cell("en_GB"))
-            Assert.False(IO.File.Exists(IO.Path.Combine(folder, "en_GB.dic")))
             UI.Run(Sub()
                        dicts.Close()
+                       options.default_dictionary.SelectedValue = "en_GB"
                        options.btnOk.PerformClick()
                    End Sub)
         Finally
             If Not IO.File.Exists(usDic) Then IO.File.Move(usDic & ".tc", usDic) Else IO.File.Delete(usDic & ".tc")
         End Try
-        ' The operator's misspelt word is flagged in the chat input.
+        ' The operator's misspelt word is flagged in the chat input; British spelling is right.
         Dim flagged As New List(Of String)
         UI.Run(Sub()
                    AddHandler console.rtb.SpellCheck().SpellCheckErrorPaint, Sub(sender As Object, ByRef e As Utility.WinForms.SpellCheckTextBox.SpellCheckCustomPaintEventArgs) flagged.Add(e.Word)
-                   console.rtb.Text = "Please wrte back"
+                   console.rtb.Text = "Please wrte back about the colour"
                    console.rtb.Refresh()
                End Sub)
         Assert.True(UI.WaitFor(Function() flagged.Contains("wrte")), "not flagged: " & String.Join(",", flagged))
         Assert.DoesNotContain("Please", flagged)
+        Assert.DoesNotContain("colour", flagged)
         UI.Run(Sub() console.rtb.Clear())
+        ' Removed, the language is gone and en_US checks again.
+        UI.Run(Sub() console.btnOptions.InvokeOnClick())
+        options = Opened(Of mivaRix.Options)()
+        UI.Run(Sub() Raise(options.LinkLabel2, "OnLinkClicked", New LinkLabelLinkClickedEventArgs(options.LinkLabel2.Links(0))))
+        dicts = Opened(Of mivaRix.Dictionaries)()
+        click("en_GB")
+        Assert.Equal("Download", cell("en_GB"))
+        Assert.False(IO.File.Exists(IO.Path.Combine(folder, "en_GB.dic")))
+        UI.Run(Sub()
+                   dicts.Close()
+                   options.btnOk.PerformClick()
+               End Sub)
         EndChats("tc-spell")
     End Sub
     <Fact>
@@ -243,6 +256,17 @@ Public Class SettingsJobsTests
         Dim eml = IO.File.ReadAllText(IO.Directory.GetFiles(outbox).Except(before).Single())
         Assert.Contains("Error logs of operator " & Session.OperatorLogin, eml)
         Assert.Contains(mivaRix.common.mName & "_" & Session.OperatorLogin & "_error.zip", eml)
+        ' The crash window's "Send Error Report" sends the error text the same way.
+        before = IO.Directory.GetFiles(outbox)
+        UI.Run(Sub()
+                   Dim report As New mivaRix.SendReport
+                   report.rtbStack.Text = "tc crash in sendNow"
+                   report.GetType().GetMethod("ReportBG_DoWork", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(report, {report, Nothing})
+                   report.Dispose()
+               End Sub)
+        eml = IO.File.ReadAllText(IO.Directory.GetFiles(outbox).Except(before).Single())
+        Assert.Contains(mivaRix.common.mName & "_" & Session.OperatorLogin & "_report.txt", eml)
+        Assert.Contains(Convert.ToBase64String(Text.Encoding.UTF8.GetBytes("tc crash in sendNow")), eml)
     End Sub
 
     Private Shared Function ServerFolder() As String

@@ -67,6 +67,13 @@ Public Class VisitorChatTests
         Send(console, "   ")
         Threading.Thread.Sleep(3000)
         Assert.Equal(1, OperatorLines(sid).Count)
+        ' Ctrl+A, then Delete empties the box as Backspace does.
+        UI.Run(Sub()
+                   console.rtb.Text = "draft"
+                   console.rtb.SelectAll()
+                   GetType(RichTextBox).GetMethod("WndProc", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(console.rtb, {Message.Create(console.rtb.Handle, &H100, New IntPtr(Keys.Delete), IntPtr.Zero)})
+               End Sub)
+        Assert.Equal("", UI.Eval(Function() console.rtb.Text))
 
         Server.Visitor(sid, "say", "Yes, to Berlin?")
         Assert.True(UI.WaitFor(Function() ChatOf(console, sid).webb.DocumentText.Contains("Yes, to Berlin?")), "visitor line not shown")
@@ -108,10 +115,21 @@ Public Class VisitorChatTests
     <Fact>
     Public Sub Refuse_MarksTheRequestRefusedAndDropsTheTab()
         Const sid = "h10-cleo"
-        Dim console = Ask(sid, "Cleo")
+        ' An invitation stays open; the refused tab is the last one and the selected one.
+        Dim console = Session.Console()
+        Server.Visitor("h10-carl", "arrive", "Carl", "")
+        UI.Run(Sub()
+                   Dim invite As New mivaRix.SendInvitation("h10-carl", "Carl", "192.0.2.55", "", "")
+                   invite.Show()
+                   invite.btnsendNow.PerformClick()
+               End Sub)
+        Assert.True(UI.WaitFor(Function() ChatOf(console, "h10-carl") IsNot Nothing), "no invitation")
+        Ask(sid, "Cleo")
         UI.Run(Sub() CType(Page(console, sid).Controls("chat" & sid), mivaRix.ViewQuestion).btnRefuse.PerformClick())
         Assert.True(UI.WaitFor(Function() Page(console, sid) Is Nothing), "tab not dropped")
         Assert.Equal("Chat Refused", Status(sid))
+        Assert.True(UI.WaitFor(Function() console.chattab.SelectedTabPage IsNot Nothing), "no tab selected")
+        CloseTab(console, "h10-carl")
     End Sub
 
     <Fact>
@@ -137,6 +155,10 @@ Public Class VisitorChatTests
     Public Sub TransferredChat_KeepsItsReferenceChatAndCarriesLines()
         Const sid = "h10-finn"
         Dim console = Session.Console()
+        ' The transferred chat is the operator's only tab.
+        For Each other In UI.Eval(Function() console.chattab.TabPages.Cast(Of XtraTabPage)().Select(Function(p) p.Name).ToList())
+            CloseTab(console, other)
+        Next
         Server.Visitor(sid, "arrive", "Finn", "")
         Server.Visitor(sid, "say", "Hello, anyone?")
         ' Another operator hands the chat over (what TransferChat asks the server for).
@@ -145,6 +167,7 @@ Public Class VisitorChatTests
         Assert.True(UI.WaitFor(Function() ChatOf(console, sid) IsNot Nothing AndAlso ChatOf(console, sid).sidbox.Text = sid), "no transferred chat")
         Dim refid = UI.Eval(Function() ChatOf(console, sid).refid.Text)
         Assert.True(IO.File.Exists(mivaRix.common.op_path & "\Transfer\" & refid), "no reference chat")
+        Assert.True(UI.WaitFor(Function() console.split1.Panel2.Enabled), "no input")
         Server.Visitor(sid, "say", "Still there?")
         Assert.True(UI.WaitFor(Function() ChatOf(console, sid).webb.DocumentText.Contains("Still there?")), "visitor line not shown")
         CloseTab(console, sid)

@@ -132,13 +132,17 @@ Public Class WindowsATests
     <Fact>
     Public Sub ArchiveVisitorAll_ListsEveryArchive_AndOpensOneInArchiveVisitor()
         Session.Console()
-        Dim pid = "h9a-arch_" & Now.Ticks
+        ' A chat of 2 January 2020 (its pid ends with its Unix time) and one of the December before.
+        Dim pid = "h9a-arch_1577959200"
+        Dim december = "h9a-dec_1577703600"
         LocalQuery("INSERT INTO archive (pid, mid, name, ip, email, operator, department, host, date, time, remove) VALUES (@p0, @p1, 'Archie Ve', '192.0.2.77', 'archie@example.org', 'alice', 'Sales', 'h.example', '01-02-2020', '10:00:00', 'Remove')", pid, mivaRix.common.m_id)
+        LocalQuery("INSERT INTO archive (pid, mid, name, ip, email, operator, department, host, date, time, remove) VALUES (@p0, @p1, 'Dec Ember', '192.0.2.78', '', 'alice', 'Sales', 'h.example', '12-30-2019', '11:00:00', 'Remove')", december, mivaRix.common.m_id)
         Try
             UI.Run(Sub() UI.Forms.ArchiveVisitorAll.Show())
             Dim all = UI.OpenForm(Of mivaRix.ArchiveVisitorAll)()
             Dim index = UI.Eval(Function() RowOf(all.GridArchiveAll, "pid", pid))
             Assert.NotEqual(-1, index)
+            Assert.True(index < UI.Eval(Function() RowOf(all.GridArchiveAll, "pid", december)), "December listed before January")
             UI.Run(Sub() DoubleClickRow(all.GridArchiveAll, index))
             Dim view = UI.OpenForm(Of mivaRix.ArchiveVisitor)()
             Assert.NotNull(view)
@@ -150,7 +154,7 @@ Public Class WindowsATests
             Assert.Equal(-1, UI.Eval(Function() RowOf(all.GridArchiveAll, "pid", pid)))
             UI.Run(Sub() all.Close())
         Finally
-            LocalQuery("DELETE FROM archive WHERE pid = @p0", pid)
+            LocalQuery("DELETE FROM archive WHERE pid = @p0 OR pid = @p1", pid, december)
         End Try
     End Sub
 
@@ -161,14 +165,15 @@ Public Class WindowsATests
             UI.Run(Sub()
                        mivaRix.My.Settings.HideConsoleTrayClose = True
                        mivaRix.My.Settings.ShowVisitorCount = True
-                       ' The window's close box, as the console takes it once its close mode is set.
-                       mivaRix.common.closeMyApplication = "close"
+                       ' The window's close box, as the operator first clicks it.
+                       mivaRix.common.closeMyApplication = ""
                        chat.Close()
                    End Sub)
             Assert.True(UI.WaitFor(Function() UI.Forms.popupChat.Visible AndAlso Not chat.Visible), "the pop-up did not replace the console")
             Assert.Equal("Total " & UI.Eval(Function() chat.VisitorsGrid.RowCount) & " Visitor(s)", UI.Eval(Function() UI.Forms.popupChat.lblCount.Text))
             UI.Run(Sub() UI.Forms.popupChat.btnShowConsole.PerformClick())
             Assert.True(UI.WaitFor(Function() chat.Visible AndAlso Application.OpenForms.OfType(Of mivaRix.popupChat).Count = 0))
+            Assert.False(UI.Eval(Function() chat.IsDisposed))
         Finally
             UI.Run(Sub()
                        mivaRix.My.Settings.HideConsoleTrayClose = False
@@ -205,6 +210,7 @@ Public Class WindowsATests
         Assert.NotNull(UI.OpenForm(Of mivaRix.Logout)())
         UI.Run(Sub() UI.Forms.Logout.btnOK.PerformClick())
         Assert.True(UI.Eval(Function() UI.Forms.Login.Visible))
+        Assert.True(UI.Eval(Function() Not UI.Forms.Login.Panel2.RectangleToScreen(UI.Forms.Login.Panel2.ClientRectangle).IntersectsWith(UI.Forms.Login.txtoppass.RectangleToScreen(UI.Forms.Login.txtoppass.ClientRectangle))), "the fields are covered")
         Assert.Null(UI.OpenForm(Of mivaRix.Logout)())
         UI.Run(Sub() UI.Forms.Login.Hide())
     End Sub
