@@ -1,6 +1,7 @@
 ' A stand-in for the browser engine behind Mono's WinForms WebBrowser: System.Windows.Forms loads the
 ' assembly "mono-webkit" (type Mono.WebKit.WebBrowser) when MONO_BROWSER_ENGINE=webkit is set.
-' It keeps the page as HTML text and draws nothing: no layout, no scripts, no network.
+' It keeps the page as HTML text, fetched from a local file or an http(s) address, and shows that text plainly in a
+' read-only text box filling the control: no layout, no styles, no scripts.
 ' Members that no caller reaches throw NotSupportedException.
 Imports System.Collections
 Imports System.IO
@@ -77,6 +78,7 @@ Namespace Mono.WebKit
         Private ReadOnly doc As Doc
         Private ReadOnly loads As New Queue(Of String)
         Private raising As Boolean
+        Private view As Windows.Forms.TextBox
 
         Public Sub New()
             doc = New Doc(Me)
@@ -107,13 +109,33 @@ Namespace Mono.WebKit
         ' WinForms wires its event handlers only when this returns True. Raise nothing here.
         ' A control that is never disposed calls Shutdown from its finalizer, and under Mono a call through the
         ' proxy on the finalizer thread kills the process; that call is all the finalizer does, so it is switched off.
+        ' The page's text is shown in a text box put in the control.
         Public Function Load(handle As IntPtr, width As Integer, height As Integer) As Boolean
             Dim control = Windows.Forms.Control.FromHandle(handle)
-            If control IsNot Nothing Then GC.SuppressFinalize(control)
+            If control IsNot Nothing Then
+                GC.SuppressFinalize(control)
+                view = New Windows.Forms.TextBox With {.Multiline = True, .ReadOnly = True, .ScrollBars = Windows.Forms.ScrollBars.Vertical, .Dock = Windows.Forms.DockStyle.Fill}
+                control.Controls.Add(view)
+                Show(doc.Html, False)
+            End If
             Return True
         End Function
 
-        ' Nothing is drawn: activation, focus, size, scrolling and shutdown need no work.
+        ' The page as plain text: head, scripts and styles left out, line-ending tags as line breaks, table cells apart
+        ' by a tab, other tags dropped, entities decoded. Text written to the page is scrolled to (a chat's newest line).
+        Friend Sub Show(html As String, toEnd As Boolean)
+            If view Is Nothing Then Return
+            Dim t = Regex.Replace(html, "<(head|script|style)\b.*?</\1\s*>", "", RegexOptions.IgnoreCase Or RegexOptions.Singleline)
+            t = Regex.Replace(Regex.Replace(t, "\s+", " "), "<br\b[^>]*>|</(p|div|tr|li|h\d|table)\s*>", vbCrLf, RegexOptions.IgnoreCase)
+            t = Regex.Replace(Regex.Replace(t, "</t[dh]\s*>", vbTab, RegexOptions.IgnoreCase), "<[^>]*>", "")
+            view.Text = WebUtility.HtmlDecode(t)
+            If toEnd Then
+                view.Select(view.TextLength, 0)
+                view.ScrollToCaret()
+            End If
+        End Sub
+
+        ' Nothing else is drawn: activation, focus, size, scrolling and shutdown need no work.
         Public Sub Activate()
         End Sub
 
@@ -153,9 +175,21 @@ Namespace Mono.WebKit
             End Get
         End Property
 
-        ' A local file (path or file: URI; backslashes are taken as slashes) is read; about: and anything else give a blank page.
+        ' A local file (path or file: URI; backslashes are taken as slashes) is read, an http(s) address's text is fetched
+        ' (UTF-8; a failed fetch gives a blank page at that address); about: and anything else give a blank page.
         Public Sub Go(url As String) Implements INavigation.Go
             Dim p As String = If(url, "")
+            If p.StartsWith("http:", StringComparison.OrdinalIgnoreCase) OrElse p.StartsWith("https:", StringComparison.OrdinalIgnoreCase) Then
+                Dim text = Blank
+                Try
+                    Using client As New WebClient With {.Encoding = Encoding.UTF8}
+                        text = client.DownloadString(p)
+                    End Using
+                Catch ex As WebException
+                End Try
+                doc.Load(text, p)
+                Return
+            End If
             If p.StartsWith("file:", StringComparison.OrdinalIgnoreCase) Then p = New Uri(p).LocalPath
             If Not File.Exists(p) Then p = p.Replace("\"c, "/"c)
             If File.Exists(p) Then
@@ -406,6 +440,7 @@ Namespace Mono.WebKit
                 cached = If(value, "")
                 page.Clear().Append(cached)
                 writeAt = -1
+                host.Show(cached, False)
             End Set
         End Property
 
@@ -427,6 +462,7 @@ Namespace Mono.WebKit
             page.Insert(writeAt, text)
             writeAt += If(text, "").Length
             cached = Nothing
+            host.Show(Html, True)
         End Sub
 
         Public ReadOnly Property DocumentElement As IElement Implements IDocument.DocumentElement

@@ -282,14 +282,19 @@ Public Class ChatEventsTests
                End Sub)
         Assert.True(UI.Eval(Function() chat.ToolStripEportLog.DropDown.Visible), "no export menu")
         UI.Run(Sub() chat.ToolStripEportLog.HideDropDown())
-        ' The Geo Location tab shows the map; a double click on its header opens the large one.
+        ' The Geo Location tab shows the map page from the server; a double click on its header opens the large one,
+        ' which lists a visitor now on the site.
         Assert.True(UI.Eval(Function() chat.UiTab1.TabPages.Contains(chat.UiTabPage3)), "no Geo Location tab")
+        Assert.Contains("<th>Latitude</th>", UI.Eval(Function() chat.geoBrowser.DocumentText))
+        Server.Visitor("geo-greta", "arrive", "Greta")
         UI.Run(Sub()
                    chat.UiTab1.SelectedTab = chat.UiTabPage3
                    GetType(Control).GetMethod("OnMouseDoubleClick", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(chat.UiTab1, {New MouseEventArgs(MouseButtons.Left, 2, 5, 5, 0)})
                End Sub)
         Dim map = Opened(Of mivaRix.ViewMyMap)()
         Assert.False(UI.Eval(Function() chat.UiTabPage3.Enabled))
+        Assert.True(UI.WaitFor(Function() map.groBrowserLarge.DocumentText.Contains("<td>Greta</td>"), 10), "visitor not on the map")
+        Assert.Contains("geolocation/index.php", UI.Eval(Function() map.groBrowserLarge.Url.AbsoluteUri))
         UI.Run(Sub() map.Close())
         Assert.True(UI.Eval(Function() chat.UiTabPage3.Enabled AndAlso chat.geoBrowser.Visible))
         ' Ctrl+Backspace in the login boxes is swallowed.

@@ -71,6 +71,9 @@ Public Class VisitorChatTests
         Server.Visitor(sid, "say", "Yes, to Berlin?")
         Assert.True(UI.WaitFor(Function() ChatOf(console, sid).webb.DocumentText.Contains("Yes, to Berlin?")), "visitor line not shown")
         Assert.Contains("Anna:", UI.Eval(Function() ChatOf(console, sid).webb.DocumentText))
+        ' The operator reads it on the screen: the browser shows its page as plain text in its area.
+        Assert.True(UI.WaitFor(Function() ChatOf(console, sid).webb.Controls.OfType(Of TextBox)().Any(Function(t) t.Visible AndAlso
+            t.Text.Contains("Anna:") AndAlso t.Text.Contains("Yes, to Berlin?") AndAlso Not t.Text.Contains("<"))), "visitor line not on the screen")
 
         CloseTab(console, sid)
         Assert.Null(UI.Eval(Function() Page(console, sid)))
