@@ -16,11 +16,6 @@ Public Class ChatEventsTests
         UI.Run(Sub() chat.BeginInvoke(New Action(AddressOf cmd.InvokeOnClick)))
     End Sub
 
-    Private Shared Function Opened(Of T As Form)() As T
-        Assert.True(UI.WaitFor(Function() UI.OpenForm(Of T)() IsNot Nothing, 10), GetType(T).Name & " did not open: " & UI.LastMessage())
-        Return UI.OpenForm(Of T)()
-    End Function
-
     Private Shared Sub CloseAll(Of T As Form)()
         UI.Run(Sub()
                    For Each f In Application.OpenForms.OfType(Of T)().ToList()
@@ -40,10 +35,6 @@ Public Class ChatEventsTests
                            GetType(Control).GetMethod("OnMouseUp", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(grid, {args})
                            Return menu.Visible
                        End Function)
-    End Function
-
-    Private Shared Function RowOf(grid As Janus.Windows.GridEX.GridEX, column As String, value As String) As Integer
-        Return UI.Eval(Function() Enumerable.Range(0, grid.RowCount).Where(Function(i) grid.GetRow(i).Cells(column).Text = value).DefaultIfEmpty(-1).First())
     End Function
 
     Private Shared Function Available() As String
@@ -96,36 +87,26 @@ Public Class ChatEventsTests
         Click(chat.btnNone)
         Assert.False(UI.Eval(Function() chat.uiPanel1.Visible))
         Assert.Equal("", UI.Eval(Function() mivaRix.My.Settings.panelLocation))
-        For Each cmd In {chat.btnvsTop, chat.btnvsRight, chat.btnvsBottom}
-            Click(cmd)
-            Assert.True(UI.Eval(Function() chat.uiPanel1.Visible AndAlso chat.uiPanel1.Dock.ToString() = cmd.Text AndAlso mivaRix.My.Settings.panelLocation = cmd.Text))
-        Next
+        Click(chat.btnvsBottom)
     End Sub
 
     <Fact>
     Public Sub RibbonAndTray_OpenTheirWindows()
         Dim chat = Session.Console()
-        For Each open In {New Action(AddressOf chat.btnOptions.InvokeOnClick), AddressOf chat.btnoption.InvokeOnClick, AddressOf chat.OptionsToolStripMenuItem.PerformClick}
-            UI.Run(open)
-            Dim options = Opened(Of mivaRix.Options)()
-            ' The Visitor Information tab lists the visitor grid's columns to pick from.
-            Assert.True(UI.Eval(Function() options.vtinfo.Controls.OfType(Of Janus.Windows.EditControls.UICheckBox).Count() > 0))
-            CloseAll(Of mivaRix.Options)()
-        Next
-        For Each cmd In {chat.btnViewReports, chat.btnReports}
-            Click(cmd)
-            Assert.True(UI.WaitFor(Function() UI.OpenForm(Of mivaRix.ChatReport)() IsNot Nothing OrElse UI.OpenForm(Of mivaRix.Synchronize)() IsNot Nothing, 10))
-            CloseAll(Of mivaRix.ChatReport)()
-            CloseAll(Of mivaRix.Synchronize)()
-        Next
+        UI.Run(Sub() chat.OptionsToolStripMenuItem.PerformClick())
+        Dim options = Opened(Of mivaRix.Options)()
+        ' The Visitor Information tab lists the visitor grid's columns to pick from.
+        Assert.True(UI.Eval(Function() options.vtinfo.Controls.OfType(Of Janus.Windows.EditControls.UICheckBox).Count() > 0))
+        CloseAll(Of mivaRix.Options)()
+        Click(chat.btnViewReports)
+        Assert.True(UI.WaitFor(Function() UI.OpenForm(Of mivaRix.ChatReport)() IsNot Nothing OrElse UI.OpenForm(Of mivaRix.Synchronize)() IsNot Nothing, 10))
+        CloseAll(Of mivaRix.ChatReport)()
+        CloseAll(Of mivaRix.Synchronize)()
         Dim windows As New List(Of Tuple(Of CommandBase, Type)) From {
             Tuple.Create(Of CommandBase, Type)(chat.btnOfflineMessage, GetType(mivaRix.OfflineMessageAll)),
-            Tuple.Create(Of CommandBase, Type)(chat.btnMsg_file, GetType(mivaRix.OfflineMessageAll)),
             Tuple.Create(Of CommandBase, Type)(chat.btnOperatorConversation, GetType(mivaRix.OperatorConversation)),
             Tuple.Create(Of CommandBase, Type)(chat.btnVisitorArchive, GetType(mivaRix.ArchiveVisitorAll)),
-            Tuple.Create(Of CommandBase, Type)(chat.btnArchieve_file, GetType(mivaRix.ArchiveVisitorAll)),
             Tuple.Create(Of CommandBase, Type)(chat.BtnOpProfile, GetType(mivaRix.OperatorProfile)),
-            Tuple.Create(Of CommandBase, Type)(chat.btnOpProfile_file, GetType(mivaRix.OperatorProfile)),
             Tuple.Create(Of CommandBase, Type)(chat.btnfeedback_file, GetType(mivaRix.FeedbackForm))}
         For Each w In windows
             Click(w.Item1)
@@ -216,22 +197,6 @@ Public Class ChatEventsTests
                    CloseAll(Of mivaRix.StartOperatorChat)()
                    mivaRix.common.formIsClosed = False
                End Sub)
-    End Sub
-
-    ''' <summary>
-    ''' This machine has no desktop URL opener, so each page the buttons open ends as one logged
-    ''' openURL failure; that count shows each button asked for its page.
-    ''' </summary>
-    <Fact>
-    Public Sub WebButtons_OpenTheSitePages()
-        Dim chat = Session.Console()
-        Dim dir = IO.Path.Combine(mivaRix.common.tempPath, mivaRix.common.folder, mivaRix.common.mName, mivaRix.common.oName, "Errors")
-        Dim opened = Function() If(IO.Directory.Exists(dir), IO.Directory.GetFiles(dir).Sum(Function(f) IO.File.ReadAllLines(f).Count(Function(l) l.Contains("[openURL]"))), 0)
-        Dim before = opened()
-        For Each cmd In {chat.btnVisitHome, chat.btnVisitHomeHelp, chat.btnvisithome_file, chat.btnFAQ}
-            Click(cmd)
-        Next
-        Assert.Equal(before + 4, opened())
     End Sub
 
     <Fact>

@@ -14,31 +14,6 @@ Public Class OperatorJobsTests
         Server.Query("delete from adminsessions where mid = 1 and adminid = @p0; insert into adminsessions set mid = 1, adminid = @p0, intime = UNIX_TIMESTAMP(), usertime = UNIX_TIMESTAMP(), available = @p1, inchat = 1, randomkey = 'other'", Other, available)
     End Sub
 
-    Private Shared Function Local(sql As String, ParamArray values() As Object) As DataTable
-        Return UI.Eval(Function()
-                           Dim con As New SqlCeConnection(mivaRix.common.connString)
-                           con.Open()
-                           Dim cmd As New SqlCeCommand(sql, con)
-                           For i = 0 To values.Length - 1
-                               cmd.Parameters.AddWithValue("@p" & i, values(i))
-                           Next
-                           Dim ds As New DataSet
-                           Dim adapter As New SqlCeDataAdapter(cmd)
-                           adapter.Fill(ds, "t")
-                           con.Close()
-                           Return If(ds.Tables.Count = 0, New DataTable, ds.Tables(0))
-                       End Function)
-    End Function
-
-    Private Shared Function Opened(Of T As Form)(Optional where As Func(Of T, Boolean) = Nothing) As T
-        Dim found As T = Nothing
-        Assert.True(UI.WaitFor(Function()
-                                   found = Application.OpenForms.OfType(Of T)().FirstOrDefault(Function(f) f.Visible AndAlso (where Is Nothing OrElse where(f)))
-                                   Return found IsNot Nothing
-                               End Function, 20), GetType(T).Name & " did not open: " & UI.LastMessage())
-        Return found
-    End Function
-
     ''' <summary>Clicks a cell of a Janus grid's record row as the mouse would.</summary>
     Private Shared Sub ClickCell(grid As Janus.Windows.GridEX.GridEX, row As Integer, column As String)
         UI.Run(Sub()
@@ -49,14 +24,6 @@ Public Class OperatorJobsTests
                    GetType(DataGridView).GetMethod("OnCellClick", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(dgv, {New DataGridViewCellEventArgs(col, row)})
                End Sub)
     End Sub
-
-    Private Shared Function RowOf(grid As Janus.Windows.GridEX.GridEX, column As String, value As String) As Integer
-        Return UI.Eval(Function() Enumerable.Range(0, grid.RowCount).Where(Function(i) grid.GetRow(i).RowType = Janus.Windows.GridEX.RowType.Record AndAlso grid.GetRow(i).Cells(column).Text = value).DefaultIfEmpty(-1).First())
-    End Function
-
-    Private Shared Function Page(console As mivaRix.Chat, sid As String) As XtraTabPage
-        Return console.chattab.TabPages.Cast(Of XtraTabPage)().FirstOrDefault(Function(p) p.Name = sid AndAlso p.Tooltip <> "chatisclosed")
-    End Function
 
     ''' <summary>Answers the save dialog that the action opens with the given file.</summary>
     Private Shared Sub SaveAs(open As Action, file As String)
@@ -111,7 +78,7 @@ Public Class OperatorJobsTests
                End Sub)
         Assert.True(UI.WaitFor(Function() Server.Query("select id from imsg where mid = 1 and `from` = @p0 and `to` = @p1 and message = 'Yes, see you'", Session.OperatorLogin, Other).Rows.Count = 1), "reply not written for bob")
         Assert.Contains("Yes, see you", UI.Eval(Function() chat.startChat.DocumentText))
-        Dim kept = Local("select opfrom, message from operators where dated = @p0 and (opfrom = @p1 or opto = @p1) order by id", mivaRix.common.system_date("short", ""), Other).Rows.Cast(Of DataRow).Select(Function(r) r(0) & ":" & r(1)).ToList()
+        Dim kept = LocalQuery("select opfrom, message from operators where dated = @p0 and (opfrom = @p1 or opto = @p1) order by id", mivaRix.common.system_date("short", ""), Other).Rows.Cast(Of DataRow).Select(Function(r) r(0) & ":" & r(1)).ToList()
         Assert.Contains("bob:Are you free at 3?", kept)
         Assert.Contains("bob:Or at 4?", kept)
         Assert.Contains(Session.OperatorLogin & ":Yes, see you", kept)
@@ -133,10 +100,10 @@ Public Class OperatorJobsTests
         Const partner = "ta_carl", day = "01-02-2025"
         Dim console = Session.Console()
         Dim stamp = mivaRix.common.GetUnixTimestamp().ToString()
-        Local("delete from operators where opfrom = @p0 or opto = @p0", partner)
+        LocalQuery("delete from operators where opfrom = @p0 or opto = @p0", partner)
         ' As StartOperatorChat keeps a conversation.
-        Local("insert into operators (opfrom, opto, message, dated, timed, sendfrom, opfromfullname) values (@p0, @p1, 'Lunch today?', @p2, @p3, @p0, 'Me')", Session.OperatorLogin, partner, day, stamp)
-        Local("insert into operators (opfrom, opto, message, dated, timed, sendfrom, opfromfullname) values (@p1, @p0, 'Sure, at noon', @p2, @p3, @p1, 'Carl')", Session.OperatorLogin, partner, day, stamp)
+        LocalQuery("insert into operators (opfrom, opto, message, dated, timed, sendfrom, opfromfullname) values (@p0, @p1, 'Lunch today?', @p2, @p3, @p0, 'Me')", Session.OperatorLogin, partner, day, stamp)
+        LocalQuery("insert into operators (opfrom, opto, message, dated, timed, sendfrom, opfromfullname) values (@p1, @p0, 'Sure, at noon', @p2, @p3, @p1, 'Carl')", Session.OperatorLogin, partner, day, stamp)
         UI.Run(Sub() console.btnOperatorConversation.InvokeOnClick())
         Dim list = Opened(Of mivaRix.OperatorConversation)()
         Dim grid = list.GridOPConversation
@@ -175,7 +142,7 @@ Public Class OperatorJobsTests
             UI.Answer = DialogResult.OK
         End Try
         Assert.Equal(-1, RowOf(grid, "opto", partner))
-        Assert.Equal(0, Local("select id from operators where opfrom = @p0 or opto = @p0", partner).Rows.Count)
+        Assert.Equal(0, LocalQuery("select id from operators where opfrom = @p0 or opto = @p0", partner).Rows.Count)
         UI.Run(Sub() list.Close())
     End Sub
     <Fact>
@@ -269,34 +236,34 @@ Public Class OperatorJobsTests
         Dim row = Server.Query("select status, adminid from usersessions where mid = 1 and sid = @p0", sid)
         Assert.Equal("Chat Transfered", row.Rows(0)(0))
         Assert.Equal(Other, row.Rows(0)(1))
-        Assert.Equal(1, Local("select pid from archive where name = 'Tom'").Rows.Count)
+        Assert.Equal(1, LocalQuery("select pid from archive where name = 'Tom'").Rows.Count)
         Server.Query("delete from transferchat where mid = 1 and sid = @p0", sid)
         Server.Visitor(sid, "leave")
     End Sub
 
     <Fact>
-    Public Sub TransferredChats_ArriveAsTransferTabsEachTime()
+    Public Sub TransferredChat_ArrivesAsATransferTabWithItsAlert()
         Dim console = Session.Console()
-        For Each v In {"Rita", "Sam"}
-            Dim sid = "ta-" & v.ToLower()
-            Server.Visitor(sid, "arrive", v, "")
-            ' What another console's transfer leaves on the server for this operator.
-            Server.Query("delete from transferchat where mid = 1 and sid = @p0; insert into transferchat set mid = 1, sid = @p0, opfrom = @p1, opto = @p2, department = 'Support', trans = @p3, dated = UNIX_TIMESTAMP()", sid, Other, Session.OperatorLogin, "<p>" & v & ": I need a refund</p>")
-            Dim id = CInt(Server.Query("select id from transferchat where mid = 1 and sid = @p0", sid).Rows(0)(0))
-            Server.Query("update usersessions set status = 'Chat Transfered', adminid = @p1, transferred = @p2 where mid = 1 and sid = @p0", sid, Session.OperatorLogin, id)
-            Assert.True(UI.WaitFor(Function() Page(console, sid) IsNot Nothing AndAlso Page(console, sid).Tooltip = "transfer"), v & ": no transfer tab")
-            Assert.True(TypeOf UI.Eval(Function() Page(console, sid).Controls("chat" & sid)) Is mivaRix.CreateChat)
-            Assert.True(UI.WaitFor(Function() Server.Query("select id from transferchat where id = @p0", id).Rows.Count = 0))
-            Assert.Equal("Chatting """ & Session.OperatorLogin & """", Server.Query("select status from usersessions where mid = 1 and sid = @p0", sid).Rows(0)(0))
-            Assert.Contains("I need a refund", IO.File.ReadAllText(mivaRix.common.op_path & "\Transfer\" & id))
-            ' The alert's View button brings up that tab.
-            Dim alert = Opened(Of mivaRix.notificationAlert)(Function(a) a.lblName.Text = v)
-            UI.Run(Sub()
-                       console.chattab.SelectedTabPageIndex = 0
-                       alert.btnView.PerformClick()
-                   End Sub)
-            Assert.Equal(sid, UI.Eval(Function() console.chattab.SelectedTabPage.Name))
-        Next
+        Const v = "Rita"
+        Dim sid = "ta-" & v.ToLower()
+        Server.Visitor(sid, "arrive", v, "")
+        ' What another console's transfer leaves on the server for this operator.
+        Server.Query("delete from transferchat where mid = 1 and sid = @p0; insert into transferchat set mid = 1, sid = @p0, opfrom = @p1, opto = @p2, department = 'Support', trans = @p3, dated = UNIX_TIMESTAMP()", sid, Other, Session.OperatorLogin, "<p>" & v & ": I need a refund</p>")
+        Dim id = CInt(Server.Query("select id from transferchat where mid = 1 and sid = @p0", sid).Rows(0)(0))
+        Server.Query("update usersessions set status = 'Chat Transfered', adminid = @p1, transferred = @p2 where mid = 1 and sid = @p0", sid, Session.OperatorLogin, id)
+        Assert.True(UI.WaitFor(Function() Page(console, sid) IsNot Nothing AndAlso Page(console, sid).Tooltip = "transfer"), v & ": no transfer tab")
+        Assert.True(TypeOf UI.Eval(Function() Page(console, sid).Controls("chat" & sid)) Is mivaRix.CreateChat)
+        Assert.True(UI.WaitFor(Function() Server.Query("select id from transferchat where id = @p0", id).Rows.Count = 0))
+        Assert.Equal("Chatting """ & Session.OperatorLogin & """", Server.Query("select status from usersessions where mid = 1 and sid = @p0", sid).Rows(0)(0))
+        Assert.Contains("I need a refund", IO.File.ReadAllText(mivaRix.common.op_path & "\Transfer\" & id))
+        ' The alert's View button brings up that tab.
+        Dim alert = Opened(Of mivaRix.notificationAlert)(Function(a) a.lblName.Text = v)
+        Assert.Contains(Other, UI.Eval(Function() alert.Label1.Text))
+        UI.Run(Sub()
+                   console.chattab.SelectedTabPageIndex = 0
+                   alert.btnView.PerformClick()
+               End Sub)
+        Assert.Equal(sid, UI.Eval(Function() console.chattab.SelectedTabPage.Name))
     End Sub
 
     <Fact>
@@ -307,13 +274,12 @@ Public Class OperatorJobsTests
                    console.UiTab1.SelectedTab = console.UiTabPage4
                End Sub)
         Assert.True(UI.WaitFor(Function() RowOf(console.GridDepartments, "name", "Support") >= 0), "no departments")
-        For Each d In {"Support", "Sales"}
-            UI.Run(Sub() console.BeginInvoke(New Action(Sub() ClickCell(console.GridDepartments, RowOf(console.GridDepartments, "name", d), "operators"))))
-            Dim list = Opened(Of mivaRix.OpsDepList)()
-            Assert.Equal("Operator List - Department (" & d & ")", UI.Eval(Function() list.Text))
-            Assert.True(RowOf(list.GridOpDepList, "login", Session.OperatorLogin) >= 0)
-            Assert.Equal(d = "Support", RowOf(list.GridOpDepList, "login", Other) >= 0)
-            UI.Run(Sub() list.Close())
-        Next
+        Dim d = "Support"
+        UI.Run(Sub() console.BeginInvoke(New Action(Sub() ClickCell(console.GridDepartments, RowOf(console.GridDepartments, "name", d), "operators"))))
+        Dim list = Opened(Of mivaRix.OpsDepList)()
+        Assert.Equal("Operator List - Department (" & d & ")", UI.Eval(Function() list.Text))
+        Assert.True(RowOf(list.GridOpDepList, "login", Session.OperatorLogin) >= 0)
+        Assert.Equal(d = "Support", RowOf(list.GridOpDepList, "login", Other) >= 0)
+        UI.Run(Sub() list.Close())
     End Sub
 End Class

@@ -6,24 +6,6 @@ Imports DevExpress.XtraTab
 Public Class RecordsJobsTests
     Private Const Flags As BindingFlags = BindingFlags.Instance Or BindingFlags.NonPublic
 
-    ''' <summary>The operator's local database; the report tables are in the report database.</summary>
-    Private Shared Function LocalQuery(sql As String, ParamArray values() As Object) As DataTable
-        Dim conn As New SqlCeConnection(If(sql.Contains("reports_"), "Data Source=" & mivaRix.common.op_path & "\Database\eprorpt.sdf", mivaRix.common.connString))
-        conn.Open()
-        Dim cmd As New SqlCeCommand(sql, conn)
-        For i = 0 To values.Length - 1
-            cmd.Parameters.AddWithValue("@p" & i, values(i))
-        Next
-        Dim ds As New DataSet
-        Call New SqlCeDataAdapter(cmd).Fill(ds, "t")
-        conn.Close()
-        Return If(ds.Tables.Count > 0, ds.Tables(0), Nothing)
-    End Function
-
-    Private Shared Function RowOf(grid As Janus.Windows.GridEX.GridEX, column As String, value As String) As Integer
-        Return UI.Eval(Function() Enumerable.Range(0, grid.RowCount).Where(Function(i) CStr(grid.GetRow(i).Cells(column).Value) = value).DefaultIfEmpty(-1).First())
-    End Function
-
     ''' <summary>Double-clicks the row, or clicks its link cell ("remove"), as the operator would.</summary>
     Private Shared Sub ClickRow(grid As Janus.Windows.GridEX.GridEX, row As Integer, Optional link As String = Nothing)
         UI.Run(Sub() GetType(DataGridView).GetMethod(If(link Is Nothing, "OnCellDoubleClick", "OnCellClick"), Flags).Invoke(grid.Controls.OfType(Of DataGridView)().First(),
@@ -327,7 +309,7 @@ Public Class RecordsJobsTests
         Dim page As Func(Of XtraTabPage) = Function() chat.chattab.TabPages.Cast(Of XtraTabPage)().FirstOrDefault(Function(p) p.Name = sid AndAlso p.Tooltip = "transfer")
         Assert.True(UI.WaitFor(Function() page() IsNot Nothing AndAlso CType(page().Controls("chat" & sid), mivaRix.CreateChat).refid.Text <> ""), "no transfer tab")
         UI.Run(Sub() chat.chattab.SelectedTabPage = page())
-        UI.Run(Sub() GetType(Control).GetMethod("OnClick", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(chat.btnReference, {EventArgs.Empty}))
+        UI.Run(Sub() UI.Click(chat.btnReference))
         Dim ref As mivaRix.LoadReferenceChat = Nothing
         Assert.True(UI.WaitFor(Function()
                                    ref = Application.OpenForms.OfType(Of mivaRix.LoadReferenceChat)().FirstOrDefault(Function(f) f.Visible)
@@ -337,7 +319,7 @@ Public Class RecordsJobsTests
         ' Without its file the window says so.
         IO.File.Delete(mivaRix.common.op_path & "\Transfer\" & id.ToString())
         UI.ClearMessages()
-        UI.Run(Sub() GetType(Control).GetMethod("OnClick", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(chat.btnReference, {EventArgs.Empty}))
+        UI.Run(Sub() UI.Click(chat.btnReference))
         Assert.Equal("Error : No Conversation Found", UI.LastMessage())
         UI.Run(Sub()
                    UI.OpenForm(Of mivaRix.LoadReferenceChat)().Close()

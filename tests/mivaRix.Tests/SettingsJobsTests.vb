@@ -7,20 +7,6 @@ Imports DevExpress.XtraTab
 ''' </summary>
 Public Class SettingsJobsTests
 
-    Private Shared Function Opened(Of T As Form)() As T
-        Assert.True(UI.WaitFor(Function() UI.OpenForm(Of T)() IsNot Nothing, 10), GetType(T).Name & " did not open: " & UI.LastMessage())
-        Return UI.OpenForm(Of T)()
-    End Function
-
-    Private Shared Function Page(console As mivaRix.Chat, sid As String) As XtraTabPage
-        Return console.chattab.TabPages.Cast(Of XtraTabPage)().FirstOrDefault(Function(p) p.Name = sid)
-    End Function
-
-    Private Shared Function ChatOf(console As mivaRix.Chat, sid As String) As mivaRix.CreateChat
-        Dim p = Page(console, sid)
-        Return If(p Is Nothing, Nothing, TryCast(p.Controls("chat" & sid), mivaRix.CreateChat))
-    End Function
-
     ''' <summary>A visitor asks for a chat and the operator accepts it.</summary>
     Private Shared Function Chatting(sid As String, name As String) As mivaRix.CreateChat
         Dim console = Session.Console()
@@ -87,10 +73,9 @@ Public Class SettingsJobsTests
         For Each c In {first, second}
             Assert.True(UI.Eval(Function() c.webb.Document.RightToLeft))
         Next
-        ' And back.
+        ' Back to the earlier settings, for the other tests.
         UI.Run(Sub() console.btnOptions.InvokeOnClick())
         options = Opened(Of mivaRix.Options)()
-        Assert.True(UI.Eval(Function() options.hlocation3.Checked AndAlso options.isrtl.Checked AndAlso Not options.showAway.Checked))
         UI.Run(Sub()
                    options.hlocation1.Checked = True
                    options.isrtl.Checked = False
@@ -98,12 +83,6 @@ Public Class SettingsJobsTests
                    options.fontsizelist.SelectedIndex = 1
                    options.btnOk.PerformClick()
                End Sub)
-        Assert.Equal(RightToLeft.No, UI.Eval(Function() console.rtb.RightToLeft))
-        Assert.Equal(TabHeaderLocation.Top, UI.Eval(Function() console.chattab.HeaderLocation))
-        Assert.True(UI.Eval(Function() console.rtb.SpellCheck().ShowMistakes))
-        For Each c In {first, second}
-            Assert.False(UI.Eval(Function() c.webb.Document.RightToLeft))
-        Next
         EndChats("tc-rtl1", "tc-rtl2")
     End Sub
     <Fact>

@@ -1,6 +1,8 @@
 Imports System.Threading
 Imports System.Reflection
 Imports MySqlConnector
+Imports System.Data.SqlServerCe
+Imports DevExpress.XtraTab
 
 <Assembly: CollectionBehavior(DisableTestParallelization:=True)>
 
@@ -111,6 +113,48 @@ Public Module UI
     End Function
 End Module
 
+''' <summary>Finding the program's windows, grid rows, chat tabs and local rows.</summary>
+Public Module Find
+    ''' <summary>The visible window of that type (and that fits where), once it has opened.</summary>
+    Public Function Opened(Of T As Form)(Optional where As Func(Of T, Boolean) = Nothing) As T
+        Dim found As T = Nothing
+        Assert.True(UI.WaitFor(Function()
+                                   found = Application.OpenForms.OfType(Of T)().FirstOrDefault(Function(f) f.Visible AndAlso (where Is Nothing OrElse where(f)))
+                                   Return found IsNot Nothing
+                               End Function, 20), GetType(T).Name & " did not open: " & UI.LastMessage())
+        Return found
+    End Function
+
+    ''' <summary>The record row whose cell shows the value, or -1.</summary>
+    Public Function RowOf(grid As Janus.Windows.GridEX.GridEX, column As String, value As String) As Integer
+        Return UI.Eval(Function() Enumerable.Range(0, grid.RowCount).Where(Function(i) grid.GetRow(i).RowType = Janus.Windows.GridEX.RowType.Record AndAlso grid.GetRow(i).Cells(column).Text = value).DefaultIfEmpty(-1).First())
+    End Function
+
+    ''' <summary>The visitor's chat tab; an open one before one closed earlier.</summary>
+    Public Function Page(console As mivaRix.Chat, sid As String) As XtraTabPage
+        Return console.chattab.TabPages.Cast(Of XtraTabPage)().Where(Function(p) p.Name = sid).OrderBy(Function(p) p.Tooltip = "chatisclosed").FirstOrDefault()
+    End Function
+
+    Public Function ChatOf(console As mivaRix.Chat, sid As String) As mivaRix.CreateChat
+        Dim p = Page(console, sid)
+        Return If(p Is Nothing, Nothing, TryCast(p.Controls("chat" & sid), mivaRix.CreateChat))
+    End Function
+
+    ''' <summary>The operator's local database; the report tables are in the report database.</summary>
+    Public Function LocalQuery(sql As String, ParamArray values() As Object) As DataTable
+        Dim conn As New SqlCeConnection(If(sql.Contains("reports_"), "Data Source=" & mivaRix.common.op_path & "\Database\eprorpt.sdf", mivaRix.common.connString))
+        conn.Open()
+        Dim cmd As New SqlCeCommand(sql, conn)
+        For i = 0 To values.Length - 1
+            cmd.Parameters.AddWithValue("@p" & i, values(i))
+        Next
+        Dim ds As New DataSet
+        Call New SqlCeDataAdapter(cmd).Fill(ds, "t")
+        conn.Close()
+        Return If(ds.Tables.Count > 0, ds.Tables(0), New DataTable)
+    End Function
+End Module
+
 ''' <summary>The seeded account of the stand-in server, and the console logged in through Login.</summary>
 Public Module Session
     Public Const Account As String = "demo"
@@ -138,8 +182,7 @@ Public Module Session
                    login.txtusername.Text = Account
                    login.txtoplogin.Text = OperatorLogin
                    login.txtoppass.Text = Password
-                   ' As a click does (PerformClick does nothing while Mono finds the button not selectable).
-                   GetType(Control).GetMethod("OnClick", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(login.btnLogin, {EventArgs.Empty})
+                   UI.Click(login.btnLogin)
                End Sub)
         Assert.True(UI.WaitFor(Function() UI.Forms.Chat.Visible AndAlso mivaRix.common.m_id <> "", 60), "the console did not open: " & UI.LastMessage())
         Return UI.Eval(Function() UI.Forms.Chat)

@@ -3,15 +3,6 @@ Imports DevExpress.XtraTab
 
 ''' <summary>Chatting with a visitor: request tab, accept, lines both ways, refuse, end (issue 10).</summary>
 Public Class VisitorChatTests
-    Private Shared Function Page(console As mivaRix.Chat, sid As String) As XtraTabPage
-        Return console.chattab.TabPages.Cast(Of XtraTabPage)().FirstOrDefault(Function(p) p.Name = sid)
-    End Function
-
-    Private Shared Function ChatOf(console As mivaRix.Chat, sid As String) As mivaRix.CreateChat
-        Dim p = Page(console, sid)
-        Return If(p Is Nothing, Nothing, TryCast(p.Controls("chat" & sid), mivaRix.CreateChat))
-    End Function
-
     Private Shared Function Status(sid As String) As String
         Return CStr(Server.Query("select status from usersessions where mid = 1 and sid = @p0", sid).Rows(0)(0))
     End Function

@@ -13,32 +13,6 @@ Public Class WindowsATests
         GetType(DataGridView).GetMethod("OnCellDoubleClick", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(dgv, {New DataGridViewCellEventArgs(0, index)})
     End Sub
 
-    ''' <summary>Clicks a button even where the toolkit finds it not selectable (a pop-up that
-    ''' never takes the focus), where PerformClick would do nothing.</summary>
-    Private Shared Sub Click(button As Button)
-        GetType(Button).GetMethod("OnClick", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(button, {EventArgs.Empty})
-    End Sub
-
-    Private Shared Function RowOf(grid As Janus.Windows.GridEX.GridEX, column As String, value As String) As Integer
-        For i = 0 To grid.RowCount - 1
-            If grid.GetRow(i).Cells(column).Text = value Then Return i
-        Next
-        Return -1
-    End Function
-
-    Private Shared Function LocalQuery(sql As String, ParamArray values() As Object) As DataTable
-        Dim conn As New SqlCeConnection(mivaRix.common.connString)
-        conn.Open()
-        Dim cmd As New SqlCeCommand(sql, conn)
-        For i = 0 To values.Length - 1
-            cmd.Parameters.AddWithValue("@p" & i, values(i))
-        Next
-        Dim ds As New DataSet
-        Call New SqlCeDataAdapter(cmd).Fill(ds, "t")
-        conn.Close()
-        Return If(ds.Tables.Count > 0, ds.Tables(0), Nothing)
-    End Function
-
     <Fact>
     Public Sub VisitorInfo_FromNewVisitorAlert_ShowsTheRowsDetails()
         Server.Visitor("h9a-info", "arrive", "Vera Info", "vera@example.org")
@@ -48,7 +22,7 @@ Public Class WindowsATests
                    Dim alert As New mivaRix.newVisitorAlert
                    CType(alert, Form).Show()
                    alert.snid.Text = "h9a-info"
-                   Click(alert.btnView)
+                   UI.Click(alert.btnView)
                    alert.Close()
                End Sub)
         Dim info = UI.OpenForm(Of mivaRix.VisitorInfo)()

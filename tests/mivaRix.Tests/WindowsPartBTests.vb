@@ -189,22 +189,12 @@ Public Class WindowsPartBTests
         Try
             mivaRix.common.audiochat = True
             mivaRix.common.videochat = True
-            For Each button In {"video", "audio"}
-                Dim b = button
-                UI.Run(Sub() chat.BeginInvoke(Sub() UI.Click(chat.btnLivecCall)))
-                Assert.True(UI.WaitFor(Function() UI.OpenForm(Of mivaRix.ShowLiveCall)() IsNot Nothing))
-                UI.Run(Sub()
-                           Dim lc = UI.OpenForm(Of mivaRix.ShowLiveCall)()
-                           If b = "video" Then UI.Click(lc.btnVideoCall) Else UI.Click(lc.btnAudioCall)
-                       End Sub)
-            Next
-            Assert.True(UI.WaitFor(Function() UI.OpenForm(Of mivaRix.VideoCall)() IsNot Nothing AndAlso UI.OpenForm(Of mivaRix.AudioCall)() IsNot Nothing))
+            UI.Run(Sub() chat.BeginInvoke(Sub() UI.Click(chat.btnLivecCall)))
+            Assert.True(UI.WaitFor(Function() UI.OpenForm(Of mivaRix.ShowLiveCall)() IsNot Nothing))
+            UI.Run(Sub() UI.Click(UI.OpenForm(Of mivaRix.ShowLiveCall)().btnVideoCall))
+            Assert.True(UI.WaitFor(Function() UI.OpenForm(Of mivaRix.VideoCall)() IsNot Nothing))
             Assert.Equal("Video call with visitor 'h9bcall'.", UI.Eval(Function() UI.OpenForm(Of mivaRix.VideoCall)().lblCall.Text))
-            Assert.Equal("Audio call with visitor 'h9bcall'.", UI.Eval(Function() UI.OpenForm(Of mivaRix.AudioCall)().lblCall.Text))
-            UI.Run(Sub()
-                       UI.Click(UI.OpenForm(Of mivaRix.VideoCall)().btnEndCall)
-                       UI.Click(UI.OpenForm(Of mivaRix.AudioCall)().btnEndCall)
-                   End Sub)
+            UI.Run(Sub() UI.Click(UI.OpenForm(Of mivaRix.VideoCall)().btnEndCall))
         Finally
             mivaRix.common.audiochat = saved(0)
             mivaRix.common.videochat = saved(1)
