@@ -46,6 +46,13 @@ Public Class ChatReport
         ' set in code.
         TabC.ShowTabs = False
         TabS.ShowTabHeader = DevExpress.Utils.DefaultBoolean.False
+        ' Mono leaves the grids' rows at the template's height, padding left out, and draws no text
+        ' in what the padding leaves of a row: the template makes room for the padding.
+        For Each page As Control In TabS.TabPages
+            For Each grid As DataGridView In page.Controls.OfType(Of DataGridView)()
+                grid.RowTemplate.Height += grid.DefaultCellStyle.Padding.Vertical
+            Next
+        Next
 
         Dim start_time As DateTime = DateTime.Now
 

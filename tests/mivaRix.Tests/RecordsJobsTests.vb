@@ -30,6 +30,17 @@ Public Class RecordsJobsTests
                    {New DataGridViewCellEventArgs(If(link Is Nothing, 0, grid.RootTable.Columns(link).Index), row)}))
     End Sub
 
+    ''' <summary>Whether the grid shows each cell's text, as dark pixels where the grid draws the cell.</summary>
+    Private Shared Function TextDrawn(grid As DataGridView) As Boolean
+        Dim bmp As New Bitmap(grid.Width, grid.Height)
+        grid.DrawToBitmap(bmp, New Rectangle(Point.Empty, grid.Size))
+        Return grid.Rows.Count > 1 AndAlso grid.Rows.Cast(Of DataGridViewRow).Where(Function(r) Not r.IsNewRow).SelectMany(Function(r) r.Cells.Cast(Of DataGridViewCell)).All(
+            Function(c)
+                Dim b = grid.GetCellDisplayRectangle(c.ColumnIndex, c.RowIndex, False)
+                Return Enumerable.Range(b.Left, b.Width).Any(Function(x) Enumerable.Range(b.Top, b.Height).Any(Function(y) bmp.GetPixel(x, y).GetBrightness() < 0.5))
+            End Function)
+    End Function
+
     ''' <summary>Runs the action with the message boxes answered Yes (a confirmation).</summary>
     Private Shared Sub Confirmed(action As Action)
         UI.Answer = DialogResult.Yes
@@ -303,6 +314,9 @@ Public Class RecordsJobsTests
                                       report.SimpleButton1.PerformClick()
                                   End Sub)
                            Assert.True(UI.WaitFor(Function() Not report.LoadDataBG.IsBusy AndAlso report.ScrollCtl.Controls.OfType(Of Panel).Any()))
+                           ' On screen: each part of the domain's row visible, inside the list's visible area.
+                           Assert.True(UI.Eval(Function() report.ScrollCtl.Controls.OfType(Of Panel).Single().Controls.Cast(Of Control).All(Function(c) c.Visible AndAlso c.Width > 0 AndAlso c.Height > 0 AndAlso
+                                                   report.ScrollCtl.ClientRectangle.Contains(report.ScrollCtl.RectangleToClient(c.RectangleToScreen(c.ClientRectangle))))), "domain row not on screen")
                            Return UI.Eval(Function() report.ScrollCtl.Controls.OfType(Of Panel).Single().Controls.OfType(Of Label).Select(Function(l) l.Text).ToArray())
                        End Function
         Assert.Equal({"www.demo.example", "7", "Chat Accept - 3 / Chat Declined - 0 / Chat Missed - 1 / Chat Invite - 1"}, overview(last - 60, last + 60))
@@ -311,6 +325,11 @@ Public Class RecordsJobsTests
         UI.Run(Sub() report.ScrollCtl.Controls.OfType(Of Panel).Single().Controls.OfType(Of DevExpress.XtraEditors.SimpleButton).Single().PerformClick())
         Assert.Equal(1, UI.Eval(Function() report.TabC.SelectedIndex))
         Assert.Equal({"Chrome 50.00%", "Firefox 50.00%"}, UI.Eval(Function() report.GridTopBrowsers.Rows.Cast(Of DataGridViewRow).Where(Function(r) Not r.IsNewRow).Select(Function(r) r.Cells(0).Value & " " & r.Cells(1).Value).OrderBy(Function(s) s).ToArray()))
+        Assert.True(UI.Eval(Function() TextDrawn(report.GridTopBrowsers)), "browsers not drawn")
+        UI.Run(Sub() report.ServiceType.SelectedValue = 2)
+        Assert.True(UI.Eval(Function() TextDrawn(report.GridTopCountry)), "countries not drawn")
+        UI.Run(Sub() report.ServiceType.SelectedValue = 6)
+        Assert.True(UI.Eval(Function() TextDrawn(report.GridTopExitPages)), "exit pages not drawn")
         UI.Run(Sub() report.ServiceType.SelectedValue = 9)
         Assert.Equal({"8", "5"}, UI.Eval(Function() {report.TotalChatAccept.Text, report.MyChatAccept.Text}))
         UI.Run(Sub() report.Close())
