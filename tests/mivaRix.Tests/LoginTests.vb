@@ -11,7 +11,8 @@ Public Class LoginTests
                                   login.txtoppass.Text = "x"
                                   login.btnLogin.PerformClick()
                                   Dim result = login.txtoplogin.Focused AndAlso login.Panel2.Dock <> DockStyle.Fill
-                                  login.Dispose()
+                                  ' Hidden, not closed: closing the Login window ends the program.
+                                  login.Hide()
                                   Return result
                               End Function)
         Assert.True(focused)
@@ -34,7 +35,7 @@ Public Class LoginTests
         Assert.Contains("password", UI.LastMessage(), StringComparison.OrdinalIgnoreCase)
         ' The "Connecting" overlay is back to its strip: the fields can be corrected.
         Assert.True(UI.Eval(Function() Not login.Panel2.RectangleToScreen(login.Panel2.ClientRectangle).IntersectsWith(login.txtoppass.RectangleToScreen(login.txtoppass.ClientRectangle))))
-        UI.Run(Sub() login.Dispose())
+        UI.Run(Sub() login.Hide())
     End Sub
 
     <Fact>

@@ -219,7 +219,7 @@ Public Class OperatorJobsTests
         mivaRix.My.Settings.ShowNtf1 = popup
         UI.Run(Sub()
                    console.chattab.SelectedTabPage = Page(console, sid)
-                   CType(Page(console, sid).Controls("chat" & sid), mivaRix.ViewQuestion).btnAccept.PerformClick()
+                   UI.Click(CType(Page(console, sid).Controls("chat" & sid), mivaRix.ViewQuestion).btnAccept)
                End Sub)
         Assert.True(UI.WaitFor(Function() TypeOf Page(console, sid).Controls("chat" & sid) Is mivaRix.CreateChat AndAlso console.split1.Panel2.Enabled), "chat not started")
         UI.Run(Sub()

@@ -16,7 +16,7 @@ Public Class SettingsJobsTests
         Assert.True(UI.WaitFor(Function() Page(console, sid) IsNot Nothing AndAlso Page(console, sid).Tooltip = "request"), "no request tab")
         UI.Run(Sub()
                    console.chattab.SelectedTabPage = Page(console, sid)
-                   CType(Page(console, sid).Controls("chat" & sid), mivaRix.ViewQuestion).btnAccept.PerformClick()
+                   UI.Click(CType(Page(console, sid).Controls("chat" & sid), mivaRix.ViewQuestion).btnAccept)
                End Sub)
         Assert.True(UI.WaitFor(Function() ChatOf(console, sid) IsNot Nothing AndAlso ChatOf(console, sid).invitereq.Text = "" AndAlso ChatOf(console, sid).webb.Document IsNot Nothing), "chat not started")
         Return UI.Eval(Function() ChatOf(console, sid))

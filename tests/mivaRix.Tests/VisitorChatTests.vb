@@ -24,7 +24,7 @@ Public Class VisitorChatTests
     End Function
 
     Private Shared Sub Accept(console As mivaRix.Chat, sid As String)
-        UI.Run(Sub() CType(Page(console, sid).Controls("chat" & sid), mivaRix.ViewQuestion).btnAccept.PerformClick())
+        UI.Run(Sub() UI.Click(CType(Page(console, sid).Controls("chat" & sid), mivaRix.ViewQuestion).btnAccept))
         Assert.True(UI.WaitFor(Function() ChatOf(console, sid) IsNot Nothing AndAlso ChatOf(console, sid).invitereq.Text = ""), "chat not started")
         ' Other requests arriving meanwhile may have taken the selection.
         UI.Run(Sub() console.chattab.SelectedTabPage = Page(console, sid))
@@ -96,7 +96,7 @@ Public Class VisitorChatTests
         mivaRix.My.MySettings.Default.ShowNtf1 = True
         Dim console = Ask(sid, "Ben")
         Assert.True(UI.WaitFor(Function() Application.OpenForms.OfType(Of mivaRix.newRequest)().Any(Function(f) f.Label2.Text = sid)), "no popup")
-        UI.Run(Sub() Application.OpenForms.OfType(Of mivaRix.newRequest)().First(Function(f) f.Label2.Text = sid).btnAcceptChat.PerformClick())
+        UI.Run(Sub() UI.Click(Application.OpenForms.OfType(Of mivaRix.newRequest)().First(Function(f) f.Label2.Text = sid).btnAcceptChat))
         Assert.True(UI.WaitFor(Function() ChatOf(console, sid) IsNot Nothing AndAlso ChatOf(console, sid).invitereq.Text = ""), "chat not started")
         Assert.Equal("Do you ship to Ben?", UI.Eval(Function() ChatOf(console, sid).display_question.Text))
         Server.Visitor(sid, "leave")
