@@ -1001,6 +1001,7 @@ Partial Class Chat
         '
         Me.txtSearchVisitor.Name = "txtSearchVisitor"
         Me.txtSearchVisitor.Size = New System.Drawing.Size(200, 27)
+        Me.txtSearchVisitor.TextBox.MinimumSize = New System.Drawing.Size(200, 0) 'Mono sizes the box to its text: empty, it had no width
         '
         'ToolStripSeparator13
         '

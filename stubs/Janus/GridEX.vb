@@ -1,6 +1,7 @@
 ' Stand-in for the Janus WinForms control library (Janus.Windows.GridEX): a grid that hosts a
 ' DataGridView and shows the rows of a DataTable, DataView or DataSet. Grouping only sorts
-' by the group columns; visual styles are accepted and ignored.
+' by the group columns (a row's RowIndex stays its DataRow's index in the table); visual styles
+' are accepted and ignored, but a cell's back colour shows, on a selected row too.
 Imports System.ComponentModel
 Imports System.Drawing
 Imports System.Windows.Forms
@@ -395,10 +396,13 @@ Namespace Janus.Windows.GridEX
             End Get
         End Property
 
-        ''' <summary>Position of the row in the grid, -1 once it is removed.</summary>
+        ''' <summary>Index of the row's DataRow in its table, as Janus gives the row's index in the
+        ''' data source (grouping moves the row in the grid, not there); -1 once it is removed.</summary>
         Public ReadOnly Property RowIndex As Integer
             Get
-                Return DgvRow.Index
+                Dim dr As DataRow = TryCast(DgvRow.Tag, DataRow)
+                If DgvRow.Index < 0 OrElse dr Is Nothing Then Return DgvRow.Index
+                Return dr.Table.Rows.IndexOf(dr)
             End Get
         End Property
 

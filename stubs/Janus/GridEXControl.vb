@@ -262,6 +262,9 @@ Namespace Janus.Windows.GridEX
         Friend Sub ApplyStyle(ByVal style As DataGridViewCellStyle, ByVal fs As GridEXFormatStyle)
             If fs Is Nothing Then Return
             style.BackColor = fs.BackColor
+            ' A back colour of its own shows on a selected row too, with the text in its usual colour.
+            style.SelectionBackColor = fs.BackColor
+            style.SelectionForeColor = If(fs.BackColor.IsEmpty, Color.Empty, dgv.DefaultCellStyle.ForeColor)
             If fs.FontBold = TriState.Default Then
                 style.Font = Nothing
             Else

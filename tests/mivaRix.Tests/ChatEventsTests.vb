@@ -46,6 +46,14 @@ Public Class ChatEventsTests
         Return UI.Eval(Function() Enumerable.Range(0, grid.RowCount).Where(Function(i) grid.GetRow(i).Cells(column).Text = value).DefaultIfEmpty(-1).First())
     End Function
 
+    ''' <summary>Types the text into the Visitors tab's search box and presses Enter.</summary>
+    Private Shared Sub SearchVisitors(chat As mivaRix.Chat, text As String)
+        UI.Run(Sub()
+                   chat.txtSearchVisitor.Text = text
+                   GetType(Control).GetMethod("OnKeyDown", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(chat.txtSearchVisitor.TextBox, {New KeyEventArgs(Keys.Enter)})
+               End Sub)
+    End Sub
+
     Private Shared Function Available() As String
         Dim t = Server.Query("select available, inchat from adminsessions where mid = 1 and adminid = @p0", Session.OperatorLogin)
         Return If(t.Rows.Count = 0, "", t.Rows(0)(0).ToString() & "/" & t.Rows(0)(1).ToString())
@@ -53,9 +61,31 @@ Public Class ChatEventsTests
 
     <Fact>
     Public Sub VisitorList_FillsAndChatRequestsArrive()
+        Server.Visitor("h11-first", "arrive", "Fred First")
+        ' Grouped by status, this visitor's row shows after Rita's but comes before it in the data.
+        Server.Visitor("h11-refused", "arrive", "Rolf Refused")
+        Server.Visitor("h11-refused", "cancel")
         Server.Visitor("h11-req", "arrive", "Rita Request")
         Dim chat = Session.Console()
-        Assert.True(UI.WaitFor(Function() chat.GetQuickRowIndexes("h11-req") <> -1), "the visitor is not listed")
+        Dim grid = chat.VisitorsGrid
+        Assert.True(UI.WaitFor(Function() RowOf(grid, "sid", "h11-first") <> -1 AndAlso RowOf(grid, "sid", "h11-first") < RowOf(grid, "sid", "h11-req")), "the visitors are not listed")
+        ' The Visitors tab's search box: Enter turns the cells holding the text yellow and puts their rows first.
+        UI.Run(Sub() chat.UiTab1.SelectedTab = chat.UiTabPage2)
+        Assert.True(UI.Eval(Function() chat.txtSearchVisitor.TextBox.Visible AndAlso chat.txtSearchVisitor.TextBox.Width >= 100), "the search box cannot be seen")
+        Dim shown = Function(sid As String, column As String) UI.Eval(Function()
+                                                                           Dim dgv = grid.Controls.OfType(Of DataGridView)().First()
+                                                                           Dim cell = dgv.Rows(RowOf(grid, "sid", sid)).Cells(column)
+                                                                           Return If(cell.Selected, cell.InheritedStyle.SelectionBackColor, cell.InheritedStyle.BackColor)
+                                                                       End Function)
+        SearchVisitors(chat, "rita request")
+        Assert.True(UI.WaitFor(Function() RowOf(grid, "sid", "h11-req") = 0 AndAlso shown("h11-req", "name") = Color.Yellow, 10), "the match is not first and yellow: row " & RowOf(grid, "sid", "h11-req") & ", " & shown("h11-req", "name").ToString())
+        Assert.NotEqual(Color.Yellow, shown("h11-req", "email"))
+        Assert.NotEqual(Color.Yellow, shown("h11-first", "name"))
+        ' An emptied box gives the plain list back.
+        SearchVisitors(chat, "")
+        Assert.True(UI.WaitFor(Function() RowOf(grid, "sid", "h11-first") < RowOf(grid, "sid", "h11-req") AndAlso shown("h11-req", "name") <> Color.Yellow, 10), "the list stays filtered")
+        Server.Visitor("h11-first", "leave")
+        Server.Visitor("h11-refused", "leave")
         Server.Visitor("h11-req", "ask", "Can you help?", "1")
         Assert.True(UI.WaitFor(Function() chat.chattab.TabPages.Cast(Of DevExpress.XtraTab.XtraTabPage).Any(Function(p) p.Name = "h11-req" AndAlso p.Tooltip = "request")), "no request tab")
         Server.Visitor("h11-req", "leave")

@@ -60,6 +60,7 @@ Public Class WindowsATests
         Assert.Equal("Firefox 115", details("Browser"))
         Assert.Equal("Germany", details("Country"))
         Assert.Equal("live chat", details("Keywords"))
+        Assert.Equal("http://search.example/?q=live+chat", details("Referer"))
         Assert.Matches("^\d\d:\d\d:\d\d$", details("Time on Site"))
         Assert.Equal("details", UI.Eval(Function() info.TextBox1.Text))
         ' A row that is no longer there opens an empty window saying so.
