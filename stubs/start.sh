@@ -44,10 +44,11 @@ fi
 [ "$1" = --server-only ] && exit 0
 
 # The console. The update's restart step moves the new build to the folder in Temp (as on
-# Windows) and starts it there: it finds its libraries here (MONO_PATH), and this script waits
-# for it too before it stops the server.
+# Windows) and starts it there: it finds its libraries here (MONO_PATH) and its Mono settings
+# beside it, and this script waits for it too before it stops the server.
 [ -n "$STARTED" ] && trap stop_server EXIT
 cd "$ROOT/src/bin/Debug/net48"
 export MONO_IOMAP=all MONO_BROWSER_ENGINE=webkit Temp=${Temp:-${TMPDIR:-/tmp}} MONO_PATH=$PWD
+cp mivaRix.exe.config "$Temp/"
 if [ -z "$DISPLAY" ]; then XVFB="xvfb-run -a"; else XVFB=; fi
 $XVFB bash -c 'mono mivaRix.exe; while pgrep -f "$Temp/mivaRix.exe" >/dev/null; do sleep 2; done'
