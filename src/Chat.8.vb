@@ -171,7 +171,9 @@ Partial Public Class Chat
                 UnderlineToolStripButton.PerformClick()
             ElseIf (e.Control = True AndAlso e.KeyCode = Keys.A) Then
                 e.SuppressKeyPress = True
-                rtb.Select(0, rtb.Text.Length)
+                ' Mono's RichTextBox keeps the length of a Select(0, length) after the text is
+                ' deleted, and the box's font and colour then can't be read: SelectAll instead.
+                rtb.SelectAll()
             ElseIf (e.KeyCode = Keys.Enter) Then
                 e.SuppressKeyPress = True
                 sendNow()

@@ -78,6 +78,17 @@ Namespace DevExpress.XtraTab
 
         Public Property Tooltip As String = ""
         Public Property TooltipTitle As String = ""
+
+        ''' <summary>The focus leaves a page before it is removed: Mono's TabControl, moving the focus out
+        ''' of a removed page, reads its selected page at the removed page's index, which fails.</summary>
+        Friend Sub LeaveFocus()
+            If ContainsFocus AndAlso Owner IsNot Nothing Then Owner.Focus()
+        End Sub
+
+        Protected Overrides Sub Dispose(disposing As Boolean)
+            If disposing Then LeaveFocus()
+            MyBase.Dispose(disposing)
+        End Sub
         Public ReadOnly Property Appearance As New PageAppearance
 
         Public Property Image As Image
@@ -139,11 +150,13 @@ Namespace DevExpress.XtraTab
         End Sub
 
         Public Sub Remove(page As XtraTabPage)
+            page.LeaveFocus()
             owner.BasePages.Remove(page)
             owner.CheckSelection()
         End Sub
 
         Public Sub RemoveAt(index As Integer)
+            Item(index).LeaveFocus()
             owner.BasePages.RemoveAt(index)
             owner.CheckSelection()
         End Sub
@@ -249,7 +262,6 @@ Namespace DevExpress.XtraTab
         Public Property SelectedTabPage As XtraTabPage
             Get
                 If _changing Then Return _lastPage
-                If SelectedIndex >= BasePages.Count Then Return Nothing
                 Return TryCast(SelectedTab, XtraTabPage)
             End Get
             Set(value As XtraTabPage)
@@ -279,8 +291,6 @@ Namespace DevExpress.XtraTab
         ''' switched); Cancel switches back.
         ''' </summary>
         Friend Sub CheckSelection()
-            ' Mono's TabControl can keep a removed page's index as its selection.
-            If SelectedIndex >= BasePages.Count Then SelectedIndex = BasePages.Count - 1
             Dim page As XtraTabPage = TryCast(SelectedTab, XtraTabPage)
             If page Is _lastPage OrElse _changing Then Return
             If _lastPage IsNot Nothing AndAlso BasePages.Contains(_lastPage) Then

@@ -233,13 +233,7 @@ Public Class ChatEventsTests
     Public Sub Session_TrayAndLogoutButtons()
         Dim chat = Session.Console()
         ' Logging out waits until every chat tab is closed: those of earlier tests go first.
-        UI.Run(Sub()
-                   While chat.chattab.TabPages.Count > 0
-                       Dim page = chat.chattab.TabPages(0)
-                       chat.chattab.TabPages.Remove(page)
-                       page.Dispose()
-                   End While
-               End Sub)
+        Session.CloseTabs(chat)
         Click(chat.btnMoveTray)
         Assert.False(UI.Eval(Function() chat.Visible))
         UI.Run(Sub() chat.ShowConsoleToolStripMenuItem.PerformClick())
@@ -255,9 +249,7 @@ Public Class ChatEventsTests
                 Assert.True(UI.WaitFor(Function() UI.LastMessage() = ask.Item2, 10), "asked: " & UI.LastMessage())
                 Assert.True(UI.Eval(Function() chat.Visible) AndAlso mivaRix.common.m_id <> "")
             Next
-            UI.Answer = DialogResult.Yes
-            UI.Run(Sub() chat.BeginInvoke(New Action(AddressOf chat.btnLogout.InvokeOnClick)))
-            Assert.True(UI.WaitFor(Function() mivaRix.common.m_id = "" AndAlso Application.OpenForms.OfType(Of mivaRix.Login)().Any(Function(f) f.Visible), 20), "not logged out")
+            Session.Logout()
             Assert.True(UI.WaitFor(Function() Available() = "", 10))
         Finally
             UI.Answer = DialogResult.OK

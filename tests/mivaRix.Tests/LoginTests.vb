@@ -2,6 +2,7 @@
 Public Class LoginTests
     <Fact>
     Public Sub AnEmptyFieldTakesTheFocusAndSendsNothing()
+        Session.Logout()
         UI.ClearMessages()
         Dim focused = UI.Eval(Function()
                                   Dim login As New mivaRix.Login
@@ -21,6 +22,7 @@ Public Class LoginTests
 
     <Fact>
     Public Sub AWrongPasswordShowsTheServersRefusal()
+        Session.Logout()
         UI.ClearMessages()
         Dim login As mivaRix.Login = Nothing
         UI.Run(Sub()

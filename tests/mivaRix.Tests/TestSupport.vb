@@ -187,6 +187,34 @@ Public Module Session
         Assert.True(UI.WaitFor(Function() UI.Forms.Chat.Visible AndAlso mivaRix.common.m_id <> "", 60), "the console did not open: " & UI.LastMessage())
         Return UI.Eval(Function() UI.Forms.Chat)
     End Function
+
+    ''' <summary>Closes the console's chat tabs (logging out waits until there are none).</summary>
+    Public Sub CloseTabs(chat As mivaRix.Chat)
+        UI.Run(Sub()
+                   While chat.chattab.TabPages.Count > 0
+                       Dim page = chat.chattab.TabPages(0)
+                       chat.chattab.TabPages.Remove(page)
+                       page.Dispose()
+                   End While
+               End Sub)
+    End Sub
+
+    ''' <summary>
+    ''' Logs out as the Logout button does. A Login window shown clears the session, so tests of
+    ''' the Login window begin logged out, as the program shows it.
+    ''' </summary>
+    Public Sub Logout()
+        Dim chat = UI.OpenForm(Of mivaRix.Chat)()
+        If chat Is Nothing OrElse mivaRix.common.m_id = "" Then Return
+        CloseTabs(chat)
+        UI.Answer = DialogResult.Yes
+        Try
+            UI.Run(Sub() chat.BeginInvoke(New Action(AddressOf chat.btnLogout.InvokeOnClick)))
+            Assert.True(UI.WaitFor(Function() mivaRix.common.m_id = "" AndAlso Application.OpenForms.OfType(Of mivaRix.Login)().Any(Function(f) f.Visible), 20), "not logged out")
+        Finally
+            UI.Answer = DialogResult.OK
+        End Try
+    End Sub
 End Module
 
 ''' <summary>The stand-in server's MariaDB database, and a website visitor played on it.</summary>

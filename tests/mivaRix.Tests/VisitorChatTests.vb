@@ -58,10 +58,10 @@ Public Class VisitorChatTests
         Send(console, "   ")
         Threading.Thread.Sleep(3000)
         Assert.Equal(1, OperatorLines(sid).Count)
-        ' Ctrl+A, then Delete empties the box as Backspace does.
+        ' Ctrl+A, then Delete empties the box.
         UI.Run(Sub()
                    console.rtb.Text = "draft"
-                   console.rtb.SelectAll()
+                   GetType(Control).GetMethod("OnKeyDown", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(console.rtb, {New KeyEventArgs(Keys.Control Or Keys.A)})
                    GetType(RichTextBox).GetMethod("WndProc", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(console.rtb, {Message.Create(console.rtb.Handle, &H100, New IntPtr(Keys.Delete), IntPtr.Zero)})
                End Sub)
         Assert.Equal("", UI.Eval(Function() console.rtb.Text))
@@ -119,10 +119,18 @@ Public Class VisitorChatTests
                End Sub)
         Assert.True(UI.WaitFor(Function() ChatOf(console, "h10-carl") IsNot Nothing), "no invitation")
         Ask(sid, "Cleo")
-        UI.Run(Sub() CType(Page(console, sid).Controls("chat" & sid), mivaRix.ViewQuestion).btnRefuse.PerformClick())
+        UI.Run(Sub()
+                   Dim refuse = CType(Page(console, sid).Controls("chat" & sid), mivaRix.ViewQuestion).btnRefuse
+                   ' Pressed as a person presses it: the focus is on the button.
+                   console.Activate()
+                   refuse.Focus()
+                   Assert.True(refuse.Focused, "not focused")
+                   UI.Click(refuse)
+               End Sub)
         Assert.True(UI.WaitFor(Function() Page(console, sid) Is Nothing), "tab not dropped")
         Assert.Equal("Chat Refused", Status(sid))
         Assert.True(UI.WaitFor(Function() console.chattab.SelectedTabPage IsNot Nothing), "no tab selected")
+        Assert.Null(UI.OpenForm(Of mivaRix.SendReport)())
         CloseTab(console, "h10-carl")
     End Sub
 
