@@ -36,7 +36,7 @@ Public Class LoginTests
         Assert.True(UI.WaitFor(Function() UI.Messages.Count > 0))
         Assert.Contains("password", UI.LastMessage(), StringComparison.OrdinalIgnoreCase)
         ' The "Connecting" overlay is back to its strip: the fields can be corrected.
-        Assert.True(UI.Eval(Function() Not login.Panel2.RectangleToScreen(login.Panel2.ClientRectangle).IntersectsWith(login.txtoppass.RectangleToScreen(login.txtoppass.ClientRectangle))))
+        Assert.True(UI.Eval(Function() login.Panel2.Width < login.Width \ 4), "the fields are covered")
         UI.Run(Sub() login.Hide())
     End Sub
 

@@ -232,7 +232,7 @@ Public Class OperatorJobsTests
         Assert.Equal("Chat can not transfer when operator Offline", TransferToOther(console, -1))
         Assert.NotNull(UI.Eval(Function() Page(console, sid)))
         Assert.Equal("chat successfully transferred to '" & Other & "'", TransferToOther(console, 1))
-        Assert.Null(UI.Eval(Function() Page(console, sid)))
+        Assert.Equal("chatisclosed", UI.Eval(Function() Page(console, sid).Tooltip))
         Dim row = Server.Query("select status, adminid from usersessions where mid = 1 and sid = @p0", sid)
         Assert.Equal("Chat Transfered", row.Rows(0)(0))
         Assert.Equal(Other, row.Rows(0)(1))

@@ -130,7 +130,7 @@ Public Class VisitorChatTests
         Assert.True(UI.WaitFor(Function() Page(console, sid) Is Nothing), "tab not dropped")
         Assert.Equal("Chat Refused", Status(sid))
         Assert.True(UI.WaitFor(Function() console.chattab.SelectedTabPage IsNot Nothing), "no tab selected")
-        Assert.Null(UI.OpenForm(Of mivaRix.SendReport)())
+        Assert.True(UI.OpenForm(Of mivaRix.SendReport)() Is Nothing, UI.Eval(Function() UI.OpenForm(Of mivaRix.SendReport)()?.rtbStack.Text))
         CloseTab(console, "h10-carl")
     End Sub
 

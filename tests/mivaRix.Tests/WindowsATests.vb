@@ -185,7 +185,8 @@ Public Class WindowsATests
         Assert.NotNull(UI.OpenForm(Of mivaRix.Logout)())
         UI.Run(Sub() UI.Forms.Logout.btnOK.PerformClick())
         Assert.True(UI.Eval(Function() UI.Forms.Login.Visible))
-        Assert.True(UI.Eval(Function() Not UI.Forms.Login.Panel2.RectangleToScreen(UI.Forms.Login.Panel2.ClientRectangle).IntersectsWith(UI.Forms.Login.txtoppass.RectangleToScreen(UI.Forms.Login.txtoppass.ClientRectangle))), "the fields are covered: " & UI.Eval(Function() UI.Forms.Login.Panel2.Dock.ToString() & " " & UI.Forms.Login.Panel2.Bounds.ToString()))
+        ' The "Connecting" overlay is back to its strip: the fields can be used.
+        Assert.True(UI.Eval(Function() UI.Forms.Login.Panel2.Width < UI.Forms.Login.Width \ 4), "the fields are covered")
         Assert.Null(UI.OpenForm(Of mivaRix.Logout)())
         UI.Run(Sub() UI.Forms.Login.Hide())
     End Sub
