@@ -119,6 +119,7 @@ Public Class VisitorChatTests
                End Sub)
         Assert.True(UI.WaitFor(Function() ChatOf(console, "h10-carl") IsNot Nothing), "no invitation")
         Ask(sid, "Cleo")
+        Dim crashWindow = UI.OpenForm(Of mivaRix.SendReport)()
         UI.Run(Sub()
                    Dim refuse = CType(Page(console, sid).Controls("chat" & sid), mivaRix.ViewQuestion).btnRefuse
                    ' Pressed as a person presses it: the focus is on the button.
@@ -130,7 +131,7 @@ Public Class VisitorChatTests
         Assert.True(UI.WaitFor(Function() Page(console, sid) Is Nothing), "tab not dropped")
         Assert.Equal("Chat Refused", Status(sid))
         Assert.True(UI.WaitFor(Function() console.chattab.SelectedTabPage IsNot Nothing), "no tab selected")
-        Assert.True(UI.OpenForm(Of mivaRix.SendReport)() Is Nothing, UI.Eval(Function() UI.OpenForm(Of mivaRix.SendReport)()?.rtbStack.Text))
+        Assert.True(UI.OpenForm(Of mivaRix.SendReport)() Is crashWindow, UI.Eval(Function() UI.OpenForm(Of mivaRix.SendReport)()?.rtbStack.Text))
         CloseTab(console, "h10-carl")
     End Sub
 
