@@ -539,8 +539,11 @@ Partial Public Class Chat
         ' internet-status and idle loops at their next pass.
         Dim myDelegate As New LogoutApplicationDo_Del(AddressOf LogoutApplicationDo_sub)
         Me.Invoke(myDelegate)
-        Me.Close()
-        Me.Dispose()
+        ' On the UI thread too: Mono's controls break when disposed from another thread.
+        Me.Invoke(New MethodInvoker(Sub()
+                                        Me.Close()
+                                        Me.Dispose()
+                                    End Sub))
     End Sub
     Private Sub LogoutApplicationDo_sub()
         Dim wu As String = "Operator " + oName + " left operator console"

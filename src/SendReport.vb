@@ -63,9 +63,10 @@ Public Class SendReport
         Application.Exit()
     End Sub
     ''' <summary>
-    ''' Closing the form by any route ends the whole application.
+    ''' Closing the form by any route ends the whole application (once it has closed: Mono's
+    ''' Application.Exit raises FormClosing again, endlessly).
     ''' </summary>
-    Private Sub SendReport_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
+    Private Sub SendReport_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
         Application.Exit()
     End Sub
 End Class

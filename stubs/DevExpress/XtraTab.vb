@@ -78,17 +78,6 @@ Namespace DevExpress.XtraTab
 
         Public Property Tooltip As String = ""
         Public Property TooltipTitle As String = ""
-
-        ''' <summary>The focus leaves a page before it is removed: Mono's TabControl, moving the focus out
-        ''' of a removed page, reads its selected page at the removed page's index, which fails.</summary>
-        Friend Sub LeaveFocus()
-            If ContainsFocus AndAlso Owner IsNot Nothing Then Owner.Focus()
-        End Sub
-
-        Protected Overrides Sub Dispose(disposing As Boolean)
-            If disposing Then LeaveFocus()
-            MyBase.Dispose(disposing)
-        End Sub
         Public ReadOnly Property Appearance As New PageAppearance
 
         Public Property Image As Image
@@ -150,13 +139,11 @@ Namespace DevExpress.XtraTab
         End Sub
 
         Public Sub Remove(page As XtraTabPage)
-            page.LeaveFocus()
             owner.BasePages.Remove(page)
             owner.CheckSelection()
         End Sub
 
         Public Sub RemoveAt(index As Integer)
-            Item(index).LeaveFocus()
             owner.BasePages.RemoveAt(index)
             owner.CheckSelection()
         End Sub
@@ -279,6 +266,14 @@ Namespace DevExpress.XtraTab
                 SelectedIndex = value
             End Set
         End Property
+
+        ''' <summary>
+        ''' Removing the page that holds the focus moves the focus here before Mono's TabControl has
+        ''' moved its selection off the removed page; reading the selected page then would fail.
+        ''' </summary>
+        Protected Overrides Sub OnEnter(e As EventArgs)
+            If SelectedIndex < BasePages.Count Then MyBase.OnEnter(e)
+        End Sub
 
         Protected Overrides Sub OnSelectedIndexChanged(e As EventArgs)
             MyBase.OnSelectedIndexChanged(e)

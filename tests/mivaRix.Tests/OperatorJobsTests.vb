@@ -211,17 +211,7 @@ Public Class OperatorJobsTests
     Public Sub Transfer_SaysWhyNotOrClosesTheTabAndKeepsTheTranscript()
         Const sid = "ta-tom"
         Dim console = Session.Console()
-        Dim popup = mivaRix.My.Settings.ShowNtf1
-        mivaRix.My.Settings.ShowNtf1 = False
-        Server.Visitor(sid, "arrive", "Tom", "tom@example.org")
-        Server.Visitor(sid, "ask", "Where is my parcel?", "0")
-        Assert.True(UI.WaitFor(Function() Page(console, sid) IsNot Nothing AndAlso Page(console, sid).Tooltip = "request"), "no request tab")
-        mivaRix.My.Settings.ShowNtf1 = popup
-        UI.Run(Sub()
-                   console.chattab.SelectedTabPage = Page(console, sid)
-                   UI.Click(CType(Page(console, sid).Controls("chat" & sid), mivaRix.ViewQuestion).btnAccept)
-               End Sub)
-        Assert.True(UI.WaitFor(Function() TypeOf Page(console, sid).Controls("chat" & sid) Is mivaRix.CreateChat AndAlso console.split1.Panel2.Enabled), "chat not started")
+        Session.Chatting(sid, "Tom")
         UI.Run(Sub()
                    console.rtb.Text = "Let me look"
                    console.sendBtn.PerformClick()

@@ -7,34 +7,10 @@ Imports DevExpress.XtraTab
 ''' </summary>
 Public Class SettingsJobsTests
 
-    ''' <summary>A visitor asks for a chat and the operator accepts it.</summary>
-    Private Shared Function Chatting(sid As String, name As String) As mivaRix.CreateChat
-        Dim console = Session.Console()
-        mivaRix.My.Settings.ShowNtf1 = False
-        Server.Visitor(sid, "arrive", name)
-        Server.Visitor(sid, "ask", "Hello?", "0")
-        Assert.True(UI.WaitFor(Function() Page(console, sid) IsNot Nothing AndAlso Page(console, sid).Tooltip = "request"), "no request tab")
-        UI.Run(Sub()
-                   console.chattab.SelectedTabPage = Page(console, sid)
-                   UI.Click(CType(Page(console, sid).Controls("chat" & sid), mivaRix.ViewQuestion).btnAccept)
-               End Sub)
-        Assert.True(UI.WaitFor(Function() ChatOf(console, sid) IsNot Nothing AndAlso ChatOf(console, sid).invitereq.Text = "" AndAlso ChatOf(console, sid).webb.Document IsNot Nothing), "chat not started")
-        Return UI.Eval(Function() ChatOf(console, sid))
-    End Function
-
-    ''' <summary>Ends the chats as the tab's close button does, so that no other test finds them.</summary>
-    Private Shared Sub EndChats(ParamArray sids() As String)
-        Dim console = Session.Console()
-        For Each sid In sids
-            UI.Run(Sub() If Page(console, sid) IsNot Nothing Then GetType(mivaRix.Chat).GetMethod("ChattabCloseButtonClick", BindingFlags.NonPublic Or BindingFlags.Instance).
-                       Invoke(console, {console.chattab, New ClosePageButtonEventArgs(Page(console, sid))}))
-        Next
-    End Sub
-
     <Fact>
     Public Sub Options_ShowsSavesAndPushesTheSettingsToTheConsole()
-        Dim first = Chatting("tc-rtl1", "Rita")
-        Dim second = Chatting("tc-rtl2", "Rolf")
+        Dim first = Session.Chatting("tc-rtl1", "Rita")
+        Dim second = Session.Chatting("tc-rtl2", "Rolf")
         Dim console = Session.Console()
         UI.Run(Sub()
                    mivaRix.My.Settings.ShowAway = True
@@ -83,7 +59,7 @@ Public Class SettingsJobsTests
                    options.fontsizelist.SelectedIndex = 1
                    options.btnOk.PerformClick()
                End Sub)
-        EndChats("tc-rtl1", "tc-rtl2")
+        Session.EndChats("tc-rtl1", "tc-rtl2")
     End Sub
     <Fact>
     Public Sub ResetSettings_BringsBackTheDefaultsAndKeepsThemWhenSaved()
@@ -113,7 +89,7 @@ Public Class SettingsJobsTests
 
     <Fact>
     Public Sub Dictionaries_DownloadAndRemove_ThenTheChosenDictionaryChecksTheChatInput()
-        Chatting("tc-spell", "Sam")
+        Session.Chatting("tc-spell", "Sam")
         Dim console = Session.Console()
         Dim folder = IO.Path.Combine(mivaRix.common.appPath, "dictionary")
         Dim usDic = IO.Path.Combine(folder, "en_US.dic")
@@ -182,7 +158,7 @@ Public Class SettingsJobsTests
                    dicts.Close()
                    options.btnOk.PerformClick()
                End Sub)
-        EndChats("tc-spell")
+        Session.EndChats("tc-spell")
     End Sub
     <Fact>
     Public Sub Feedback_RatingsAndCommentReachTheServer()
@@ -327,8 +303,8 @@ Public Class SettingsJobsTests
     End Sub
     <Fact>
     Public Sub NewMessageAlert_ALineInAnotherTabAlertsAndViewGoesThere()
-        Dim talking = Chatting("tc-alert1", "Alma")
-        Chatting("tc-alert2", "Bert")
+        Dim talking = Session.Chatting("tc-alert1", "Alma")
+        Session.Chatting("tc-alert2", "Bert")
         Dim console = Session.Console()
         mivaRix.My.Settings.showNtf2 = True
         Assert.Equal("tc-alert2", UI.Eval(Function() console.chattab.SelectedTabPage.Name))
@@ -339,6 +315,6 @@ Public Class SettingsJobsTests
         UI.Run(Sub() Raise(alert.btnview, "OnClick", EventArgs.Empty))
         Assert.Equal("tc-alert1", UI.Eval(Function() console.chattab.SelectedTabPage.Name))
         Assert.True(UI.Eval(Function() alert.IsDisposed))
-        EndChats("tc-alert1", "tc-alert2")
+        Session.EndChats("tc-alert1", "tc-alert2")
     End Sub
 End Class

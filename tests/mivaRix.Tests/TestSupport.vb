@@ -188,6 +188,30 @@ Public Module Session
         Return UI.Eval(Function() UI.Forms.Chat)
     End Function
 
+    ''' <summary>A visitor asks for a chat and the operator accepts it.</summary>
+    Public Function Chatting(sid As String, name As String) As mivaRix.CreateChat
+        Dim console = Session.Console()
+        mivaRix.My.Settings.ShowNtf1 = False
+        Server.Visitor(sid, "arrive", name)
+        Server.Visitor(sid, "ask", "Hello?", "0")
+        Assert.True(UI.WaitFor(Function() Page(console, sid) IsNot Nothing AndAlso Page(console, sid).Tooltip = "request"), "no request tab")
+        UI.Run(Sub()
+                   console.chattab.SelectedTabPage = Page(console, sid)
+                   UI.Click(CType(Page(console, sid).Controls("chat" & sid), mivaRix.ViewQuestion).btnAccept)
+               End Sub)
+        Assert.True(UI.WaitFor(Function() ChatOf(console, sid) IsNot Nothing AndAlso ChatOf(console, sid).invitereq.Text = "" AndAlso ChatOf(console, sid).webb.Document IsNot Nothing), "chat not started")
+        Return UI.Eval(Function() ChatOf(console, sid))
+    End Function
+
+    ''' <summary>Ends the chats as the tab's close button does, so that no other test finds them.</summary>
+    Public Sub EndChats(ParamArray sids() As String)
+        Dim console = Session.Console()
+        For Each sid In sids
+            UI.Run(Sub() If Page(console, sid) IsNot Nothing Then GetType(mivaRix.Chat).GetMethod("ChattabCloseButtonClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).
+                       Invoke(console, {console.chattab, New DevExpress.XtraTab.ClosePageButtonEventArgs(Page(console, sid))}))
+        Next
+    End Sub
+
     ''' <summary>Closes the console's chat tabs (logging out waits until there are none).</summary>
     Public Sub CloseTabs(chat As mivaRix.Chat)
         UI.Run(Sub()

@@ -31,11 +31,6 @@ Public Class VisitorChatTests
         Assert.True(UI.Eval(Function() console.split1.Panel2.Enabled), "no input")
     End Sub
 
-    Private Shared Sub CloseTab(console As mivaRix.Chat, sid As String)
-        UI.Run(Sub() GetType(mivaRix.Chat).GetMethod("ChattabCloseButtonClick", BindingFlags.NonPublic Or BindingFlags.Instance).
-                   Invoke(console, {console.chattab, New ClosePageButtonEventArgs(Page(console, sid))}))
-    End Sub
-
     Private Shared Sub Send(console As mivaRix.Chat, text As String)
         UI.Run(Sub()
                    console.rtb.Text = text
@@ -73,7 +68,7 @@ Public Class VisitorChatTests
         Assert.True(UI.WaitFor(Function() ChatOf(console, sid).webb.Controls.OfType(Of TextBox)().Any(Function(t) t.Visible AndAlso
             t.Text.Contains("Anna:") AndAlso t.Text.Contains("Yes, to Berlin?") AndAlso Not t.Text.Contains("<"))), "visitor line not on the screen")
 
-        CloseTab(console, sid)
+        Session.EndChats(sid)
         Assert.Null(UI.Eval(Function() Page(console, sid)))
         Assert.True(UI.WaitFor(Function() Status(sid) = "Browsing"), "chat not ended on the server")
         Dim archived = UI.Eval(Function()
@@ -103,7 +98,7 @@ Public Class VisitorChatTests
         Assert.True(UI.WaitFor(Function() Page(console, sid).Tooltip = "chatisclosed"), "tab not closed")
         Assert.False(UI.Eval(Function() console.split1.Panel2.Enabled))
         Assert.Equal("", UI.Eval(Function() ChatOf(console, sid).sidbox.Text))
-        CloseTab(console, sid)
+        Session.EndChats(sid)
     End Sub
 
     <Fact>
@@ -132,7 +127,7 @@ Public Class VisitorChatTests
         Assert.Equal("Chat Refused", Status(sid))
         Assert.True(UI.WaitFor(Function() console.chattab.SelectedTabPage IsNot Nothing), "no tab selected")
         Assert.True(UI.OpenForm(Of mivaRix.SendReport)() Is crashWindow, UI.Eval(Function() UI.OpenForm(Of mivaRix.SendReport)()?.rtbStack.Text))
-        CloseTab(console, "h10-carl")
+        Session.EndChats("h10-carl")
     End Sub
 
     <Fact>
@@ -150,7 +145,7 @@ Public Class VisitorChatTests
         ' The website's side: the visitor takes up the invitation.
         Server.Query("update usersessions set status = @p1, adminid = @p2 where mid = 1 and sid = @p0", sid, "Chatting """ & Session.OperatorLogin & """", Session.OperatorLogin)
         Assert.True(UI.WaitFor(Function() ChatOf(console, sid).sidbox.Text = sid AndAlso ChatOf(console, sid).invitereq.Text = ""), "invitation not answered")
-        CloseTab(console, sid)
+        Session.EndChats(sid)
         Assert.True(UI.WaitFor(Function() Status(sid) = "Browsing"))
     End Sub
 
@@ -160,7 +155,7 @@ Public Class VisitorChatTests
         Dim console = Session.Console()
         ' The transferred chat is the operator's only tab.
         For Each other In UI.Eval(Function() console.chattab.TabPages.Cast(Of XtraTabPage)().Select(Function(p) p.Name).ToList())
-            CloseTab(console, other)
+            Session.EndChats(other)
         Next
         Server.Visitor(sid, "arrive", "Finn", "")
         Server.Visitor(sid, "say", "Hello, anyone?")
@@ -173,6 +168,6 @@ Public Class VisitorChatTests
         Assert.True(UI.WaitFor(Function() console.split1.Panel2.Enabled), "no input")
         Server.Visitor(sid, "say", "Still there?")
         Assert.True(UI.WaitFor(Function() ChatOf(console, sid).webb.DocumentText.Contains("Still there?")), "visitor line not shown")
-        CloseTab(console, sid)
+        Session.EndChats(sid)
     End Sub
 End Class
