@@ -24,7 +24,6 @@ Namespace DevExpress.XtraTab
     Public Enum TabOrientation
         [Default]
         Horizontal
-        Vertical
     End Enum
 
     Public Enum TabHeaderLocation
@@ -36,14 +35,7 @@ Namespace DevExpress.XtraTab
 
     Public Class TabPageChangingEventArgs
         Inherits EventArgs
-        Public ReadOnly Property PrevPage As XtraTabPage
-        Public ReadOnly Property Page As XtraTabPage
         Public Property Cancel As Boolean
-
-        Public Sub New(prevPage As XtraTabPage, page As XtraTabPage)
-            Me.PrevPage = prevPage
-            Me.Page = page
-        End Sub
     End Class
 
     Public Class ClosePageButtonEventArgs
@@ -57,11 +49,6 @@ Namespace DevExpress.XtraTab
 
     Public Class CustomHeaderButtonEventArgs
         Inherits EventArgs
-        Public ReadOnly Property Button As CustomHeaderButton
-
-        Public Sub New(button As CustomHeaderButton)
-            Me.Button = button
-        End Sub
     End Class
 
     Public Class PageAppearance
@@ -294,7 +281,7 @@ Namespace DevExpress.XtraTab
             Dim page As XtraTabPage = TryCast(SelectedTab, XtraTabPage)
             If page Is _lastPage OrElse _changing Then Return
             If _lastPage IsNot Nothing AndAlso BasePages.Contains(_lastPage) Then
-                Dim args As New TabPageChangingEventArgs(_lastPage, page)
+                Dim args As New TabPageChangingEventArgs()
                 _changing = True
                 Try
                     RaiseEvent SelectedPageChanging(Me, args)
@@ -362,7 +349,7 @@ Namespace DevExpress.XtraTab
             End If
             For Each button As CustomHeaderButton In CustomHeaderButtons
                 Dim b As CustomHeaderButton = button
-                _menu.Items.Add(b.Caption, b.Image, Sub() RaiseEvent CustomHeaderButtonClick(Me, New CustomHeaderButtonEventArgs(b)))
+                _menu.Items.Add(b.Caption, b.Image, Sub() RaiseEvent CustomHeaderButtonClick(Me, New CustomHeaderButtonEventArgs()))
             Next
             If _menu.Items.Count > 0 Then _menu.Show(Me, location)
         End Sub

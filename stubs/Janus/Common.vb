@@ -8,7 +8,6 @@ Namespace Janus.Windows.Common
 
     Public Enum VisualStyle
         Standard = 0
-        Office2003 = 1
         Office2007 = 2
         Office2010 = 3
     End Enum

@@ -96,7 +96,6 @@ Namespace Janus.Windows.GridEX
     Public Module GridEXEnums
         Public Enum VisualStyle
             Standard = 0
-            Office2003 = 1
             Office2007 = 2
             Office2010 = 3
         End Enum
@@ -206,12 +205,6 @@ Namespace Janus.Windows.GridEX
                     List.Add(c)
                 End If
                 Return c
-            End Get
-        End Property
-
-        Public ReadOnly Property Count As Integer
-            Get
-                Return List.Count
             End Get
         End Property
 
@@ -428,10 +421,6 @@ Namespace Janus.Windows.GridEX
 
     Public Class RowActionEventArgs
         Inherits EventArgs
-        Public Sub New(ByVal row As GridEXRow)
-            Me.Row = row
-        End Sub
-        Public ReadOnly Property Row As GridEXRow
     End Class
 
     Public Class RowLoadEventArgs

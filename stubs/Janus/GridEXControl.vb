@@ -430,7 +430,7 @@ Namespace Janus.Windows.GridEX
         Private Sub dgv_CellDoubleClick(ByVal sender As Object, ByVal e As DataGridViewCellEventArgs) Handles dgv.CellDoubleClick
             If e.RowIndex < 0 Then Return
             Row = e.RowIndex
-            RaiseEvent RowDoubleClick(Me, New RowActionEventArgs(GetRow(e.RowIndex)))
+            RaiseEvent RowDoubleClick(Me, New RowActionEventArgs())
         End Sub
 
         Private Sub dgv_CellClick(ByVal sender As Object, ByVal e As DataGridViewCellEventArgs) Handles dgv.CellClick

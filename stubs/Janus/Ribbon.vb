@@ -89,7 +89,7 @@ Namespace Janus.Windows.Ribbon
 
     ''' <summary>
     ''' Base of every command. A command can be shown by several strip items; each change of Text,
-    ''' Image, Enabled, Visible or Checked is copied to all of them.
+    ''' Image, Enabled or Checked is copied to all of them.
     ''' </summary>
     Public MustInherit Class CommandBase
         Inherits Component
@@ -98,7 +98,6 @@ Namespace Janus.Windows.Ribbon
         Private m_text As String = ""
         Private m_image As Image
         Private m_enabled As Boolean = True
-        Private m_visible As Boolean = True
         Private m_checked As Boolean
 
         ' The ribbon whose menus show this command; it raises CommandClick.
@@ -137,16 +136,6 @@ Namespace Janus.Windows.Ribbon
             End Get
             Set(ByVal value As Boolean)
                 m_enabled = value
-                RefreshItems()
-            End Set
-        End Property
-
-        Public Property Visible As Boolean
-            Get
-                Return m_visible
-            End Get
-            Set(ByVal value As Boolean)
-                m_visible = value
                 RefreshItems()
             End Set
         End Property
@@ -207,7 +196,6 @@ Namespace Janus.Windows.Ribbon
                 item.Image = m_image
             End If
             item.Enabled = m_enabled
-            item.Available = m_visible
             If TypeOf item Is ToolStripMenuItem Then DirectCast(item, ToolStripMenuItem).Checked = m_checked
             If TypeOf item Is ToolStripButton Then DirectCast(item, ToolStripButton).Checked = m_checked
         End Sub
@@ -215,15 +203,6 @@ Namespace Janus.Windows.Ribbon
 
     Public Class ButtonCommand
         Inherits CommandBase
-
-        Public Sub New()
-        End Sub
-
-        Public Sub New(ByVal key As String, ByVal text As String)
-            Me.Key = key
-            Me.Name = key
-            Me.Text = text
-        End Sub
 
         Public Property SizeStyle As CommandSizeStyle
 

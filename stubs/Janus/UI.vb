@@ -18,7 +18,6 @@ Namespace Janus.Windows.UI
 
         Public Enum InheritableBoolean
             [Default]
-            [True]
             [False]
         End Enum
     End Module

@@ -105,12 +105,6 @@ Namespace System.Data.SqlServerCe
             End Get
         End Property
 
-        Default Public ReadOnly Property Item(ByVal name As String) As Object
-            Get
-                Return r.GetValue(r.GetOrdinal(name))
-            End Get
-        End Property
-
         ' Throws on NULL, as SQL Server Compact does.
         Public Function GetString(ByVal ordinal As Integer) As String
             Return CStr(Item(ordinal))
