@@ -97,6 +97,7 @@ Public Class SettingsJobsTests
         Dim options = Opened(Of mivaRix.Options)()
         ' en_US and en_GB are to come from the server.
         IO.File.Move(usDic, usDic & ".tc")
+        IO.File.Delete(IO.Path.Combine(folder, "en_GB.dic"))
         Dim dicts As mivaRix.Dictionaries = Nothing
         Dim row = Function(lang As String) UI.Eval(Function() dicts.DataGridView1.Rows.Cast(Of DataGridViewRow).First(Function(r) CStr(r.Cells(1).Value) = lang).Index)
         Dim cell = Function(lang As String) UI.Eval(Function() CStr(dicts.DataGridView1.Rows(row(lang)).Cells(2).Value))
