@@ -20,51 +20,11 @@ Namespace LoginOperator
     Public Class checklogin
         Inherits System.Web.Services.Protocols.SoapHttpClientProtocol
         
-        Private loginOperationCompleted As System.Threading.SendOrPostCallback
-        
-        ''' <summary>
-        ''' True once a caller has assigned UseDefaultCredentials; after that the Url setter leaves
-        ''' credentials alone.
-        ''' </summary>
-        Private useDefaultCredentialsSetExplicitly As Boolean
-        
         Public Sub New()
             MyBase.New
             ' Callers set Url to siteurl + "console/server/<name>.php?wsdl" before calling.
             Me.Url = "http://localhost/dallavio/nusoap/server/login.php"
-            If (Me.IsLocalFileSystemWebService(Me.Url) = true) Then
-                Me.UseDefaultCredentials = true
-                Me.useDefaultCredentialsSetExplicitly = false
-            Else
-                Me.useDefaultCredentialsSetExplicitly = true
-            End If
         End Sub
-        
-        Public Shadows Property Url() As String
-            Get
-                Return MyBase.Url
-            End Get
-            Set
-                If (((Me.IsLocalFileSystemWebService(MyBase.Url) = true)  _
-                            AndAlso (Me.useDefaultCredentialsSetExplicitly = false))  _
-                            AndAlso (Me.IsLocalFileSystemWebService(value) = false)) Then
-                    MyBase.UseDefaultCredentials = false
-                End If
-                MyBase.Url = value
-            End Set
-        End Property
-        
-        Public Shadows Property UseDefaultCredentials() As Boolean
-            Get
-                Return MyBase.UseDefaultCredentials
-            End Get
-            Set
-                MyBase.UseDefaultCredentials = value
-                Me.useDefaultCredentialsSetExplicitly = true
-            End Set
-        End Property
-        
-        Public Event loginCompleted As loginCompletedEventHandler
         
         ''' <param name="acc">Account name typed at login.</param>
         ''' <param name="op">Operator login.</param>
@@ -79,41 +39,6 @@ Namespace LoginOperator
             ' Arguments are sent in this order; a Nothing argument is left out of the request.
             Dim results() As Object = Me.Invoke("login", New Object() {acc, op, pwd, status, os, rs, key, version})
             Return CType(results(0),loadPerson)
-        End Function
-        
-        Public Overloads Sub loginAsync(ByVal acc As String, ByVal op As String, ByVal pwd As String, ByVal status As String, ByVal os As String, ByVal rs As String, ByVal key As String, ByVal version As String)
-            Me.loginAsync(acc, op, pwd, status, os, rs, key, version, Nothing)
-        End Sub
-        
-        Public Overloads Sub loginAsync(ByVal acc As String, ByVal op As String, ByVal pwd As String, ByVal status As String, ByVal os As String, ByVal rs As String, ByVal key As String, ByVal version As String, ByVal userState As Object)
-            If (Me.loginOperationCompleted Is Nothing) Then
-                Me.loginOperationCompleted = AddressOf Me.OnloginOperationCompleted
-            End If
-            Me.InvokeAsync("login", New Object() {acc, op, pwd, status, os, rs, key, version}, Me.loginOperationCompleted, userState)
-        End Sub
-        
-        Private Sub OnloginOperationCompleted(ByVal arg As Object)
-            If (Not (Me.loginCompletedEvent) Is Nothing) Then
-                Dim invokeArgs As System.Web.Services.Protocols.InvokeCompletedEventArgs = CType(arg,System.Web.Services.Protocols.InvokeCompletedEventArgs)
-                RaiseEvent loginCompleted(Me, New loginCompletedEventArgs(invokeArgs.Results, invokeArgs.Error, invokeArgs.Cancelled, invokeArgs.UserState))
-            End If
-        End Sub
-        
-        Public Shadows Sub CancelAsync(ByVal userState As Object)
-            MyBase.CancelAsync(userState)
-        End Sub
-        
-        Private Function IsLocalFileSystemWebService(ByVal url As String) As Boolean
-            If ((url Is Nothing)  _
-                        OrElse (url Is String.Empty)) Then
-                Return false
-            End If
-            Dim wsUri As System.Uri = New System.Uri(url)
-            If ((wsUri.Port >= 1024)  _
-                        AndAlso (String.Compare(wsUri.Host, "localHost", System.StringComparison.OrdinalIgnoreCase) = 0)) Then
-                Return true
-            End If
-            Return false
         End Function
     End Class
     
