@@ -16,17 +16,18 @@ run() {
 log=$(mktemp)
 run && exit 0
 # The tests share one console whose background pollers (visitors, requests, operator chats) keep
-# running between tests: a test that failed is run once more on its own; a crashed or hung run
-# (a test still running after 4 minutes), whole.
-failed=$(grep -oE '^\s+Failed mivaRix\.Tests\.[A-Za-z0-9_.]+' "$log" | awk '{print $2}' | sort -u | paste -sd'|' || true)
-if grep -q "Test Run Aborted" "$log" || [ -z "$failed" ]; then
+# running between tests: a crashed or hung run (a test still running after 4 minutes) is run once
+# more whole; then each test that failed, once more on its own.
+failed() { grep -oE '^\s+Failed mivaRix\.Tests\.[A-Za-z0-9_.]+' "$log" | awk '{print $2}' | sort -u; }
+if grep -q "Test Run Aborted" "$log" || [ -z "$(failed)" ]; then
   echo "Running the tests once more"
-  run
-else
-  rc=0
-  for t in ${failed//|/ }; do
-    echo "Running $t once more, alone"
-    run --filter "FullyQualifiedName=$t" || rc=1
-  done
-  exit $rc
+  run && exit 0
 fi
+list=$(failed)
+[ -n "$list" ] || exit 1
+rc=0
+for t in $list; do
+  echo "Running $t once more, alone"
+  run --filter "FullyQualifiedName=$t" || rc=1
+done
+exit $rc
