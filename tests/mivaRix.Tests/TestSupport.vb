@@ -26,6 +26,9 @@ Public Module UI
         Dim ready As New ManualResetEvent(False)
         uiThread = New Thread(Sub()
                                   host = New Form With {.ShowInTaskbar = False}
+                                  ' Logging out closes every open window but Login and the console:
+                                  ' this one stays, as the tests reach the program through it.
+                                  AddHandler host.FormClosing, Sub(s, e) e.Cancel = True
                                   Dim handle = host.Handle
                                   Dim answerer As New System.Windows.Forms.Timer With {.Interval = 150}
                                   AddHandler answerer.Tick, AddressOf AnswerMessageBoxes
