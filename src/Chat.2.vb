@@ -115,6 +115,7 @@ Partial Public Class Chat
         AddHandler Tray.MouseDoubleClick, AddressOf Tray_MouseDoubleClick
         AddHandler SpellCheckTextBoxExtension.SpellCheckTextBoxAdded, AddressOf SpellCheckTextBoxAdded
         AddHandler SpellCheckTextBoxExtension.SpellCheckTextBoxRemoved, AddressOf SpellCheckTextBoxRemoved
+        SpellCheckTextBox.LoadDefaultDictionary(My.Settings.default_dictionary)
         SpellCheckFormExtension.EnableSpellCheck(Me.rtb, Nothing)
     End Sub
 #End Region

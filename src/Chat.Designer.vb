@@ -1334,6 +1334,7 @@ Partial Class Chat
         '
         Me.ToolStripSearchArchieve.Name = "ToolStripSearchArchieve"
         Me.ToolStripSearchArchieve.Size = New System.Drawing.Size(100, 27)
+        Me.ToolStripSearchArchieve.TextBox.MinimumSize = New System.Drawing.Size(100, 0) 'Mono sizes the box to its text: empty, it had no width
         '
         'ToolStripSeparator6
         '
@@ -1465,6 +1466,7 @@ Partial Class Chat
         '
         Me.ToolStripSearchMsg.Name = "ToolStripSearchMsg"
         Me.ToolStripSearchMsg.Size = New System.Drawing.Size(100, 27)
+        Me.ToolStripSearchMsg.TextBox.MinimumSize = New System.Drawing.Size(100, 0) 'Mono sizes the box to its text: empty, it had no width
         '
         'ToolStripSeparator10
         '

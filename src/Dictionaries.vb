@@ -31,6 +31,9 @@ Public Class Dictionaries
     ''' the second cell is used as the file name, so both must stay in step.
     ''' </summary>
     Private Sub Dictionaries_Load(sender As System.Object, e As System.EventArgs) Handles MyBase.Load
+        ' Mono leaves the rows at the template's height, padding left out, and draws no text in what
+        ' the padding leaves of a row: the template makes room for the padding, as in ChatReport.
+        DataGridView1.RowTemplate.Height += DataGridView1.DefaultCellStyle.Padding.Vertical
         '' Add items 
         If Not IO.File.Exists(appPath & "/dictionary/cs_CZ.dic") Then
             Me.DataGridView1.Rows.Add(New Object() {"Czech (Czech Republic)", "cs_CZ", "Download"})

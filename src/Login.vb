@@ -170,8 +170,10 @@ Public Class Login
         openURL(AccUrl)
     End Sub
     Private Sub Panel2_DockChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles Panel2.DockChanged
-        ' Mono keeps the filled width when the overlay goes back to the left: back to its strip.
-        If Panel2.Dock = DockStyle.Left Then Panel2.Width = 10
+        ' Mono keeps the filled width when the overlay goes back to the left: back to its strip. On
+        ' a Login shown again the strip's width is already the panel's own, and Mono then leaves its
+        ' window filled: it is resized through another width.
+        If Panel2.Dock = DockStyle.Left Then Panel2.Width = 11 : Panel2.Width = 10
     End Sub
     Private Sub login_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
         Application.Exit()

@@ -114,6 +114,7 @@ Partial Class OfflineMessageAll
         '
         Me.ToolStripTextBox2.Name = "ToolStripTextBox2"
         Me.ToolStripTextBox2.Size = New System.Drawing.Size(200, 27)
+        Me.ToolStripTextBox2.TextBox.MinimumSize = New System.Drawing.Size(200, 0) 'Mono sizes the box to its text: empty, it had no width
         '
         'OfflineMessageAll
         '

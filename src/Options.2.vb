@@ -133,7 +133,7 @@ Partial Public Class Options
         applyNewSettingsRadio(hlocation2, "hlocation", "Bottom")
         applyNewSettingsRadio(hlocation3, "hlocation", "Right")
         applyNewSettingsRadio(hlocation4, "hlocation", "Left")
-        My.Settings.fontfamilylist = fontfamilylist.SelectedValue.ToString
+        My.Settings.fontfamilylist = fontfamilylist.SelectedValue.Name
         My.Settings.fontsizelist = Me.fontsizelist.SelectedIndex
         My.Settings.fontcolor = fontcolor.SelectedColor
         ' An empty dictionary selection is saved as "en_US", so a dictionary is always stored.

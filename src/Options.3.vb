@@ -94,11 +94,11 @@ Partial Public Class Options
         Dim familyName As String = fontfamilylist.SelectedValue.ToString
 
         ' FontFamily.ToString gives text such as "[FontFamily: Name=Arial]", which these two lines
-        ' cut down to "Arial" before comparing with the stored name.
+        ' cut down to "Arial" before comparing with the console's font (OK has stored it already).
         familyName = familyName.Replace("[FontFamily: Name=", "")
         familyName = familyName.Replace("]", "")
 
-        If familyName <> My.Settings.fontfamilylist Then
+        If familyName <> Chat.fontfamilylist.SelectedValue.Name Then
             Chat.fontfamilylist.SelectedIndex = fontfamilylist.SelectedIndex
         End If
 

@@ -20,6 +20,8 @@ Public Class SendReport
         Label1.Text = common.softnameshort & " encountered a problem and needs to close." & Chr(13) & Chr(10) & "We regret for the inconvenience caused."
         Label2.Text = "This error occured on " & common.system_date("", "") & " at " & common.system_time(0)
         Me.Size = New Size(Me.Width, 230)
+        ' The program ends however this window closes: the console's closing lets it go at once.
+        common.closeMyApplication = "force"
     End Sub
     Private Sub LinkLabel1_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles LinkLabel1.LinkClicked
         If UiGroupBox2.Visible = False Then

@@ -274,6 +274,8 @@ Namespace DevExpress.XtraTab
         ''' </summary>
         Friend Sub CheckSelection()
             Dim page As XtraTabPage = TryCast(SelectedTab, XtraTabPage)
+            ' Mono keeps the index of a removed selected page and leaves hidden the page that moved into it.
+            If page IsNot Nothing Then page.Show()
             If page Is _lastPage OrElse _changing Then Return
             If _lastPage IsNot Nothing AndAlso BasePages.Contains(_lastPage) Then
                 Dim args As New TabPageChangingEventArgs()

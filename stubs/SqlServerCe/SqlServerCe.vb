@@ -1,9 +1,11 @@
 ' Stand-in for SQL Server Compact (System.Data.SqlServerCe): only the members the program calls.
 ' The .sdf file named by "Data Source=" is a SQLite database, opened through Mono.Data.Sqlite.
 ' The SQL is turned into SQLite's dialect where SQL Server Compact differs: TOP n becomes LIMIT n,
-' and ALTER TABLE ... ALTER COLUMN does nothing.
+' ALTER TABLE ... ALTER COLUMN does nothing, and a DATETIME column keeps the text written to it but
+' compares by its date.
 Imports System.Data
 Imports System.Data.Common
+Imports System.Globalization
 Imports System.IO
 Imports System.Text.RegularExpressions
 Imports Mono.Data.Sqlite
@@ -12,6 +14,10 @@ Namespace System.Data.SqlServerCe
 
     Public Class SqlCeConnection
         Friend ReadOnly Inner As SqliteConnection
+
+        Shared Sub New()
+            SqliteFunction.RegisterFunction(GetType(DateCollation))
+        End Sub
 
         Public Sub New(ByVal connectionString As String)
             Dim b As New DbConnectionStringBuilder()
@@ -45,6 +51,8 @@ Namespace System.Data.SqlServerCe
 
         Private Shared ReadOnly topRx As New Regex("^\s*SELECT\s+(DISTINCT\s+)?TOP\s*\(?\s*(\d+)\s*\)?\s", RegexOptions.IgnoreCase)
         Private Shared ReadOnly alterColumnRx As New Regex("^\s*ALTER\s+TABLE\s+\S+\s+ALTER\s+COLUMN\s", RegexOptions.IgnoreCase)
+        Private Shared ReadOnly createTableRx As New Regex("^\s*CREATE\s+TABLE\s", RegexOptions.IgnoreCase)
+        Private Shared ReadOnly datetimeRx As New Regex("\bDATETIME\b", RegexOptions.IgnoreCase)
 
         Public Sub New(ByVal commandText As String, ByVal connection As SqlCeConnection)
             sql = commandText
@@ -56,6 +64,7 @@ Namespace System.Data.SqlServerCe
             Dim text As String = sql.Trim().TrimEnd(";"c)
             Dim m As Match = topRx.Match(text)
             If m.Success Then text = "SELECT " & m.Groups(1).Value & text.Substring(m.Length) & " LIMIT " & m.Groups(2).Value
+            If createTableRx.IsMatch(text) Then text = datetimeRx.Replace(text, "TEXT COLLATE DATETIME")
             Dim c As New SqliteCommand(text, conn.Inner)
             For Each p As KeyValuePair(Of String, Object) In Parameters.Items
                 c.Parameters.AddWithValue(p.Key, If(p.Value, DBNull.Value))
@@ -127,6 +136,22 @@ Namespace System.Data.SqlServerCe
             Using c As SqliteCommand = cmd.Build(), a As New SqliteDataAdapter(c)
                 Return a.Fill(dataSet, srcTable)
             End Using
+        End Function
+    End Class
+
+    ''' <summary>
+    ''' How a DATETIME column compares (=, &lt;, BETWEEN, ORDER BY): two texts that are dates (the
+    ''' program writes MM-dd-yyyy) by their dates, anything else as text.
+    ''' </summary>
+    <SqliteFunction(Name:="DATETIME", FuncType:=FunctionType.Collation)>
+    Friend Class DateCollation
+        Inherits SqliteFunction
+
+        Public Overrides Function Compare(ByVal param1 As String, ByVal param2 As String) As Integer
+            Dim d1, d2 As Date
+            If Date.TryParse(param1, CultureInfo.InvariantCulture, DateTimeStyles.None, d1) AndAlso
+               Date.TryParse(param2, CultureInfo.InvariantCulture, DateTimeStyles.None, d2) Then Return d1.CompareTo(d2)
+            Return String.CompareOrdinal(param1, param2)
         End Function
     End Class
 

@@ -214,8 +214,9 @@ Namespace Mono.WebKit
             Done(doc.Url)
         End Sub
 
+        ' WebBrowser.Refresh: an http(s) page is fetched again from the server; other text is reported at once.
         Public Sub Reload(opt As ReloadOption) Implements INavigation.Reload
-            Done(doc.Url)
+            If doc.Url.StartsWith("http", StringComparison.OrdinalIgnoreCase) Then Go(doc.Url) Else Done(doc.Url)
         End Sub
 
         Public Sub NoGo(index As Integer) Implements INavigation.Go

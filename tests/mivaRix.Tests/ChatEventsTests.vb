@@ -282,6 +282,10 @@ Public Class ChatEventsTests
         Assert.False(UI.Eval(Function() chat.UiTabPage3.Enabled))
         Assert.True(UI.WaitFor(Function() map.groBrowserLarge.DocumentText.Contains("<td>Greta</td>"), 10), "visitor not on the map")
         Assert.Contains("geolocation/index.php", UI.Eval(Function() map.groBrowserLarge.Url.AbsoluteUri))
+        ' Reload Map loads the page again: a visitor who arrived since is on it.
+        Server.Visitor("geo-gus", "arrive", "Gus")
+        UI.Run(Sub() map.ToolStripButton2.PerformClick())
+        Assert.True(UI.WaitFor(Function() map.groBrowserLarge.DocumentText.Contains("<td>Gus</td>"), 10), "the map was not loaded again")
         UI.Run(Sub() map.Close())
         Assert.True(UI.Eval(Function() chat.UiTabPage3.Enabled AndAlso chat.geoBrowser.Visible))
         ' Ctrl+Backspace in the login boxes is swallowed.

@@ -22,12 +22,13 @@ Public Class LoginTests
 
     <Fact>
     Public Sub AWrongPasswordShowsTheServersRefusal()
+        ' The Login that a logout shows again.
+        Session.Console()
         Session.Logout()
         UI.ClearMessages()
         Dim login As mivaRix.Login = Nothing
         UI.Run(Sub()
-                   login = New mivaRix.Login
-                   login.Show()
+                   login = UI.Forms.Login
                    login.txtusername.Text = Session.Account
                    login.txtoplogin.Text = Session.OperatorLogin
                    login.txtoppass.Text = "wrong"
@@ -35,8 +36,8 @@ Public Class LoginTests
                End Sub)
         Assert.True(UI.WaitFor(Function() UI.Messages.Count > 0))
         Assert.Contains("password", UI.LastMessage(), StringComparison.OrdinalIgnoreCase)
-        ' The "Connecting" overlay is back to its strip: the fields can be corrected.
-        Assert.True(UI.Eval(Function() login.Panel2.Width < login.Width \ 4), "the fields are covered")
+        ' The "Connecting" overlay is back to its strip on screen: the fields can be corrected.
+        Assert.True(UI.WaitFor(Function() ScreenWidth(login.Panel2) < login.Width \ 4, 5), "the fields are covered")
         UI.Run(Sub() login.Hide())
     End Sub
 

@@ -12,17 +12,6 @@ Public Class RecordsJobsTests
                    {New DataGridViewCellEventArgs(If(link Is Nothing, 0, grid.RootTable.Columns(link).Index), row)}))
     End Sub
 
-    ''' <summary>Whether the grid shows each cell's text, as dark pixels where the grid draws the cell.</summary>
-    Private Shared Function TextDrawn(grid As DataGridView) As Boolean
-        Dim bmp As New Bitmap(grid.Width, grid.Height)
-        grid.DrawToBitmap(bmp, New Rectangle(Point.Empty, grid.Size))
-        Return grid.Rows.Count > 1 AndAlso grid.Rows.Cast(Of DataGridViewRow).Where(Function(r) Not r.IsNewRow).SelectMany(Function(r) r.Cells.Cast(Of DataGridViewCell)).All(
-            Function(c)
-                Dim b = grid.GetCellDisplayRectangle(c.ColumnIndex, c.RowIndex, False)
-                Return Enumerable.Range(b.Left, b.Width).Any(Function(x) Enumerable.Range(b.Top, b.Height).Any(Function(y) bmp.GetPixel(x, y).GetBrightness() < 0.5))
-            End Function)
-    End Function
-
     ''' <summary>Runs the action with the message boxes answered Yes (a confirmation).</summary>
     Private Shared Sub Confirmed(action As Action)
         UI.Answer = DialogResult.Yes
@@ -80,6 +69,7 @@ Public Class RecordsJobsTests
         Assert.Equal("0 Archive Found", UI.Eval(Function() chat.ToolStripLabel1.Text))
         UI.Run(Sub() chat.ToolStripTodayArchive.PerformClick())
         Assert.NotEqual(-1, RowOf(chat.GridArchive, "pid", pid))
+        Assert.True(UI.Eval(Function() chat.ToolStripSearchArchieve.TextBox.Width) >= 100, "the search box cannot be seen")
         PressEnter(chat.ToolStripSearchArchieve, "rita@example")
         Assert.Equal(1, UI.Eval(Function() chat.GridArchive.RowCount))
         ClickRow(chat.GridArchive, 0)
@@ -163,6 +153,19 @@ Public Class RecordsJobsTests
         Assert.True(UI.WaitFor(Function() LocalQuery("select id from messages where name = 'Rob Remove'").Rows.Count > 0), "no offline message")
         ' The log rows of today are put back at the end, for the Logs tab of the other tests.
         Dim logs = LocalQuery("select dates, times, messages from eventlogs where dates = @p0", Date.Today.ToString("MM-dd-yyyy"))
+        ' Last 7 Days takes the calendar days it names: three days ago goes, the same days a year ago stay.
+        Dim recent = Date.Today.AddDays(-3).ToString("MM-dd-yyyy"), yearAgo = Date.Today.AddYears(-1).AddDays(-2).ToString("MM-dd-yyyy")
+        For Each d In {recent, yearAgo}
+            LocalQuery("insert into eventlogs (dates, times, messages) values (@p0, '10:00', 'tb range probe')", d)
+        Next
+        UI.Run(Sub() chat.ToolStripRmoveLog.PerformClick())
+        Dim range = UI.OpenForm(Of mivaRix.RemoveMessages)()
+        Confirmed(Sub() UI.Run(Sub()
+                                   range.rdLast7.Checked = True
+                                   range.btnRemove.PerformClick()
+                               End Sub))
+        UI.Run(Sub() range.Close())
+        Assert.Equal({yearAgo}, LocalQuery("select dates from eventlogs where messages = 'tb range probe'").Rows.Cast(Of DataRow).Select(Function(r) CStr(r(0))).ToArray())
         Try
             Dim kinds = {Tuple.Create("Logs", chat.ToolStripRmoveLog, "select * from eventlogs where messages = 'tb remove probe'"),
                          Tuple.Create("Archive", chat.ToolStripRemoveArchive, "select * from archive where name = 'Rob Remove'"),
@@ -246,6 +249,7 @@ Public Class RecordsJobsTests
         Assert.Equal(-1, RowOf(chat.GridOffline, "id", ids("First question")))
         UI.Run(Sub() chat.ToolStripTodayMessage.PerformClick())
         Assert.NotEqual(-1, RowOf(chat.GridOffline, "id", ids("First question")))
+        Assert.True(UI.Eval(Function() chat.ToolStripSearchMsg.TextBox.Width) >= 100, "the search box cannot be seen")
         PressEnter(chat.ToolStripSearchMsg, "deliver on sunday")
         Assert.Equal(1, UI.Eval(Function() chat.GridOffline.RowCount))
         UI.Run(Sub() chat.ToolStripTodayMessage.PerformClick())
@@ -259,6 +263,7 @@ Public Class RecordsJobsTests
             ' The all-messages window: search, show all, remove link (the tab follows).
             UI.Run(Sub() UI.Forms.OfflineMessageAll.Show())
             Dim all = UI.OpenForm(Of mivaRix.OfflineMessageAll)()
+            Assert.True(UI.Eval(Function() all.ToolStripTextBox2.TextBox.Width) >= 100, "the search box cannot be seen")
             PressEnter(all.ToolStripTextBox2, "pay by card")
             Assert.Equal(1, UI.Eval(Function() all.GridOfflineAll.RowCount))
             UI.Run(Sub() all.ToolStripButton7.PerformClick())

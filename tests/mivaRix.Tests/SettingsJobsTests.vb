@@ -21,6 +21,8 @@ Public Class SettingsJobsTests
         Dim options = Opened(Of mivaRix.Options)()
         ' The controls are named after the settings, whatever the case.
         Assert.True(UI.Eval(Function() options.showAway.Checked AndAlso options.hlocation2.Checked AndAlso Not options.isrtl.Checked AndAlso options.spellcheck.Checked))
+        Dim earlier = CType(UI.Eval(Function() options.fontfamilylist.SelectedValue), FontFamily).Name
+        Dim family = FontFamily.Families.First(Function(f) f.Name <> earlier).Name
         UI.ClearMessages()
         UI.Run(Sub()
                    options.timesamplelist.SelectedIndex = -1
@@ -33,12 +35,16 @@ Public Class SettingsJobsTests
                    options.isrtl.Checked = True
                    options.spellcheck.Checked = False
                    options.fontsizelist.SelectedIndex = 3
+                   options.fontfamilylist.SelectedValue = family
                    options.timesamplelist.SelectedIndex = 1
                    options.btnOk.PerformClick()
                End Sub)
         Assert.False(UI.Eval(Function() options.Visible))
         Dim s = mivaRix.My.Settings
         Assert.Equal({"False", "Right", "True", "False", "3"}, {CStr(s.ShowAway), s.HLocation, CStr(s.isrtl), CStr(s.spellcheck), CStr(s.fontsizelist)})
+        ' The font family is kept by its name, which the console's start reads back.
+        Assert.Equal(family, s.fontfamilylist)
+        Assert.Equal(family, UI.Eval(Function() CType(console.fontfamilylist.SelectedValue, FontFamily).Name))
         Assert.Equal(CStr(UI.Eval(Function() options.timesamplelist.Items(1).Value)), s.dateformat)
         ' The console takes them at once: direction of the input and of every open chat, tab
         ' headers, font size, spell check.
@@ -57,6 +63,7 @@ Public Class SettingsJobsTests
                    options.isrtl.Checked = False
                    options.spellcheck.Checked = True
                    options.fontsizelist.SelectedIndex = 1
+                   options.fontfamilylist.SelectedValue = earlier
                    options.btnOk.PerformClick()
                End Sub)
         Session.EndChats("tc-rtl1", "tc-rtl2")
@@ -117,6 +124,7 @@ Public Class SettingsJobsTests
             UI.Run(Sub() Raise(options.LinkLabel2, "OnLinkClicked", New LinkLabelLinkClickedEventArgs(options.LinkLabel2.Links(0))))
             dicts = Opened(Of mivaRix.Dictionaries)()
             Assert.Equal(19, UI.Eval(Function() dicts.DataGridView1.Rows.Count))
+            Assert.True(UI.Eval(Function() TextDrawn(dicts.DataGridView1)), "languages not drawn")
             Assert.Equal({"Download", "Download", "Download"}, {cell("en_US"), cell("en_GB"), cell("en_AU")})
             ' The server has no en_AU: nothing is left behind and the next download runs.
             click("en_AU")
@@ -147,6 +155,22 @@ Public Class SettingsJobsTests
         Assert.DoesNotContain("Please", flagged)
         Assert.DoesNotContain("colour", flagged)
         UI.Run(Sub() console.rtb.Clear())
+        ' The next start checks with the saved dictionary (a new program has none loaded).
+        Session.EndChats("tc-spell")
+        Session.Logout()
+        Utility.WinForms.SpellCheckTextBox.DefaultDictionary = Nothing
+        Session.Chatting("tc-spell2", "Sue")
+        console = Session.Console()
+        flagged.Clear()
+        UI.Run(Sub()
+                   AddHandler console.rtb.SpellCheck().SpellCheckErrorPaint, Sub(sender As Object, ByRef e As Utility.WinForms.SpellCheckTextBox.SpellCheckCustomPaintEventArgs) flagged.Add(e.Word)
+                   console.rtb.SpellCheck().ShowMistakes = True ' as Options turns it on
+                   console.rtb.Text = "wrte the colour"
+                   console.rtb.Refresh()
+               End Sub)
+        Assert.True(UI.WaitFor(Function() flagged.Contains("wrte")), "not flagged after the start")
+        Assert.DoesNotContain("colour", flagged)
+        UI.Run(Sub() console.rtb.Clear())
         ' Removed, the language is gone and en_US checks again.
         UI.Run(Sub() console.btnOptions.InvokeOnClick())
         options = Opened(Of mivaRix.Options)()
@@ -159,7 +183,7 @@ Public Class SettingsJobsTests
                    dicts.Close()
                    options.btnOk.PerformClick()
                End Sub)
-        Session.EndChats("tc-spell")
+        Session.EndChats("tc-spell2")
     End Sub
     <Fact>
     Public Sub Feedback_RatingsAndCommentReachTheServer()

@@ -34,7 +34,10 @@ Public Module UI
                                   AddHandler answerer.Tick, AddressOf AnswerMessageBoxes
                                   answerer.Start()
                                   ready.Set()
-                                  Application.Run()
+                                  ' The program's end (Application.Exit) stops the message loop: the tests go on in a new one.
+                                  Do
+                                      Application.Run()
+                                  Loop
                               End Sub)
         uiThread.SetApartmentState(ApartmentState.STA)
         uiThread.IsBackground = True
@@ -113,6 +116,28 @@ Public Module UI
 
     Public Function OpenForm(Of T As Form)() As T
         Return Eval(Function() Application.OpenForms.OfType(Of T)().FirstOrDefault(Function(f) f.Visible))
+    End Function
+
+    ''' <summary>Whether the grid shows the text of each cell on screen, as dark pixels where it draws the cell.</summary>
+    Public Function TextDrawn(grid As DataGridView) As Boolean
+        Dim bmp As New Bitmap(grid.Width, grid.Height)
+        grid.DrawToBitmap(bmp, New Rectangle(Point.Empty, grid.Size))
+        Dim cells = grid.Rows.Cast(Of DataGridViewRow).Where(Function(r) Not r.IsNewRow).SelectMany(Function(r) r.Cells.Cast(Of DataGridViewCell)).
+            Select(Function(c) grid.GetCellDisplayRectangle(c.ColumnIndex, c.RowIndex, False)).Where(Function(b) Not b.IsEmpty AndAlso New Rectangle(Point.Empty, grid.Size).Contains(b))
+        Return grid.Rows.Count > 1 AndAlso cells.Any() AndAlso cells.All(
+            Function(b) Enumerable.Range(b.Left, b.Width).Any(Function(x) Enumerable.Range(b.Top, b.Height).Any(Function(y) bmp.GetPixel(x, y).GetBrightness() < 0.5)))
+    End Function
+
+    Private Declare Function XOpenDisplay Lib "libX11.so.6" (name As IntPtr) As IntPtr
+    Private Declare Function XGetGeometry Lib "libX11.so.6" (display As IntPtr, window As IntPtr, ByRef root As IntPtr, ByRef x As Integer, ByRef y As Integer, ByRef width As UInteger, ByRef height As UInteger, ByRef border As UInteger, ByRef depth As UInteger) As Integer
+    Private display As IntPtr
+
+    ''' <summary>The width of the control's window on the screen, which Mono can leave behind its Width.</summary>
+    Public Function ScreenWidth(c As Control) As Integer
+        If display = IntPtr.Zero Then display = XOpenDisplay(IntPtr.Zero)
+        Dim root As IntPtr, x, y As Integer, width, height, border, depth As UInteger
+        XGetGeometry(display, Eval(Function() c.Handle), root, x, y, width, height, border, depth)
+        Return CInt(width)
     End Function
 End Module
 

@@ -150,6 +150,17 @@ Public Class VisitorChatTests
     End Sub
 
     <Fact>
+    Public Sub ClosingTheSelectedTab_ShowsTheNextTabsConversation()
+        Session.Chatting("h19-ada", "Ada")
+        Session.Chatting("h19-ben", "Ben")
+        Dim console = Session.Console()
+        UI.Run(Sub() console.chattab.SelectedTabPage = Page(console, "h19-ada"))
+        Session.EndChats("h19-ada")
+        Assert.True(UI.WaitFor(Function() console.chattab.SelectedTabPage Is Page(console, "h19-ben") AndAlso Page(console, "h19-ben").Visible, 5), "the conversation is not shown")
+        Session.EndChats("h19-ben")
+    End Sub
+
+    <Fact>
     Public Sub TransferredChat_KeepsItsReferenceChatAndCarriesLines()
         Const sid = "h10-finn"
         Dim console = Session.Console()

@@ -179,6 +179,18 @@ Public Class WindowsATests
     End Sub
 
     <Fact>
+    Public Sub CrashWindow_DontSendEndsTheProgram()
+        Dim console = Session.Console()
+        UI.ClearMessages()
+        ' Shown as the program shows it on an error.
+        UI.Run(Sub() console.BeginInvoke(New Action(Sub() UI.Forms.SendReport.ShowDialog())))
+        Dim report = Opened(Of mivaRix.SendReport)()
+        UI.Run(Sub() UI.Click(report.btnDontSend))
+        Assert.True(UI.WaitFor(Function() Application.OpenForms.Count = 0, 10), "the program did not end: " & UI.LastMessage())
+        Assert.Empty(UI.Messages)
+    End Sub
+
+    <Fact>
     Public Sub Logout_OkLeadsBackToLogin()
         Session.Console()
         UI.Run(Sub() UI.Forms.Logout.Show())
