@@ -14,14 +14,19 @@ run() {
   return "${PIPESTATUS[0]}"
 }
 log=$(mktemp)
-run && exit 0
+# The crash window's test ends the program, and with it the console the other tests share: it
+# runs in a test run of its own, first.
+alone="FullyQualifiedName~CrashWindow"
+run --filter "$alone" || run --filter "$alone" || exit 1
+rest="FullyQualifiedName!~CrashWindow"
+run --filter "$rest" && exit 0
 # The tests share one console whose background pollers (visitors, requests, operator chats) keep
 # running between tests: a crashed or hung run (a test still running after 4 minutes) is run once
 # more whole; then each test that failed, once more on its own.
 failed() { grep -oE '^\s+Failed mivaRix\.Tests\.[A-Za-z0-9_.]+' "$log" | awk '{print $2}' | sort -u; }
 if grep -q "Test Run Aborted" "$log" || [ -z "$(failed)" ]; then
   echo "Running the tests once more"
-  run && exit 0
+  run --filter "$rest" && exit 0
 fi
 list=$(failed)
 [ -n "$list" ] || exit 1

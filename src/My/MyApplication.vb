@@ -17,6 +17,11 @@ Namespace My
             ' ToString includes the type, message, stack trace and any inner exceptions.
             SendReport.rtbStack.Text = e.Exception.ToString()
             SendReport.ShowDialog()
+            ' The crash window ends the program as it closes, but Mono's modal loop keeps that end
+            ' for itself, and the main form (Login) has gone by then: the program's own loop is
+            ' ended here without it.
+            ApplicationContext.MainForm = Nothing
+            System.Windows.Forms.Application.Exit()
         End Sub
     End Class
 End Namespace

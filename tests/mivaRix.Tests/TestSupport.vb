@@ -17,6 +17,8 @@ Public Module UI
     Public ReadOnly Messages As New List(Of String)
     ''' <summary>The button that the next message boxes are answered with.</summary>
     Public Answer As DialogResult = DialogResult.OK
+    ''' <summary>How often the program's end (Application.Exit) has stopped the message loop.</summary>
+    Public LoopsEnded As Integer
 
     Private Sub EnsureStarted()
         If uiThread IsNot Nothing AndAlso uiThread.IsAlive AndAlso host IsNot Nothing AndAlso Not host.IsDisposed Then Return
@@ -37,6 +39,7 @@ Public Module UI
                                   ' The program's end (Application.Exit) stops the message loop: the tests go on in a new one.
                                   Do
                                       Application.Run()
+                                      LoopsEnded += 1
                                   Loop
                               End Sub)
         uiThread.SetApartmentState(ApartmentState.STA)

@@ -182,11 +182,13 @@ Public Class WindowsATests
     Public Sub CrashWindow_DontSendEndsTheProgram()
         Dim console = Session.Console()
         UI.ClearMessages()
-        ' Shown as the program shows it on an error.
-        UI.Run(Sub() console.BeginInvoke(New Action(Sub() UI.Forms.SendReport.ShowDialog())))
+        Dim ended = UI.LoopsEnded
+        ' The program's handler of an unhandled error shows it.
+        Dim handler = GetType(mivaRix.My.MyApplication).GetMethod("MyApplication_UnhandledException", BindingFlags.Instance Or BindingFlags.NonPublic)
+        UI.Run(Sub() console.BeginInvoke(New Action(Sub() handler.Invoke(mivaRix.My.MyProject.Application, {Nothing, New ApplicationServices.UnhandledExceptionEventArgs(True, New Exception("tc crash"))}))))
         Dim report = Opened(Of mivaRix.SendReport)()
         UI.Run(Sub() UI.Click(report.btnDontSend))
-        Assert.True(UI.WaitFor(Function() Application.OpenForms.Count = 0, 10), "the program did not end: " & UI.LastMessage())
+        Assert.True(UI.WaitFor(Function() Application.OpenForms.Count = 0 AndAlso UI.LoopsEnded > ended, 10), "the program did not end: " & UI.LastMessage())
         Assert.Empty(UI.Messages)
     End Sub
 
