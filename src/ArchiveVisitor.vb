@@ -42,7 +42,7 @@ Public Class ArchiveVisitor
         Dim qstring As String
         Try
             qstring = ""
-            Dim oConnection As New SqlServerCe.SqlCeConnection(connString)
+            Using oConnection As New SqlServerCe.SqlCeConnection(connString)
             oConnection.Open()
             qstring = "SELECT * FROM archive where name = @name and ip= @ip order by time desc"
             Dim cmd As New SqlServerCe.SqlCeCommand(qstring, oConnection)
@@ -59,6 +59,7 @@ Public Class ArchiveVisitor
                 GridArchiveView.DataSource = ds.Tables("archive").DefaultView
             End If
             oConnection.Close()
+            End Using
         Catch ex As Exception
             common.WriteErrorMessage("", ex.Message, "loadArvhiveXml")
         End Try
@@ -98,7 +99,7 @@ Public Class ArchiveVisitor
                         Dim evi As String = CStr(GridArchiveView.CurrentRow.Cells("pid").Value)
                         Dim ename As String = CStr(GridArchiveView.CurrentRow.Cells("name").Value)
                         Try
-                            Dim oConnection As New SqlServerCe.SqlCeConnection(connString)
+                            Using oConnection As New SqlServerCe.SqlCeConnection(connString)
                             oConnection.Open()
                             ' Only rows whose mid matches m_id are deleted, even though the grid
                             ' lists every row for this name and ip.
@@ -106,8 +107,9 @@ Public Class ArchiveVisitor
                             Dim smd As New SqlServerCe.SqlCeCommand(qstring, oConnection)
                             smd.Parameters.AddWithValue("@pid", If(evi, ""))
                             smd.Parameters.AddWithValue("@mid", If(m_id, ""))
-                            smd.ExecuteNonQuery()
+                            Dim deleted As Integer = smd.ExecuteNonQuery()
                             oConnection.Close()
+                            If deleted > 0 Then
 
                             ' The transcript file is named by the row's pid. The database row is
                             ' deleted first, so if that throws, the file and the grid row are both
@@ -123,6 +125,8 @@ Public Class ArchiveVisitor
 
                             Chat.loadMyArchive()
                             ArchiveVisitorAll.loadArvhiveXmlAll()
+                            End If
+                            End Using
                         Catch ex As System.Exception
                             common.DisplayMessage(ex.Message, MessageBoxIcon.Hand)
                         End Try
@@ -172,8 +176,9 @@ Public Class ArchiveVisitor
                 If SaveFile.ShowDialog() = Windows.Forms.DialogResult.OK Then
                     ' StreamWriter replaces an existing file of the chosen name rather than
                     ' appending to it.
-                    Dim objWriter As New System.IO.StreamWriter(SaveFile.FileName)
-                    Dim myStreamReader As System.IO.StreamReader = New System.IO.StreamReader(common.op_path & "\Transcipts\" & evi)
+                    Try
+                    Using objWriter As New System.IO.StreamWriter(SaveFile.FileName)
+                    Using myStreamReader As System.IO.StreamReader = New System.IO.StreamReader(common.op_path & "\Transcipts\" & evi)
                     ' FilterIndex counts from 1: index 1 is the HTML filter, and any other index
                     ' writes plain text.
                     Select Case SaveFile.FilterIndex.ToString
@@ -197,8 +202,13 @@ Public Class ArchiveVisitor
                     End Select
                     objWriter.Close()
                     myStreamReader.Close()
+                    End Using
+                    End Using
                     common.WriteEventLog("Archive saved for: " & ename + " as " + filetype, "logs_4")
                     common.DisplayMessage("Your archive saved successfully.", MessageBoxIcon.Information)
+                    Catch ex As Exception
+                        common.DisplayMessage(ex.Message, MessageBoxIcon.Hand)
+                    End Try
                 End If
             End If
         End If

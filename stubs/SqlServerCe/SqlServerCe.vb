@@ -13,6 +13,7 @@ Imports Mono.Data.Sqlite
 Namespace System.Data.SqlServerCe
 
     Public Class SqlCeConnection
+        Implements IDisposable
         Friend ReadOnly Inner As SqliteConnection
 
         Shared Sub New()
@@ -42,9 +43,14 @@ Namespace System.Data.SqlServerCe
         Public Sub Close()
             Inner.Close()
         End Sub
+
+        Public Sub Dispose() Implements IDisposable.Dispose
+            Inner.Dispose()
+        End Sub
     End Class
 
     Public Class SqlCeCommand
+        Implements IDisposable
         Private ReadOnly sql As String
         Private ReadOnly conn As SqlCeConnection
         Public ReadOnly Parameters As New SqlCeParameterCollection()
@@ -83,6 +89,10 @@ Namespace System.Data.SqlServerCe
         Public Function ExecuteReader() As SqlCeDataReader
             Return New SqlCeDataReader(Build().ExecuteReader())
         End Function
+
+        ' Each execution's SQLite command is its own; nothing is held between them.
+        Public Sub Dispose() Implements IDisposable.Dispose
+        End Sub
     End Class
 
     Public Class SqlCeParameterCollection
@@ -94,6 +104,7 @@ Namespace System.Data.SqlServerCe
     End Class
 
     Public Class SqlCeDataReader
+        Implements IDisposable
         Private ReadOnly r As SqliteDataReader
 
         Friend Sub New(ByVal reader As SqliteDataReader)
@@ -105,6 +116,10 @@ Namespace System.Data.SqlServerCe
         End Function
 
         Public Sub Close()
+            r.Close()
+        End Sub
+
+        Public Sub Dispose() Implements IDisposable.Dispose
             r.Close()
         End Sub
 
