@@ -126,7 +126,7 @@ Public Class ChangeProfileImage
         CheckForIllegalCrossThreadCalls = False
         If Me.UploadPI.IsBusy <> True Then
             'Start the asynchronous operation.
-            Me.UploadPI.RunWorkerAsync()
+            Me.UploadPI.RunWorkerAsync(selectedImage)
         End If
 
     End Sub
@@ -157,7 +157,8 @@ Public Class ChangeProfileImage
     End Sub
 
     Private Sub UploadPI_DoWork(ByVal sender As System.Object, ByVal e As System.ComponentModel.DoWorkEventArgs) Handles UploadPI.DoWork
-        Dim target As String = common.siteurl + "console/server/uploadProfileImageNew.php?mid=" + common.m_id + "&adminid=" + common.oName
+        Dim imagePath As String = CStr(e.Argument)
+        Dim target As String = common.siteurl + "console/server/uploadProfileImageNew.php?mid=" + HttpUtility.UrlEncode(common.m_id) + "&adminid=" + HttpUtility.UrlEncode(common.oName)
         Dim boundary As String = System.IO.Path.GetRandomFileName()
         Dim fileContents As Byte()
         Dim boundaryBytes As Byte()
@@ -166,7 +167,7 @@ Public Class ChangeProfileImage
         ' The part header ends with a blank line. The file bytes follow directly after it.
         sb.AppendLine(String.Concat("--", boundary))
         sb.Append("Content-Disposition: form-data; name=""uploaded_file"";")
-        sb.AppendFormat("filename=""{0}""", Path.GetFileName(txtimagecomputer.Text))
+        sb.AppendFormat("filename=""{0}""", Path.GetFileName(imagePath))
         sb.AppendLine()
         sb.AppendLine("Content-Type: application/octet-stream")
         sb.AppendLine()
@@ -184,18 +185,18 @@ Public Class ChangeProfileImage
 
             ' The length is in bytes and must equal exactly what is written below: header, file,
             ' closing boundary. The file size is read here, before the bytes themselves are read.
-            req.ContentLength = headerBytes.Length + New IO.FileInfo(txtimagecomputer.Text).Length + boundaryBytes.Length
+            req.ContentLength = headerBytes.Length + New IO.FileInfo(imagePath).Length + boundaryBytes.Length
             req.Method = "POST"
 
-            Dim requestStream As Stream = req.GetRequestStream()
+            Using requestStream As Stream = req.GetRequestStream()
 
             ' The body is written in this order: header, file contents, closing boundary.
             requestStream.Write(headerBytes, 0, headerBytes.Length)
-            fileContents = My.Computer.FileSystem.ReadAllBytes(txtimagecomputer.Text)
+            fileContents = My.Computer.FileSystem.ReadAllBytes(imagePath)
 
             requestStream.Write(fileContents, 0, fileContents.Length)
             requestStream.Write(boundaryBytes, 0, boundaryBytes.Length)
-            requestStream.Close()
+            End Using
 
             Dim resp As HttpWebResponse = Nothing
             Dim sr As StreamReader = Nothing
@@ -209,6 +210,7 @@ Public Class ChangeProfileImage
 
         Catch ex As WebException
             common.WriteExceptionMessage(ex.Status, ex.Message, "UpdatePI_DoWork")
+            dataUI = "0"
             Exit Sub
 
         End Try
@@ -277,7 +279,8 @@ Public Class ChangeProfileImage
 
 
         Catch innerEx As Exception
-
+            common.WriteExceptionMessage("", innerEx.Message, "UpdatePI_DoWork - 0")
+            Exit Sub
         Finally
             ' Close the Stream object.
             If newStream IsNot Nothing Then
@@ -311,7 +314,7 @@ Public Class ChangeProfileImage
 
     Private Sub UpdatePI_RunWorkerCompleted(ByVal sender As Object, ByVal e As System.ComponentModel.RunWorkerCompletedEventArgs) Handles UpdatePI.RunWorkerCompleted
         Try
-            PictureBox2.Visible = True
+            PictureBox2.Visible = False
             ' Here an empty reply is the failure case.
             If dataUI <> "" Then
 
