@@ -330,7 +330,10 @@ Partial Public Class Chat
 
             common.move_row_in_grid(GridOperators, common.opRowLocation, common.opRowLocation_Scroll)
             common.move_row_in_grid(VisitorsGrid, common.vlRowLocation, common.vlRowLocation_Scroll)
-            common.opRowLocation = common.opRowLocation_Scroll = common.vlRowLocation = common.vlRowLocation_Scroll = False
+            common.opRowLocation = False
+            common.opRowLocation_Scroll = False
+            common.vlRowLocation = False
+            common.vlRowLocation_Scroll = False
 
         End If
         ' Saves the current row and scroll position of both grids on minimise so they can be
@@ -396,7 +399,7 @@ Partial Public Class Chat
         ' nvarchar(250) each time. A failure is logged and skips the rest of this block, but the
         ' timers below still start.
         Try
-            Dim connDB As New SqlServerCe.SqlCeConnection(common.connString)
+            Using connDB As New SqlServerCe.SqlCeConnection(common.connString)
             connDB.Open()
             Dim cmd1 As New SqlServerCe.SqlCeCommand("delete from visitors", connDB)
             cmd1.ExecuteNonQuery()
@@ -407,6 +410,7 @@ Partial Public Class Chat
             Dim cmd3 As New SqlServerCe.SqlCeCommand("delete from reports", connDB)
             cmd3.ExecuteNonQuery()
             connDB.Close()
+            End Using
 
             ' Column 5 of the visitors grid is shown only when m_id is 1.
             If common.m_id = 1 Then
