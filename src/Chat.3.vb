@@ -134,6 +134,7 @@ Partial Public Class Chat
             adapter5.SelectCommand = command5
             adapter5.Fill(ds_op)
         Catch ex As Exception
+            WriteErrorMessage("", ex.Message, "loadingOP_DoWork - ex")
             Try
                 If connect_op.State <> ConnectionState.Open Then
                     connect_op.Open()
@@ -143,6 +144,7 @@ Partial Public Class Chat
                 isconnected_op = False
                 WriteErrorMessage("", ex1.Message, "loadingOP_DoWork - ex1")
             End Try
+            Exit Sub
         End Try
 
         Try
@@ -330,8 +332,9 @@ Partial Public Class Chat
 
             ifInternet()
             If internetCurrentStatus = False Then
-                ' Leaving here ends the polling thread, and GetOPChat will not restart it.
-                Exit Sub
+                ' While offline this poll is skipped and retried after the usual wait.
+                Thread.Sleep(3000)
+                Continue Do
             End If
             If isconnected_op_chat = False Then
                 Try
@@ -341,7 +344,8 @@ Partial Public Class Chat
                     isconnected_op_chat = True
                 Catch ex As Exception
                     WriteErrorMessage("", ex.Message, "getOPChatFrom_DoWork")
-                    Exit Sub
+                    Thread.Sleep(3000)
+                    Continue Do
                 End Try
             End If
 
@@ -430,8 +434,6 @@ Partial Public Class Chat
                 command3.Parameters.AddWithValue("@adminid", oName)
                 command3.Parameters.AddWithValue("@mid", m_id)
 
-                ' Exit Do ends this thread for good. The field stays set, so UpdateOperatorTime
-                ' never starts another.
                 If isconnected_op_upd = False Then
                     Try
                         If connect_op_upd.State <> ConnectionState.Open Then
@@ -440,7 +442,8 @@ Partial Public Class Chat
                         isconnected_op_upd = True
                     Catch ex As Exception
                         WriteErrorMessage("", ex.Message, "timer_updateOP_Tick")
-                        Exit Do
+                        Thread.Sleep(3000)
+                        Continue Do
                     End Try
                 End If
 
@@ -450,7 +453,8 @@ Partial Public Class Chat
                 Catch ex As Exception
                     isconnected_op_upd = False
                     WriteErrorMessage("", ex.Message, "updateOP_DoWork - ex")
-                    Exit Do
+                    Thread.Sleep(3000)
+                    Continue Do
                 End Try
 
                 Try
@@ -481,13 +485,15 @@ Partial Public Class Chat
                 Catch ex As Exception
                     isconnected_op_upd = False
                     WriteErrorMessage("", ex.Message, "updateOP_DoWork - ex2")
-                    Exit Do
+                    Thread.Sleep(3000)
+                    Continue Do
                 End Try
 
                 ' No session row was found. Unless the user is logging out, the row is rebuilt
                 ' with this client's randomKey, so the next poll's key comparison matches.
                 If dataUP = "none" Then
                     If closeMyApplication <> "LogOut" Then
+                        Try
                         If connect_op_upd.State <> ConnectionState.Open Then
                             connect_op_upd.Open()
                         End If
@@ -498,6 +504,10 @@ Partial Public Class Chat
                         command3.Parameters.AddWithValue("@mid", m_id)
                         command3.Parameters.AddWithValue("@randomkey", randomKey.ToString)
                         command3.ExecuteNonQuery()
+                        Catch ex As Exception
+                            isconnected_op_upd = False
+                            WriteErrorMessage("", ex.Message, "updateOP_DoWork - ex3")
+                        End Try
                     End If
                 End If
 
