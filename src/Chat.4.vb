@@ -108,6 +108,7 @@ Partial Public Class Chat
         Dim cmd As New MySqlCommand("call SP_LoadVisitor(@m_id)", connect_vl)
         cmd.Parameters.AddWithValue("@m_id", common.m_id)
         Dim data As New MySqlDataAdapter
+        ds_vl.Tables.Clear()
 
         If common.internetCurrentStatus = True Then
 
@@ -208,10 +209,10 @@ Partial Public Class Chat
                 sel.Add(gr.Position)
             Next
 
-            ' An exception here abandons the remaining rows and leaves their raw timestamps, but
-            ' the grid is still rebound below.
-            Try
-                For Each c As DataRow In ds_vl.Tables(0).Rows
+            ' An exception here is logged and leaves the rest of that row unconverted; the other
+            ' rows are still converted and the grid is rebound below.
+            For Each c As DataRow In ds_vl.Tables(0).Rows
+                Try
                     ' Must run before intime is converted on the next line, because the duration
                     ' is computed from the raw Unix timestamps in intime and current.
                     If Not IsDBNull(c("usertime")) Then c("usertime") = common.DiffenenceUnixTimestamp(c("intime"), c("current"))
@@ -219,11 +220,11 @@ Partial Public Class Chat
                     If Not IsDBNull(c("lasttime")) Then c("lasttime") = common.ReadUnixTimestamp(c("lasttime"))
                     ' When search keywords exist they replace the referer text, and
                     ' cl_country_icon adds the search-engine icon to that cell.
-                    If c("ref_keywords") <> "" Then c("referer") = c("ref_keywords")
-                Next
-            Catch ex As Exception
-
-            End Try
+                    If Not IsDBNull(c("ref_keywords")) AndAlso c("ref_keywords") <> "" Then c("referer") = c("ref_keywords")
+                Catch ex As Exception
+                    common.WriteErrorMessage("", ex.Message, "loadingVL_RunWorkerCompleted - convert")
+                End Try
+            Next
 
             VisitorsGrid.DataSource = ds_vl.Tables(0)
             ' Images are attached to grid rows rather than to the data, so they must be reapplied
@@ -285,7 +286,7 @@ Partial Public Class Chat
                     Dim country_code As String = gr.Cells("country_code").Value
                     If country_code <> "" Then
                         If (File.Exists(common.appPath + "\flags\" & country_code & ".png")) Then
-                            gr.Cells("country_name").Image = Image.FromFile(common.appPath + "\flags\" & country_code & ".png")
+                            gr.Cells("country_name").Image = LoadCellIcon(common.appPath + "\flags\" & country_code & ".png")
                         End If
                     End If
 
@@ -294,13 +295,13 @@ Partial Public Class Chat
                     Dim browser() As String = gr.Cells("browser").Value.Split(" ")
                     Dim browsername As String = browser(0).ToLower
                     If (File.Exists(common.appPath + "\browser\" & browsername & ".gif")) Then
-                        gr.Cells("browser").Image = Image.FromFile(common.appPath + "\browser\" & browsername & ".gif")
+                        gr.Cells("browser").Image = LoadCellIcon(common.appPath + "\browser\" & browsername & ".gif")
                     End If
 
                     Dim platform() As String = gr.Cells("plateform").Value.Split(" ")
                     Dim plateformname As String = platform(0).ToLower
                     If (File.Exists(common.appPath + "\plateform\" & plateformname & ".png")) Then
-                        gr.Cells("plateform").Image = Image.FromFile(common.appPath + "\plateform\" & plateformname & ".png")
+                        gr.Cells("plateform").Image = LoadCellIcon(common.appPath + "\plateform\" & plateformname & ".png")
                     End If
 
                     Dim se As String = gr.Cells("ref_host").Value
@@ -309,7 +310,7 @@ Partial Public Class Chat
                         ' The referring host is used unchanged as the file name under
                         ' searchengine.
                         If (File.Exists(common.appPath + "\searchengine\" & se & ".png")) Then
-                            gr.Cells("referer").Image = Image.FromFile(common.appPath + "\searchengine\" & se & ".png")
+                            gr.Cells("referer").Image = LoadCellIcon(common.appPath + "\searchengine\" & se & ".png")
                         End If
                     End If
                 End If
@@ -318,5 +319,18 @@ Partial Public Class Chat
             common.WriteErrorMessage("", ex.Message, "cl_country_icon")
         End Try
     End Sub
+
+    Private iconCache As New Dictionary(Of String, Image)
+
+    Private Function LoadCellIcon(ByVal path As String) As Image
+        Dim img As Image = Nothing
+        If Not iconCache.TryGetValue(path, img) Then
+            Using tmp As Image = Image.FromFile(path)
+                img = New Bitmap(tmp)
+            End Using
+            iconCache(path) = img
+        End If
+        Return img
+    End Function
 
 End Class
