@@ -181,7 +181,7 @@ Partial Public Class Chat
                     ' removed here.
                     If vStatus.Contains("Awaiting") And vOperator <> common.oName Then
 
-                        For m_tabC As Integer = 0 To Me.chattab.TabPages.Count - 1
+                        For m_tabC As Integer = Me.chattab.TabPages.Count - 1 To 0 Step -1
                             Dim one_tab As DevExpress.XtraTab.XtraTabPage = chattab.TabPages(m_tabC)
                             If (one_tab.Name = sid) And (one_tab.Tooltip = "request") Then
                                 chattab.TabPages.Remove(one_tab)
@@ -201,7 +201,7 @@ Partial Public Class Chat
                 Try
                     If vStatus.Contains("Chatting") And vOperator <> common.oName Then
 
-                        For m_tabC As Integer = 0 To Me.chattab.TabPages.Count - 1
+                        For m_tabC As Integer = Me.chattab.TabPages.Count - 1 To 0 Step -1
                             Dim one_tab As DevExpress.XtraTab.XtraTabPage = chattab.TabPages(m_tabC)
                             If (one_tab.Name = sid) And (one_tab.Tooltip = "request") Then
                                 chattab.TabPages.Remove(one_tab)
@@ -271,9 +271,11 @@ Partial Public Class Chat
             m_con.Open()
         Catch ex As Exception
             common.WriteErrorMessage("", ex.Message, "TransBg_DoWork")
+            _worder_transfer_chat = Nothing
             Exit Sub
         End Try
 
+        Try
         tr_cmd = New MySqlCommand(mstring, m_con)
         tr_cmd.Parameters.AddWithValue("@id", args(0))
         tr_cmd.Parameters.AddWithValue("@mid", common.m_id)
@@ -297,6 +299,13 @@ Partial Public Class Chat
         tr_cmd.ExecuteNonQuery()
         m_con.Close()
         m_con.Dispose()
+        Catch ex As Exception
+            common.WriteErrorMessage("", ex.Message, "TransBg_DoWork")
+            m_con.Close()
+            m_con.Dispose()
+            _worder_transfer_chat = Nothing
+            Exit Sub
+        End Try
 
         Dim _worker_RunWorker As New TransferChatDo_del(AddressOf TransferChatDo_sub)
         Me.Invoke(_worker_RunWorker, New Object() {values})
@@ -341,6 +350,9 @@ Partial Public Class Chat
                 text = reader.Item(9).ToString
                 filename = reader.Item(12).ToString
             End While
+            reader.Close()
+            con.Close()
+            con.Dispose()
 
             ' The transfer text goes to a file named after the visitor's stored filename under the
             ' Transfer folder.
