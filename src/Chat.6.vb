@@ -78,7 +78,7 @@ Partial Public Class Chat
         If (GridArchive.BoundMode <> Janus.Windows.GridEX.BoundMode.Bound) Then GridArchive.BoundMode = Janus.Windows.GridEX.BoundMode.Bound
 
         Try
-            Dim con As SqlCeConnection = New SqlCeConnection(connString)
+            Using con As SqlCeConnection = New SqlCeConnection(connString)
             con.Open()
             Dim sql As String = ""
             ' A search ignores ctdate and looks through archives of every date, newest first. A
@@ -111,6 +111,7 @@ Partial Public Class Chat
                 GridArchive.ClearItems()
             End If
             con.Close()
+            End Using
             GridArchive.VerticalScrollPosition = 0
         Catch ex As Exception
             WriteErrorMessage("", ex.Message, "showArchive")
@@ -163,7 +164,7 @@ Partial Public Class Chat
                 Dim pid As String
                 pid = CStr(GridArchive.CurrentRow.Cells("pid").Value)
                 Try
-                    Dim con As SqlCeConnection = New SqlCeConnection(connString)
+                    Using con As SqlCeConnection = New SqlCeConnection(connString)
                     con.Open()
                     ' Only archives belonging to the current mid are deleted.
                     Dim cmd As SqlCeCommand = New SqlCeCommand("delete from archive where pid = @pid and mid = @mid", con)
@@ -171,6 +172,7 @@ Partial Public Class Chat
                     cmd.Parameters.AddWithValue("@mid", m_id)
                     cmd.ExecuteNonQuery()
                     con.Close()
+                    End Using
                     ' The transcript file is named by pid under op_path\Transcipts. A missing file
                     ' is skipped.
                     Dim ff = op_path & "\Transcipts\" & pid
@@ -216,7 +218,7 @@ Partial Public Class Chat
         CopyTextFileDiag.RestoreDirectory = True
         If CopyTextFileDiag.ShowDialog = Windows.Forms.DialogResult.OK Then
             Dim newFile As String = CopyTextFileDiag.FileName
-            Dim t As StreamWriter = New StreamWriter(newFile)
+            Using t As StreamWriter = New StreamWriter(newFile)
             Dim str As String = ""
             For Each row As GridEXRow In GridEventlogs.GetRows
                 str += row.Cells("dates").Value + " "
@@ -229,6 +231,7 @@ Partial Public Class Chat
             Dim ss As String = "Logs of Operator " + oName + " on " + Now().ToShortDateString + " at " + Now().ToShortTimeString
             t.WriteLine(ss + vbCrLf + vbCrLf + str)
             t.Close()
+            End Using
             DisplayMessage("Log has been successfully exported to location " & vbCrLf & newFile, MessageBoxIcon.Information)
         End If
     End Sub
@@ -277,7 +280,7 @@ Partial Public Class Chat
     Private Sub showEvents(ByVal ctdate As String)
         If (GridEventlogs.BoundMode <> Janus.Windows.GridEX.BoundMode.Bound) Then GridEventlogs.BoundMode = Janus.Windows.GridEX.BoundMode.Bound
         ' Unlike showArchive, this method has no Try, so a database error reaches the caller.
-        Dim con As SqlCeConnection = New SqlCeConnection(connString)
+        Using con As SqlCeConnection = New SqlCeConnection(connString)
         con.Open()
         Dim cmd As SqlCeCommand = New SqlCeCommand("SELECT * FROM eventlogs where dates = @dates", con)
         cmd.Parameters.AddWithValue("@dates", ctdate)
@@ -294,6 +297,7 @@ Partial Public Class Chat
             GridEventlogs.ClearItems()
         End If
         con.Close()
+        End Using
     End Sub
     Private Sub eventCalender_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles eventCalender.ValueChanged
         Dim ctdate As String = eventCalender.Value.ToString("MM-dd-yyyy")
@@ -362,10 +366,18 @@ Partial Public Class Chat
         End Try
 
         ' remove did record
-        cmd3 = New MySqlCommand("delete from offlinemessage where mid = @mid and adminid = @adminid", connect_om)
-        cmd3.Parameters.AddWithValue("@mid", m_id)
-        cmd3.Parameters.AddWithValue("@adminid", oName)
-        cmd3.ExecuteNonQuery()
+        If ds_OM.Tables.Count > 0 AndAlso ds_OM.Tables(0).Rows.Count > 0 Then
+            Dim ids As New List(Of String)
+            cmd3 = New MySqlCommand("", connect_om)
+            cmd3.Parameters.AddWithValue("@mid", m_id)
+            cmd3.Parameters.AddWithValue("@adminid", oName)
+            For i As Integer = 0 To ds_OM.Tables(0).Rows.Count - 1
+                ids.Add("@id" & i)
+                cmd3.Parameters.AddWithValue("@id" & i, ds_OM.Tables(0).Rows(i)("id"))
+            Next
+            cmd3.CommandText = "delete from offlinemessage where mid = @mid and adminid = @adminid and id in (" & String.Join(", ", ids.ToArray()) & ")"
+            cmd3.ExecuteNonQuery()
+        End If
     End Sub
 
     ''' <summary>
@@ -374,10 +386,12 @@ Partial Public Class Chat
     ''' alert windows.
     ''' </summary>
     Private Sub offlineMsgBg_RunWorkerCompleted(ByVal sender As Object, ByVal e As System.ComponentModel.RunWorkerCompletedEventArgs) Handles offlineMsgBg.RunWorkerCompleted
-        Dim conce As SqlCeConnection = New SqlCeConnection(connString)
+        Try
+        Using conce As SqlCeConnection = New SqlCeConnection(connString)
         conce.Open()
         Dim sql As String = ""
-        If ds_OM.Tables.Count > 0 Then
+        If e.Error IsNot Nothing Then WriteErrorMessage("", e.Error.Message, "offlineMsgBg_RunWorkerCompleted")
+        If e.Error Is Nothing AndAlso ds_OM.Tables.Count > 0 Then
             For Each dr As Data.DataRow In ds_OM.Tables(0).Rows
                 ' Every new local message starts as 'unread' with the link text 'Remove' and rid
                 ' 0.
@@ -411,13 +425,18 @@ Partial Public Class Chat
             Next
         End If
         conce.Close()
+        End Using
         Try
             loadOfflineMesssages()
             OfflineMessageAll.loadAllOfflineMesssages()
         Catch ex As Exception
             WriteErrorMessage("", ex.Message, "offlineMsgBg_RunWorkerCompleted")
         End Try
-        timer_offlineMsgBg.Start()
+        Catch ex As Exception
+            WriteErrorMessage("", ex.Message, "offlineMsgBg_RunWorkerCompleted")
+        Finally
+            timer_offlineMsgBg.Start()
+        End Try
     End Sub
 
 #End Region
@@ -480,7 +499,7 @@ Partial Public Class Chat
                         Dim nn As String
                         id = CStr(GridOffline.CurrentRow.Cells("id").Value)
                         nn = CStr(GridOffline.CurrentRow.Cells("name").Value)
-                        Dim conce As SqlCeConnection = New SqlCeConnection(connString)
+                        Using conce As SqlCeConnection = New SqlCeConnection(connString)
                         conce.Open()
                         ' Deletion is limited to the current mid. The grid row is removed only
                         ' after the delete and the log entry succeed.
@@ -489,6 +508,7 @@ Partial Public Class Chat
                         cmd.Parameters.AddWithValue("@mid", m_id)
                         cmd.ExecuteNonQuery()
                         conce.Close()
+                        End Using
                         Dim ss As String = "Offline message deleted: " + nn
                         WriteEventLog(ss, "logs_3")
                         row.Delete()
