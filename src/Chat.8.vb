@@ -153,6 +153,7 @@ Partial Public Class Chat
                 Dim msg As String = "You are not allowed to paste object"
                 Dim msgtype As MessageBoxIcon = MessageBoxIcon.Error
                 DisplayMessage(msg, msgtype)
+                e.SuppressKeyPress = True
             Else
                 rtb.Paste(DataFormats.GetFormat("Text"))
                 e.SuppressKeyPress = True
@@ -448,10 +449,10 @@ Partial Public Class Chat
     End Sub
 
     ''' <summary>
-    ''' KeyDown fires before the pressed key changes the box, so the filter sees the text as it was
-    ''' before this key.
+    ''' KeyUp fires after the pressed key changes the box, so the filter sees the text including
+    ''' this key.
     ''' </summary>
-    Private Sub ToolStripTextBox3_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles txtSearchVisitor.KeyDown
+    Private Sub ToolStripTextBox3_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles txtSearchVisitor.KeyUp
         txtSearchVisitor.Focus()
         If (Trim(txtSearchVisitor.Text) = "") Then
             search_filter("blank")
@@ -489,7 +490,7 @@ Partial Public Class Chat
                                 Dim Fs As New Janus.Windows.GridEX.GridEXFormatStyle
                                 Fs.BackColor = Color.Yellow
                                 gridRow.Cells(column.Column).FormatStyle = Fs
-                                If (arrRows.Contains(gridRow.RowIndex) = False) Then arrRows.Add(gridRow.RowIndex)
+                                If (arrRows.Contains(dt.Rows.IndexOf(row)) = False) Then arrRows.Add(dt.Rows.IndexOf(row))
                             End If
                         Next
                     End If
