@@ -1723,7 +1723,7 @@ Partial Class Chat
         UiComboBoxItem28.FormatStyle.Alpha = 0
         UiComboBoxItem28.IsSeparator = False
         UiComboBoxItem28.Text = "14"
-        UiComboBoxItem28.Value = "14.5"
+        UiComboBoxItem28.Value = "14"
         UiComboBoxItem29.FormatStyle.Alpha = 0
         UiComboBoxItem29.IsSeparator = False
         UiComboBoxItem29.Text = "16"
