@@ -24,6 +24,8 @@ Public Class ChatReport
 
     ' The delegate for thread safe
     Delegate Sub CreatePanelDelegate(ByVal pnl As Panel)
+    Delegate Sub RemovePanelDelegate(ByVal key As String)
+    Delegate Sub AddDomainItemDelegate(ByVal text As Object, ByVal value As Object)
 
     Public Sub New()
         ' This call is required by the Windows Form Designer.
@@ -138,7 +140,8 @@ Public Class ChatReport
 
     Private Sub LoadData(ByVal row_from_time As String, ByVal row_to_time As String)
         Control.CheckForIllegalCrossThreadCalls = False
-        ' Calling this while the worker is still running raises InvalidOperationException.
+        ' A reload requested while the worker is still running is skipped.
+        If Me.LoadDataBG.IsBusy Then Exit Sub
         Me.LoadDataBG.RunWorkerAsync(New Object() {row_from_time, row_to_time})
     End Sub
 
@@ -154,14 +157,14 @@ Public Class ChatReport
             ' Clears panels left by the previous load. The key format must stay identical to the
             ' name given at panel creation, or old rows stay on screen.
             For removeCtl = 1 To inc
-                Me.ScrollCtl.Controls.RemoveByKey("d_panle_" & removeCtl.ToString)
+                Me.Invoke(New RemovePanelDelegate(AddressOf RemovePanel), New Object() {"d_panle_" & removeCtl.ToString})
             Next
         Catch ex As Exception
 
         End Try
 
         ' The list is rebuilt on every load, so any earlier selection is dropped.
-        Me.domain_name_list.Items.Clear()
+        Me.Invoke(New MethodInvoker(AddressOf ClearDomainList))
 
         Dim rpt_conn As New SqlServerCe.SqlCeConnection(rpt_connString)
         rpt_conn.Open()
@@ -171,19 +174,19 @@ Public Class ChatReport
         sqlServerCeCommand1.Parameters.AddWithValue("@mid", If(m_id, ""))
 
         Dim rd As SqlServerCe.SqlCeDataReader = sqlServerCeCommand1.ExecuteReader
-        Dim rd2 As SqlServerCe.SqlCeDataReader = sqlServerCeCommand1.ExecuteReader
-        Dim rd3 As SqlServerCe.SqlCeDataReader = sqlServerCeCommand1.ExecuteReader
+        Dim rd2 As SqlServerCe.SqlCeDataReader = Nothing
+        Dim rd3 As SqlServerCe.SqlCeDataReader = Nothing
         Dim v_total_reports_pages As String = ""
         Dim v_total_chat_invite As String = ""
         While rd.Read = True
             ' Display text is column 2 (domain name) and the value is column 0 (id). Every detail
             ' loader reads SelectedValue back as the domain id.
-            domain_name_list.Items.Add(rd(2), rd(0))
+            Me.Invoke(New AddDomainItemDelegate(AddressOf AddDomainItem), New Object() {rd(2), rd(0)})
             Try
                 Dim sqlserverceCommand2 As New SqlServerCe.SqlCeCommand("select SUM(total_view) as total_reports_pages from reports_pages where (domain_id = " & rd(0) & " and reports_pages.scan_dated <= '" & row_to_time & "' and reports_pages.scan_dated >= '" & row_from_time & "')", rpt_conn)
-                rd2 = sqlserverceCommand2.ExecuteReader
                 ' Shows "0" when there are no rows or the SUM is NULL.
                 v_total_reports_pages = "0"
+                rd2 = sqlserverceCommand2.ExecuteReader
                 While rd2.Read
                     If Not IsDBNull(rd2(0)) Then
                         v_total_reports_pages = CType(rd2(0), String)
@@ -274,6 +277,18 @@ Public Class ChatReport
 
     Public Sub CreatePanel(ByVal pnl As Panel)
         Me.ScrollCtl.Controls.Add(pnl)
+    End Sub
+
+    Private Sub RemovePanel(ByVal key As String)
+        Me.ScrollCtl.Controls.RemoveByKey(key)
+    End Sub
+
+    Private Sub ClearDomainList()
+        Me.domain_name_list.Items.Clear()
+    End Sub
+
+    Private Sub AddDomainItem(ByVal text As Object, ByVal value As Object)
+        domain_name_list.Items.Add(text, value)
     End Sub
 
     Private Sub viewDetails(ByVal sender As Object, ByVal e As System.EventArgs)
@@ -687,6 +702,8 @@ Public Class ChatReport
         sqlServerCeCommand2.Parameters.AddWithValue("@mid", If(m_id, ""))
         sqlServerCeCommand2.Parameters.AddWithValue("@adminid", If(oName, ""))
         Dim rd2 As SqlServerCe.SqlCeDataReader = sqlServerCeCommand2.ExecuteReader
+        MyChatAccept.Text = "0"
+        MyChatDeclined.Text = "0"
         Try
             While rd2.Read = True
                 MyChatAccept.Text = IIf(IsDBNull(rd2(0)), "0", rd2(0).ToString)
