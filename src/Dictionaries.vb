@@ -159,10 +159,12 @@ Public Class Dictionaries
                 If lang = "en_US" Then
                     DisplayMessage("You can not delete 'English (United States)' language.", MessageBoxIcon.Hand)
                 Else
-                    ' Clears the loaded dictionary and resets the setting before deleting, so the
-                    ' removed language does not stay selected as the default.
-                    SpellCheckTextBox.DefaultDictionary = Nothing
-                    My.Settings.default_dictionary = "en_US"
+                    ' Clears the loaded dictionary and resets the setting before deleting when the
+                    ' removed language is the default, so it does not stay selected as the default.
+                    If My.Settings.default_dictionary = lang Then
+                        SpellCheckTextBox.DefaultDictionary = Nothing
+                        My.Settings.default_dictionary = "en_US"
+                    End If
                     IO.File.Delete(appPath & "/dictionary/" & lang & ".dic")
                     Me.DataGridView1.Item(e.ColumnIndex, e.RowIndex).Value = "Download"
                 End If
@@ -184,15 +186,16 @@ Public Class Dictionaries
             ' Remove or Download from File.Exists alone, so that file is deleted to avoid a false
             ' Remove.
             If e.Cancelled OrElse e.Error IsNot Nothing Then
-                IO.File.Delete(appPath & "/dictionary/" & CStr(DataGridView1.Item(1, r_index).Value) & ".dic")
                 DataGridView1.Item(c_index, r_index).Value = "Download"
+                IO.File.Delete(appPath & "/dictionary/" & CStr(DataGridView1.Item(1, r_index).Value) & ".dic")
             Else
                 DataGridView1.Item(c_index, r_index).Value = "Remove"
             End If
+        Catch ex As Exception
+        Finally
             ' Clearing both indexes lets the next Download click start.
             r_index = -1
             c_index = -1
-        Catch ex As Exception
         End Try
     End Sub
 
