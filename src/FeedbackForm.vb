@@ -69,12 +69,11 @@ Public Class FeedbackForm
         UiGroupBox2.Dock = DockStyle.Fill
         Label4.Text = "Overall - " & rating1 & ", Stability - " & rating2 & ", Scope of Features - " & rating3
         EditBox7.Text = EditBox4.Text
-        System.Windows.Forms.Control.CheckForIllegalCrossThreadCalls = False
 
         ' RunWorkerAsync throws while the worker is busy, so a second Submit click during the
         ' insert is ignored.
         If ratingBG.IsBusy <> True Then
-            ratingBG.RunWorkerAsync()
+            ratingBG.RunWorkerAsync(EditBox4.Text)
         End If
     End Sub
     
@@ -99,26 +98,29 @@ Public Class FeedbackForm
         cmd.Parameters.AddWithValue("@mid", common.m_id)
         cmd.Parameters.AddWithValue("@op_id", common.op_id)
         cmd.Parameters.AddWithValue("@ratings", ratings)
-        cmd.Parameters.AddWithValue("@feedback", EditBox4.Text)
+        cmd.Parameters.AddWithValue("@feedback", e.Argument)
 
-        ' A failed open is only logged. The worker still ends normally, so the thank-you message
-        ' and close follow anyway.
+        ' A failed open is logged and passed on, so the worker ends with an error.
         Try
-            sqlConnection.Open()
-        Catch ex As Exception
-            WriteErrorMessage("", ex.Message, "ratingBG_DoWork")
-            Exit Sub
-        End Try
+            Try
+                sqlConnection.Open()
+            Catch ex As Exception
+                WriteErrorMessage("", ex.Message, "ratingBG_DoWork")
+                Throw
+            End Try
 
-        cmd.ExecuteNonQuery()
-        sqlConnection.Close()
-        sqlConnection.Dispose()
+            cmd.ExecuteNonQuery()
+        Finally
+            cmd.Dispose()
+            sqlConnection.Close()
+            sqlConnection.Dispose()
+        End Try
 
     End Sub
 
     ''' <summary>
     ''' Runs on the UI thread after DoWork, whether the insert succeeded, threw or was skipped.
-    ''' e.Error is not read here.
+    ''' e.Error decides which message is shown.
     ''' </summary>
     Private Sub ratingBG_RunWorkerCompleted(sender As Object, e As System.ComponentModel.RunWorkerCompletedEventArgs) Handles ratingBG.RunWorkerCompleted
         Try
@@ -126,7 +128,11 @@ Public Class FeedbackForm
             Label7.Visible = False
             PictureBox1.Visible = False
 
-            DisplayMessage("Thank You for your feedback", MessageBoxIcon.Information)
+            If e.Error IsNot Nothing Then
+                DisplayMessage("Your feedback could not be saved. Please try again later.", MessageBoxIcon.Error)
+            Else
+                DisplayMessage("Thank You for your feedback", MessageBoxIcon.Information)
+            End If
             Me.Close()
 
         Catch ex As Exception
