@@ -27,7 +27,7 @@ Public Class LoadReferenceChat
         TextBox1.Text = sname
         Dim str As String = ""
         If sques <> "" Then
-            Dim strs As String = "<font face='Arial' color='Blue' size='2'>" & "Question : " & """" & sques & """" & "</font>"
+            Dim strs As String = "<font face='Arial' color='Blue' size='2'>" & "Question : " & """" & System.Web.HttpUtility.HtmlEncode(sques) & """" & "</font>"
             str = "<div style='line-height: 18px;'>" & strs & "</div>" & " <br>"
         End If
         If File.Exists(common.op_path & "\Transfer\" & srid) Then
