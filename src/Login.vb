@@ -114,10 +114,11 @@ Public Class Login
             opStatus = "1"
         End If
         Dim version As String = My.Application.Info.Version.Major.ToString + "." + My.Application.Info.Version.Minor.ToString
+        op = Nothing
         Try
             op = data.login(login_acc_name, login_op_name, login_pwd_name, opStatus, osinfo, rsinfo, randomKey, version)
         Catch ex As System.Net.WebException
-            DisplayMessage("There is a problem connecting to the server. Please try again later", MessageBoxIcon.Error) : Application.Exit()
+            DisplayMessage("There is a problem connecting to the server. Please try again later", MessageBoxIcon.Error) : Application.Exit() : Exit Sub
         Catch e As System.InvalidOperationException
         Finally
             data.Dispose() : data = Nothing
@@ -225,14 +226,15 @@ Public Class Login
             ' The Global key is recreated so replies deleted on the server do not linger.
             ' DeleteSubKey throws if the key has child keys. The catch then skips the whole copy,
             ' but the console still opens below.
-            If registryKey.OpenSubKey("SOFTWARE\" & folder & "\" & mName & "\" & oName & "\Response\Global") IsNot Nothing Then Registry.LocalMachine.DeleteSubKey("SOFTWARE\" & folder & "\" & mName & "\" & oName & "\Response\Global")
-            Registry.LocalMachine.CreateSubKey("SOFTWARE\" & folder & "\" & mName & "\" & oName & "\Response\Global")
+            Dim globalKey As RegistryKey = registryKey.OpenSubKey("SOFTWARE\" & folder & "\" & mName & "\" & oName & "\Response\Global")
+            If globalKey IsNot Nothing Then globalKey.Close() : Registry.LocalMachine.DeleteSubKey("SOFTWARE\" & folder & "\" & mName & "\" & oName & "\Response\Global")
+            Registry.LocalMachine.CreateSubKey("SOFTWARE\" & folder & "\" & mName & "\" & oName & "\Response\Global").Close()
             ' This runs only after LoadCannedDo filled ds_cnd without error, because that method
             ' exits before the Invoke on failure.
+            regKey = Registry.LocalMachine.OpenSubKey("SOFTWARE\" & folder & "\" & mName & "\" & oName & "\Response\Global", True)
             For Each reader As DataRow In ds_cnd.Tables(0).Rows()
                 ' Column order comes from the select: 0 is the name and 1 is the value.
                 keyname = reader(0) : keyvalue = reader(1)
-                regKey = Registry.LocalMachine.OpenSubKey("SOFTWARE\" & folder & "\" & mName & "\" & oName & "\Response\Global", True)
                 If regKey.GetValue(keyname) Is Nothing Then
                     regKey.SetValue(keyname, keyvalue)
                 Else
@@ -240,7 +242,9 @@ Public Class Login
                     regKey.SetValue(keyname, keyvalue)
                 End If
             Next
+            regKey.Close()
         Catch ex As Exception
+            If regKey IsNot Nothing Then regKey.Close()
             WriteErrorMessage("", ex.Message, "cannedbg_RunWorkerCompleted")
         End Try
         Try
@@ -261,6 +265,12 @@ Public Class Login
             DisplayMessage("There was problem connecting to server. Please try again. ", MessageBoxIcon.Error) : Application.Exit()
         End Try
     End Sub
+    Private Sub LoadCannedFailed_sub()
+        Panel2.Dock = DockStyle.Left
+        Label4.Text = "Connecting"
+        _worker_canned = Nothing
+        DisplayMessage("There was problem connecting to server. Please try again. ", MessageBoxIcon.Error)
+    End Sub
     Private Sub LoadCannedDo()
         Dim theConnection As MySqlConnection = New MySqlConnection(connString_Server)
         Dim theCommand As MySqlCommand = New MySqlCommand("select name, value from pushes where mid = @mid order by name asc", theConnection)
@@ -276,6 +286,11 @@ Public Class Login
             theConnection.Dispose()
         Catch ex As Exception
             WriteErrorMessage("", ex.Message, "cannedbg_DoWork")
+            theConnection.Dispose()
+            Try
+                Me.Invoke(New LoadCannedDo_del(AddressOf LoadCannedFailed_sub))
+            Catch
+            End Try
             Exit Sub
         End Try
         Try
