@@ -82,7 +82,7 @@ Public Class MailTranscripts
     Private Sub sendTransEmail_DoWork(sender As Object, e As System.ComponentModel.DoWorkEventArgs) Handles sendTransEmail.DoWork
         Dim arg As Object() = e.Argument
         Dim sb As StringBuilder
-        Dim url As String = siteurl + "console/server/sendTranscriptsEmail.php?mid=" + m_id + "&adminid=" + oName + "&mailto=" + Uri.EscapeDataString(CStr(arg(0))) + "&subject=" + Uri.EscapeDataString(CStr(arg(1))) + "&message=" + Uri.EscapeDataString(CStr(arg(2)))
+        Dim url As String = siteurl + "console/server/sendTranscriptsEmail.php?mid=" + m_id + "&adminid=" + Uri.EscapeDataString(oName) + "&mailto=" + Uri.EscapeDataString(CStr(arg(0))) + "&subject=" + Uri.EscapeDataString(CStr(arg(1))) + "&message=" + Uri.EscapeDataString(CStr(arg(2)))
         ' A random boundary makes it unlikely that the transcript bytes contain the delimiter.
         Dim boundary As String = Path.GetRandomFileName()
         Dim header As Byte() = Nothing
@@ -109,33 +109,50 @@ Public Class MailTranscripts
         request.Method = "POST"
 
         Dim requestStream As Stream = request.GetRequestStream()
-        'write header
-        requestStream.Write(header, 0, header.Length)
-        fileContent = My.Computer.FileSystem.ReadAllBytes(destfilename)
-        requestStream.Write(fileContent, 0, fileContent.Length)
-        'write footer
-        requestStream.Write(footer, 0, footer.Length)
-        requestStream.Close()
+        Try
+            'write header
+            requestStream.Write(header, 0, header.Length)
+            fileContent = My.Computer.FileSystem.ReadAllBytes(destfilename)
+            requestStream.Write(fileContent, 0, fileContent.Length)
+            'write footer
+            requestStream.Write(footer, 0, footer.Length)
+        Finally
+            requestStream.Close()
+        End Try
 
         ' Get response
         Dim response As System.Net.HttpWebResponse = Nothing
         Dim sr As StreamReader = Nothing
 
-        response = DirectCast(request.GetResponse(), System.Net.HttpWebResponse)
-        sr = New StreamReader(response.GetResponseStream())
-        ' The reply text becomes the message shown to the operator.
-        dataST = sr.ReadToEnd()
-
-        sr.Close()
-        If response IsNot Nothing Then
-            response.Close()
-        End If
+        Try
+            response = DirectCast(request.GetResponse(), System.Net.HttpWebResponse)
+            sr = New StreamReader(response.GetResponseStream())
+            ' The reply text becomes the message shown to the operator.
+            dataST = sr.ReadToEnd()
+        Finally
+            If sr IsNot Nothing Then
+                sr.Close()
+            End If
+            If response IsNot Nothing Then
+                response.Close()
+            End If
+        End Try
 
     End Sub
 
     Private Sub sendTransEmail_RunWorkerCompleted(sender As Object, e As System.ComponentModel.RunWorkerCompletedEventArgs) Handles sendTransEmail.RunWorkerCompleted
 
         Try
+            If e.Error IsNot Nothing Then
+                WriteErrorMessage("", e.Error.Message, "sendTransEmail_RunWorkerCompleted")
+                txttrans.Enabled = True
+                txtsubject.Enabled = True
+                txtaddtional.Enabled = True
+                btnSend.Enabled = True
+                PictureBox1.Visible = False
+                DisplayMessage("Can not sent. Please try again", System.Windows.Forms.MessageBoxIcon.Information)
+                Return
+            End If
             ' Only the part of primary before the first underscore is logged, so "123_x" logs
             ' "123".
             Dim tmp_spl_array As String() = primary.Split("_"c)
