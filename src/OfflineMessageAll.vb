@@ -58,8 +58,7 @@ Public Class OfflineMessageAll
             GridOfflineAll.BoundMode = Janus.Windows.GridEX.BoundMode.Bound
         End If
         Try
-            Dim sqlCon As SqlServerCe.SqlCeConnection
-            sqlCon = New SqlServerCe.SqlCeConnection(connString)
+            Using sqlCon As New SqlServerCe.SqlCeConnection(connString)
 
             sqlCon.Open()
 
@@ -111,6 +110,7 @@ Public Class OfflineMessageAll
             End If
 
             sqlCon.Close()
+            End Using
 
         Catch ex As Exception
             Call WriteErrorMessage("", ex.Message, "showMessages - showMessagesAll")
@@ -154,7 +154,7 @@ Public Class OfflineMessageAll
                 Try
                     If DevExpress.XtraEditors.XtraMessageBox.Show("Are you sure want to delete selected message?", "Remove Message", MessageBoxButtons.YesNo, MessageBoxIcon.Question) = Windows.Forms.DialogResult.Yes Then
                         Dim id As String = GridOfflineAll.CurrentRow.Cells("id").Value
-                        Dim sqlcon As New SqlServerCe.SqlCeConnection(connString)
+                        Using sqlcon As New SqlServerCe.SqlCeConnection(connString)
                         sqlcon.Open()
                         ' The delete also requires mid to equal common.m_id. The grid row is
                         ' removed afterwards even if no database row matched.
@@ -163,6 +163,7 @@ Public Class OfflineMessageAll
                         sqlcmd.Parameters.AddWithValue("@mid", common.m_id)
                         sqlcmd.ExecuteNonQuery()
                         sqlcon.Close()
+                        End Using
                         row.Delete()
                         Chat.loadOfflineMesssages()
 
