@@ -51,12 +51,12 @@ Public Class OperatorConversation
     ''' </summary>
     Public Sub loadConversations()
         Try
-            Dim conn As SqlCeConnection = New SqlCeConnection(connString)
+            Using conn As SqlCeConnection = New SqlCeConnection(connString)
             conn.Open()
             Dim sqlcmd As String
-            ' Received rows are dropped when their sender is anyone this operator has ever written
-            ' to. The subquery has no date filter, so this applies across all dates.
-            sqlcmd = "SELECT opfrom, opto, dated FROM operators where opfrom = @op1  or (opto= @op2 and opfrom not in ( select opto from operators where opfrom = @op3 ) ) group by dated, opfrom, opto"
+            ' Received rows are dropped when their sender is anyone this operator wrote to on the
+            ' same date. The subquery is matched on dated, so other dates are not affected.
+            sqlcmd = "SELECT opfrom, opto, dated FROM operators where opfrom = @op1  or (opto= @op2 and opfrom not in ( select o2.opto from operators o2 where o2.opfrom = @op3 and o2.dated = operators.dated ) ) group by dated, opfrom, opto"
             Dim InfoCommand As New SqlCeCommand(sqlcmd, conn)
             InfoCommand.Parameters.AddWithValue("@op1", If(oName, ""))
             InfoCommand.Parameters.AddWithValue("@op2", If(oName, ""))
@@ -82,6 +82,7 @@ Public Class OperatorConversation
 
             GridOPConversation.DataSource = InfoData.Tables("operators").DefaultView
             conn.Close()
+            End Using
         Catch ex As Exception
             ' Failures are only logged, so the grid keeps whatever source it had before.
             WriteErrorMessage(STR_Br, ex.Message, "loadConversations")
@@ -113,7 +114,7 @@ Public Class OperatorConversation
                     Dim toperator As String = GridOPConversation.CurrentRow.Cells("opto").Value
                     Dim dated As String = GridOPConversation.CurrentRow.Cells("dated").Value
                     Try
-                        Dim conn As SqlCeConnection = New SqlCeConnection(connString)
+                        Using conn As SqlCeConnection = New SqlCeConnection(connString)
                         conn.Open()
                         Dim query As String
                         ' Deletes both directions of the pair for that date, which is the whole
@@ -128,6 +129,7 @@ Public Class OperatorConversation
                         cmd.Parameters.AddWithValue("@dated", If(dated, ""))
                         cmd.ExecuteNonQuery()
                         conn.Close()
+                        End Using
                         updateOperatorStatus(toperator, "", "1")
                         ' The grid row goes only after the delete succeeds. An exception leaves
                         ' the row in place.
@@ -173,7 +175,8 @@ Public Class OperatorConversation
                 save.RestoreDirectory = True
 
                 If (save.ShowDialog = DialogResult.OK) Then
-                    Dim fs As Stream = save.OpenFile()
+                    Try
+                    Using fs As Stream = save.OpenFile()
                     ' The format follows the chosen filter, not the typed name. "log.txt" saved
                     ' under the HTML filter gets HTML content.
                     If (save.FilterIndex = 1) Then
@@ -186,7 +189,7 @@ Public Class OperatorConversation
                     Dim msg_dated, msg_timed As String
                     Dim msg_metadata As String
 
-                    Dim conn As SqlCeConnection = New SqlCeConnection(connString)
+                    Using conn As SqlCeConnection = New SqlCeConnection(connString)
                     conn.Open()
 
                     Dim query As String
@@ -200,7 +203,7 @@ Public Class OperatorConversation
                     cmd.Parameters.AddWithValue("@from2", If(toperator, ""))
                     cmd.Parameters.AddWithValue("@to2", If(oName, ""))
                     cmd.Parameters.AddWithValue("@dated", If(dated, ""))
-                    Dim objReader As SqlCeDataReader = cmd.ExecuteReader()
+                    Using objReader As SqlCeDataReader = cmd.ExecuteReader()
                     While objReader.Read()
                         ' GetString throws on a NULL in any of these columns.
                         msg_from = objReader.GetString(1)
@@ -243,6 +246,7 @@ Public Class OperatorConversation
                     End While
 
                     objReader.Close()
+                    End Using
 
                     ' StreamWriter(Stream) writes UTF-8 without a byte order mark. Closing the
                     ' writer also closes fs.
@@ -257,8 +261,13 @@ Public Class OperatorConversation
                     End If
 
                     conn.Close()
+                    End Using
 
                     DisplayMessage("Conversation has been successfully exported", MessageBoxIcon.Information)
+                    End Using
+                    Catch ex As Exception
+                        DisplayMessage(ex.Message, MessageBoxIcon.Error)
+                    End Try
                 End If
 
             End If
