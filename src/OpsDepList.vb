@@ -43,7 +43,7 @@ Public Class OpsDepList
             ' not "17::3".
             tempstmt = "(department = @dep1 OR department like @dep2 OR department like @dep3 OR department like @dep4)"
 
-            Dim conn As SqlCeConnection = New SqlCeConnection(connString)
+            Using conn As SqlCeConnection = New SqlCeConnection(connString)
             conn.Open()
             Dim sqlcmd As String
             sqlcmd = "select fullname, login, email FROM oplist where " & tempstmt & " order by login asc"
@@ -57,6 +57,7 @@ Public Class OpsDepList
             InfoDataAdapter.Fill(InfoData, "oplist")
             GridOpDepList.DataSource = InfoData.Tables(0)
             conn.Close()
+            End Using
         Catch ex As Exception
             ' Failures are only logged, and the grid stays empty.
             WriteErrorMessage("", ex.Message, "OpsDepList - loadlist")
