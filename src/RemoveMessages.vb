@@ -50,13 +50,13 @@ Public Class RemoveMessages
         End If
     End Sub
     ''' <summary>
-    ''' The custom-days box is enabled only while this option is checked. "1" matches updown's
-    ''' starting value until the user changes it.
+    ''' The custom-days box is enabled only while this option is checked. updown's current value
+    ''' is written, so the code matches what the box shows.
     ''' </summary>
     Private Sub UiRadioButton5_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles rdCustomdate.CheckedChanged
         If (rdCustomdate.Checked = True) Then
             UiGroupBox3.Enabled = True
-            txtdays.Text = "1"
+            txtdays.Text = updown.Value
         Else
             UiGroupBox3.Enabled = False
         End If
