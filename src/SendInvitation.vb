@@ -47,6 +47,8 @@ Public Class SendInvitation
                     ' The third column of the department row is what is shown.
                     cmbDeparment.Items.Add(dprt_rdr(2))
                 Loop
+                dprt_rdr.Close()
+                deprt_cmnd.Dispose()
             Next
         Else
             cmbDeparment.Items.Add("Global")
@@ -60,6 +62,8 @@ Public Class SendInvitation
         cmbinvite.Items.Add("Fixed Position", "fixed")
         cmbinvite.Items.Add("Floating Style", "floating")
         cmbinvite.SelectedIndex = 0
+        sql_conn.Close()
+        sql_conn.Dispose()
 
     End Sub
 
@@ -70,12 +74,10 @@ Public Class SendInvitation
         style = CStr(cmbinvite.SelectedValue)
         PictureBox1.Visible = True
         btnsendNow.Enabled = False
-        ' DoWork reads txtmsg.Text from the worker thread. This setting is process-wide and stays
-        ' off after the form closes.
-        Control.CheckForIllegalCrossThreadCalls = False
+        ' The message text is read here and passed to the worker as its argument.
         ' RunWorkerAsync throws if the worker is still running.
         If inviteChatBg.IsBusy <> True Then
-            inviteChatBg.RunWorkerAsync()
+            inviteChatBg.RunWorkerAsync(txtmsg.Text)
         End If
     End Sub
 
@@ -88,7 +90,7 @@ Public Class SendInvitation
             common.WriteErrorMessage("", ex.Message, "inviteChatBg_DoWork")
             Exit Sub
         End Try
-        Dim msg As String = Trim(txtmsg.Text)
+        Dim msg As String = Trim(CStr(e.Argument))
         Dim cmd_get_Res As String = ""
         ' Both deletes run before the insert, so re-inviting the same visitor (mid, sid) replaces
         ' the old request and drops any old chat session instead of adding a second row.
@@ -107,17 +109,23 @@ Public Class SendInvitation
         comnd.Parameters.AddWithValue("@depart", If(depart, ""))
         comnd.Parameters.AddWithValue("@message", msg)
         comnd.Parameters.AddWithValue("@style", If(style, ""))
-        comnd.ExecuteNonQuery()
-        sql_conn.Close()
-        sql_conn.Dispose()
+        Try
+            comnd.ExecuteNonQuery()
+        Catch ex As Exception
+            common.WriteErrorMessage("", ex.Message, "inviteChatBg_DoWork")
+            Exit Sub
+        Finally
+            sql_conn.Close()
+            sql_conn.Dispose()
+        End Try
         e.Result = "1"
     End Sub
 
     Private Sub inviteChatBg_RunWorkerCompleted(sender As System.Object, e As System.ComponentModel.RunWorkerCompletedEventArgs) Handles inviteChatBg.RunWorkerCompleted
         btnsendNow.Enabled = True
         PictureBox1.Visible = False
-        ' e.Result stays Nothing when DoWork exits early after a failed connection, which counts
-        ' as not "1" and shows the error.
+        ' e.Result stays Nothing when DoWork exits early after a failed connection or command,
+        ' which counts as not "1" and shows the error.
         If e.Result <> "1" Then
             common.DisplayMessage("Request can not sent. Please try again", MessageBoxIcon.Error)
             Exit Sub
