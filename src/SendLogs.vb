@@ -44,6 +44,7 @@ Public Class SendLogs
             ' report.
             filetoupload = tempPath & "\" & folder & "\" & mName & "_" & oName & "_error.zip"
 
+            If uploaddata.IsBusy Then Exit Sub
             zip1 = New Ionic.Zip.ZipFile
             zip1.AddFiles(files1, "files")
             zip1.Save(filetoupload)
@@ -82,26 +83,31 @@ Public Class SendLogs
             req.Method = "POST"
 
             'send data
-            Dim rs As System.IO.Stream = req.GetRequestStream()
-            rs.Write(postHeader, 0, postHeader.Length)
-            Dim file As Byte() = My.Computer.FileSystem.ReadAllBytes(filetoupload)
-            rs.Write(file, 0, file.Length)
-            rs.Write(boundary, 0, boundary.Length)
-            rs.Close()
+            Using rs As System.IO.Stream = req.GetRequestStream()
+                rs.Write(postHeader, 0, postHeader.Length)
+                Dim file As Byte() = My.Computer.FileSystem.ReadAllBytes(filetoupload)
+                rs.Write(file, 0, file.Length)
+                rs.Write(boundary, 0, boundary.Length)
+                rs.Close()
+            End Using
 
             Dim response As System.Net.HttpWebResponse = Nothing
             Dim reader As System.IO.StreamReader = Nothing
 
             'get response
-            response = DirectCast(req.GetResponse(), System.Net.HttpWebResponse)
-            reader = New System.IO.StreamReader(response.GetResponseStream())
+            Try
+                response = DirectCast(req.GetResponse(), System.Net.HttpWebResponse)
+                reader = New System.IO.StreamReader(response.GetResponseStream())
 
-            dataUp = reader.ReadToEnd()
-
-            reader.Close()
-            If response IsNot Nothing Then
-                response.Close()
-            End If
+                dataUp = reader.ReadToEnd()
+            Finally
+                If reader IsNot Nothing Then
+                    reader.Close()
+                End If
+                If response IsNot Nothing Then
+                    response.Close()
+                End If
+            End Try
 
         Catch ex As Exception
             DisplayMessage(ex.Message, MessageBoxIcon.Error)
