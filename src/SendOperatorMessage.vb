@@ -41,7 +41,6 @@ Public Class SendOperatorMessage
                 txtMsg.Focus()
                 Exit Sub
             Else
-                Control.CheckForIllegalCrossThreadCalls = False
                 ' Sends only when no send is running and internetCurrentStatus is True.
                 If sendMailOP.IsBusy <> True And internetCurrentStatus = True Then
                     PictureBox1.Visible = True
@@ -50,7 +49,7 @@ Public Class SendOperatorMessage
                     txtsubject.Enabled = False
                     txtMsg.Enabled = False
                     btnSend.Enabled = False
-                    sendMailOP.RunWorkerAsync()
+                    sendMailOP.RunWorkerAsync(New String() {noname.Text, txtsubject.Text, txtMsg.Text})
                 Else
                     DisplayMessage("Internet connection is unavailable", MessageBoxIcon.Error)
                     Exit Sub
@@ -64,19 +63,22 @@ Public Class SendOperatorMessage
         objWebService.Url = siteurl & "console/server/sendmessage.php?wsdl"
         Try
             Dim op_m_id As String, sub_op As String, msg_op As String, img_op As String
-            op_m_id = noname.Text
-            sub_op = txtsubject.Text
-            msg_op = txtMsg.Text.Replace(Environment.NewLine, "<br>")
+            Dim args As String() = CType(e.Argument, String())
+            op_m_id = args(0)
+            sub_op = args(1)
+            msg_op = args(2).Replace(Environment.NewLine, "<br>")
             img_op = ""
             ' Line breaks are sent as HTML breaks, so "a" & Environment.NewLine & "b" becomes
             ' "a<br>b".
-            dataSM = objWebService.sendnow(m_id, oName, noname.Text, txtsubject.Text, txtMsg.Text.Replace(Environment.NewLine, "<br>"))
+            dataSM = objWebService.sendnow(m_id, oName, op_m_id, sub_op, msg_op)
         Catch exw As System.Net.WebException
-            ' These two exception types are logged and not rethrown, so the completion handler
-            ' still runs and closes the form.
+            ' These two exception types are logged and rethrown, so the completion handler
+            ' sees them in e.Error.
             WriteExceptionMessage(exw.Status, exw.Message, "sendMailOP_DoWork - 1")
+            Throw
         Catch exi As InvalidOperationException
             WriteExceptionMessage(exi.Source, exi.Message, "sendMailOP_DoWork - 2")
+            Throw
         Finally
             objWebService.Dispose()
             objWebService = Nothing
@@ -85,12 +87,15 @@ Public Class SendOperatorMessage
     Private Sub sendMailOP_RunWorkerCompleted(ByVal sender As Object, ByVal e As System.ComponentModel.RunWorkerCompletedEventArgs) Handles sendMailOP.RunWorkerCompleted
         txtsubject.Enabled = True
         txtMsg.Enabled = True
-        txtsubject.Text = ""
-        txtMsg.Text = ""
         PictureBox1.Visible = False
         btnSend.Enabled = True
-        ' dataSM holds the server's reply text, which is shown as is. If the call threw, dataSM
-        ' keeps its previous value, initially empty.
+        If e.Error IsNot Nothing Then
+            DisplayMessage("Message could not be sent: " & e.Error.Message, MessageBoxIcon.Error)
+            Exit Sub
+        End If
+        txtsubject.Text = ""
+        txtMsg.Text = ""
+        ' dataSM holds the server's reply text, which is shown as is.
         DisplayMessage(dataSM, MessageBoxIcon.Information)
 
         Try
@@ -111,7 +116,7 @@ Public Class SendOperatorMessage
     End Function
     Private Sub sendOperatorMessage_FormClosing(ByVal sender As System.Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles MyBase.FormClosing
         ' Closing is refused while the send runs; RunWorkerCompleted closes the form once the
-        ' worker has finished.
+        ' worker has finished successfully.
         If sendMailOP.IsBusy = True Then
             e.Cancel = True
         End If
