@@ -105,7 +105,12 @@ Public Class CompressionFunctions
             strembuffer.Position = 0
 
             Dim uncomprBytes As Byte() = New Byte(iUncomprLength - 1) {}
-            strmDecompress.Read(uncomprBytes, 0, iUncomprLength)
+            Dim iTotalRead As Int32 = 0
+            Do While iTotalRead < iUncomprLength
+                Dim iRead As Int32 = strmDecompress.Read(uncomprBytes, iTotalRead, iUncomprLength - iTotalRead)
+                If iRead = 0 Then Exit Do
+                iTotalRead += iRead
+            Loop
             strmDecompress.Dispose()
             strembuffer.Dispose()
             Return uncomprBytes
