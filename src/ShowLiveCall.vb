@@ -43,6 +43,7 @@ Public Class ShowLiveCall
 
         Dim version As String
         version = Key.GetValue("CurrentVersion", Nothing)
+        Key.Close()
         If version Is Nothing = True Then
             FlashError.Show()
             Me.Close()
