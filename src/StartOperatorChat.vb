@@ -95,6 +95,7 @@ Public Class StartOperatorChat
             command.Parameters.AddWithValue("@sendfrom", chattingwith.Text)
             command.Parameters.AddWithValue("@opfromfullname", chattingwith_fullname.Text)
             command.ExecuteNonQuery()
+            insert_conn.Close()
 
             Dim msg As String = EncodeReceivedText(chattext)
             msg = msg.Replace("\\", "\")
@@ -138,6 +139,11 @@ Public Class StartOperatorChat
 
     Private Sub StartOperatorChat_Shown(sender As Object, e As EventArgs) Handles Me.Shown
         opchat.Focus()
+    End Sub
+
+    Private Sub StartOperatorChat_Disposed(sender As Object, e As EventArgs) Handles Me.Disposed
+        RemoveHandler SpellCheckTextBoxExtension.SpellCheckTextBoxAdded, AddressOf SpellCheckTextBoxAdded
+        RemoveHandler SpellCheckTextBoxExtension.SpellCheckTextBoxRemoved, AddressOf SpellCheckTextBoxRemoved
     End Sub
 
     ''' <summary>
@@ -339,29 +345,46 @@ Public Class StartOperatorChat
             Exit Sub
         End Try
 
-        ' Drains the queue from the front: each pass reads and removes item 0, so the count is
-        ' fixed when the loop starts. All messages go out in one batched command, each with its
-        ' own parameter; three queued items give @msg0, @msg1 and @msg2, which share @mid, @to and
-        ' @from.
-        For i As Integer = 0 To opQlist.Items.Count - 1
-            msg = CStr(opQlist.Items(0))
+        ' Sends a copy of the queue taken on the UI thread; the sent items leave the front of the
+        ' queue only after the insert succeeds. All messages go out in one batched command, each
+        ' with its own parameter; three queued items give @msg0, @msg1 and @msg2, which share @mid,
+        ' @to and @from.
+        Dim queued As Object() = CType(Me.Invoke(New Func(Of Object())(AddressOf SnapshotQueue)), Object())
+        For i As Integer = 0 To queued.Length - 1
+            msg = CStr(queued(i))
             msg = msg.Replace("\", "%5C%5C")
-            opQlist.Items.RemoveAt(0)
             query = query & "insert into imsg set mid = @mid, `to` = @to, `from` = @from, datestamp = UNIX_TIMESTAMP(), message = @msg" & i & "; "
             msgParams.Add(New MySqlParameter("@msg" & i, msg))
         Next
 
         If query <> "" Then
-            Dim cmd As New MySqlCommand(query, dbConn)
-            cmd.Parameters.AddWithValue("@mid", m_id)
-            cmd.Parameters.AddWithValue("@to", chattingwith.Text)
-            cmd.Parameters.AddWithValue("@from", oName)
-            cmd.Parameters.AddRange(msgParams.ToArray())
-            cmd.ExecuteNonQuery()
+            Try
+                Dim cmd As New MySqlCommand(query, dbConn)
+                cmd.Parameters.AddWithValue("@mid", m_id)
+                cmd.Parameters.AddWithValue("@to", chattingwith.Text)
+                cmd.Parameters.AddWithValue("@from", oName)
+                cmd.Parameters.AddRange(msgParams.ToArray())
+                cmd.ExecuteNonQuery()
+                Me.Invoke(New Action(Of Integer)(AddressOf RemoveFromQueue), queued.Length)
+            Catch ex As Exception
+                common.WriteErrorMessage("", ex.Message, "sendNowBG_DoWork")
+            End Try
         End If
 
         dbConn.Close()
         dbConn.Dispose()
+    End Sub
+
+    Private Function SnapshotQueue() As Object()
+        Dim items(opQlist.Items.Count - 1) As Object
+        opQlist.Items.CopyTo(items, 0)
+        Return items
+    End Function
+
+    Private Sub RemoveFromQueue(ByVal count As Integer)
+        For i As Integer = 1 To count
+            opQlist.Items.RemoveAt(0)
+        Next
     End Sub
 
     Private Sub Timer1_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Timer1.Tick
@@ -443,11 +466,14 @@ Public Class StartOperatorChat
 
             Dim datasfirstid As Integer = ds_op_chat.Tables(0).Rows(0).Item(0)
             Dim datasmaxid As Integer = ds_op_chat.Tables(0).Rows(DS_DATA - 1).Item(0)
-            ' Removes the ids from the first fetched row to the last for this mid, so each fetched
-            ' message is handed over once and does not come back on the next poll. The rows are
-            ' ordered by id ascending, so the first and last rows hold the lowest and highest ids.
-            query = New MySqlCommand("delete from imsg where id BETWEEN " & datasfirstid & " AND " & datasmaxid & " and mid = @mid", dbConn)
+            ' Removes the ids from the first fetched row to the last for this mid, from the other
+            ' operator to this one, so each fetched message is handed over once and does not come
+            ' back on the next poll. The rows are ordered by id ascending, so the first and last
+            ' rows hold the lowest and highest ids.
+            query = New MySqlCommand("delete from imsg where id BETWEEN " & datasfirstid & " AND " & datasmaxid & " and mid = @mid and `from` = @from and `to` = @to", dbConn)
             query.Parameters.AddWithValue("@mid", m_id)
+            query.Parameters.AddWithValue("@from", chattingwith.Text)
+            query.Parameters.AddWithValue("@to", oName)
             query.ExecuteNonQuery()
 
         End If
@@ -460,7 +486,7 @@ Public Class StartOperatorChat
         ' An empty poll while the window is hidden (hideme "1"), with no send running and after
         ' the first poll, removes this operator and disposes the form. Timer2_Tick applies the
         ' same rule.
-        If ds_op_chat.Tables(0).Rows.Count = 0 Then
+        If ds_op_chat.Tables.Count = 0 OrElse ds_op_chat.Tables(0).Rows.Count = 0 Then
             If hideme.Text = "1" And Not sendNowBG.IsBusy And auto_load = False Then
                 common.removeOperator(chattingwith.Text)
                 Dispose()
@@ -652,7 +678,7 @@ Public Class StartOperatorChat
     Private Sub docs_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.HtmlElementEventArgs) Handles docs.MouseDown
         ' This checks the element found by the previous mouse event; the element under the pointer
         ' is looked up afterwards. A right-click on an INPUT turns on the browser's own menu.
-        If (e.MouseButtonsPressed = MouseButtons.Right And oElement.TagName = "INPUT") Then
+        If (e.MouseButtonsPressed = MouseButtons.Right AndAlso oElement IsNot Nothing AndAlso oElement.TagName = "INPUT") Then
             startChat.IsWebBrowserContextMenuEnabled = True
         End If
         oElement = docs.GetElementFromPoint(New Point(e.MousePosition.X, e.MousePosition.Y))
@@ -752,6 +778,7 @@ Public Class StartOperatorChat
                 common.DisplayMessage(ex.Message, MessageBoxIcon.Error)
             End Try
 
+            docs = startChat.Document
             docs.Write(String.Empty)
         End If
     End Sub
