@@ -287,14 +287,23 @@ Public Class Synchronize
         ' StoreBg_DoWork reads.
         ds_rpt.Tables.Clear()
         myDa.SelectCommand = cmd
-        myDa.Fill(ds_rpt)
-        mysqlcon.Close()
-        mysqlcon.Dispose()
+        Try
+            myDa.Fill(ds_rpt)
+        Finally
+            mysqlcon.Close()
+            mysqlcon.Dispose()
+        End Try
 
     End Sub
 
     Private Sub SyncBg_RunWorkerCompleted(sender As System.Object, e As System.ComponentModel.RunWorkerCompletedEventArgs) Handles SyncBg.RunWorkerCompleted
+        If e.Error IsNot Nothing Then
+            WriteErrorMessage("", e.Error.Message, "SyncBg_DoWork - " & table_scan)
+            table_scan = ""
+        End If
         If table_scan = "" Then
+            ProgressBar1.Visible = False
+            btnStartSync.Enabled = True
             Exit Sub
         End If
         If table_scan = "reports_domain" Then
@@ -330,6 +339,7 @@ Public Class Synchronize
         Dim arg As Object() = DirectCast(e.Argument, Object())
 
         Dim rptcon As New SqlCeConnection(rpt_connString)
+        Try
 
         rptcon.Open()
 
@@ -483,7 +493,9 @@ Public Class Synchronize
             Next
             next_table = ""
         End If
-        rptcon.Close()
+        Finally
+            rptcon.Close()
+        End Try
 
         ds_rpt.Tables.Clear()
 
@@ -493,6 +505,13 @@ Public Class Synchronize
     End Sub
 
     Private Sub StoreBg_RunWorkerCompleted(sender As System.Object, e As System.ComponentModel.RunWorkerCompletedEventArgs) Handles StoreBg.RunWorkerCompleted
+        If e.Error IsNot Nothing Then
+            WriteErrorMessage("", e.Error.Message, "StoreBg_DoWork - " & table_scan)
+            table_scan = ""
+            ProgressBar1.Visible = False
+            btnStartSync.Enabled = True
+            Exit Sub
+        End If
         ' The fixed order is domain, chats, pages, exit pages, then visitor. An empty next_table
         ' ends the run.
         If next_table = "reports_chats" Then
