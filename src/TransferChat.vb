@@ -193,6 +193,7 @@ Public Class TransferChat
                                 ' several rows match, the last one wins.
                                 val = sdr(4)
                             End While
+                            sdr.Close()
                             If val <> "" Then
                                 ' For example, "3: 7" splits into "3" and " 7". Each id is trimmed
                                 ' and looked up, and the third column of each matching department
@@ -210,6 +211,7 @@ Public Class TransferChat
                                     While rd.Read
                                         selectDepartment.Items.Add(rd(2))
                                     End While
+                                    rd.Close()
                                 Next
                             End If
                             ' An operator with no matching departments is still offered "Global",
@@ -217,6 +219,7 @@ Public Class TransferChat
                             If selectDepartment.Items.Count = 0 Then
                                 selectDepartment.Items.Add("Global")
                             End If
+                            cn.Close()
                         End If
                     End If
                 End If
