@@ -74,7 +74,7 @@ Public Class ViewOPChatThread
             dated1 = " <font face='Arial' color='Gray' size='1'>[" & common.ReadUnixTimestamp(dated1) & "]</font> "
             body1 = common.MakeLink(body1)
             body1 = common.processEmotImg(body1)
-            gname1 = "<font face='Arial' color='Black' size='2'><b>" & IIf(sendfrom1 <> "", sendfrom1, timed1) & ": </b></font>"
+            gname1 = "<font face='Arial' color='Black' size='2'><b>" & HtmlEncode(CStr(IIf(sendfrom1 <> "", sendfrom1, timed1))) & ": </b></font>"
             body1 = body1.Replace("\\", "\")
             body1 = body1.Replace("  ", "&nbsp;&nbsp;")
             body1 = body1.Replace("" & vbLf & "", "<br>")
@@ -84,6 +84,7 @@ Public Class ViewOPChatThread
             docs.Write(content1)
         Loop
         dr1.Close()
+        con1.Close()
     End Sub
 
     Private Sub SimpleButton1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnPrint.Click
@@ -130,7 +131,7 @@ Public Class ViewOPChatThread
                 End If
                 body1 = common.processEmotImg(body1)
                 If extname1 = "html" Then
-                    gname1 = "<font face='Arial' color='Black' size='2'><b>" & sendfrom1 & ": </b></font>"
+                    gname1 = "<font face='Arial' color='Black' size='2'><b>" & HtmlEncode(sendfrom1) & ": </b></font>"
                 Else
                     gname1 = sendfrom1 & ": "
                 End If
@@ -224,12 +225,12 @@ Public Class ViewOPChatThread
             common.DisplayMessage("Special characters '&' and '#' are not allowed in subject line", MessageBoxIcon.Error)
             txtsubject.Focus()
         Else
+            Dim con1 As SqlServerCe.SqlCeConnection = Nothing
+            Dim dr1 As SqlServerCe.SqlCeDataReader = Nothing
             Try
                 Dim newstr As String = ""
-                Dim con1 As SqlServerCe.SqlCeConnection
                 Dim cmd1 As SqlServerCe.SqlCeCommand
                 Dim sqlstr As String
-                Dim dr1 As SqlServerCe.SqlCeDataReader
                 Dim uname1, uname2, body1, dated1, timed1, gname1, sendfrom1 As String
                 con1 = New SqlServerCe.SqlCeConnection(connString)
                 con1.Open()
@@ -249,7 +250,7 @@ Public Class ViewOPChatThread
                     dated1 = " <font face='Arial' color='Gray' size='1'>[" & common.ReadUnixTimestamp(dated1) & "]</font> "
                     body1 = common.MakeLink(body1)
                     body1 = common.processEmotImg(body1)
-                    gname1 = "<font face='Arial' color='Black' size='2'><b>" & sendfrom1 & ": </b></font>"
+                    gname1 = "<font face='Arial' color='Black' size='2'><b>" & HtmlEncode(sendfrom1) & ": </b></font>"
                     body1 = body1.Replace("\\", "\")
                     body1 = body1.Replace("  ", "&nbsp;&nbsp;")
                     body1 = body1.Replace("" & vbLf & "", "<br>")
@@ -259,6 +260,7 @@ Public Class ViewOPChatThread
                     Dim user1 As String = "<font face='Arial' color='Blue' size='2'>" & body1 & "</font>"
                     newstr += "<div style='" & style1 & "'>" + gname1 + user1 + "</div>"
                 Loop
+                dr1.Close()
 
                 Dim newdate As String = dated.Replace("/", "-")
                 newfilename = op_path + "\Temp\conversation_" & oName & "_" & opto & "_" & newdate & ".html"
@@ -277,13 +279,16 @@ Public Class ViewOPChatThread
                 btnSend.Enabled = False
             Catch ex As Exception
                 WriteExceptionMessage("", ex.Message, "Send Conversation")
+            Finally
+                If dr1 IsNot Nothing Then dr1.Close()
+                If con1 IsNot Nothing Then con1.Close()
             End Try
         End If
     End Sub
 
     Private Sub sendThread_DoWork(sender As System.Object, e As System.ComponentModel.DoWorkEventArgs) Handles sendThread.DoWork
         Dim args As Object() = e.Argument
-        Dim uploadUrl As String = siteurl & "console/server/sendChatConversation.php?mid=" & m_id & "&adminid=" & oName & "&mailto=" & args(0) & "&subject=" & args(1)
+        Dim uploadUrl As String = siteurl & "console/server/sendChatConversation.php?mid=" & m_id & "&adminid=" & UrlEncode(oName) & "&mailto=" & UrlEncode(CStr(args(0))) & "&subject=" & UrlEncode(CStr(args(1)))
         Dim boundary As String = System.IO.Path.GetRandomFileName()
         Dim formDataBuilder As New Text.StringBuilder()
         formDataBuilder.AppendLine("--" & boundary)
@@ -300,22 +305,26 @@ Public Class ViewOPChatThread
         req.ContentLength = formDataHeader.Length + (New System.IO.FileInfo(newfilename).Length) + formDataFooter.Length
         req.Method = "POST"
         Dim reqStream As System.IO.Stream = req.GetRequestStream()
-
-        reqStream.Write(formDataHeader, 0, formDataHeader.Length)
-        Dim fileContent As Byte() = My.Computer.FileSystem.ReadAllBytes(newfilename)
-        reqStream.Write(fileContent, 0, fileContent.Length)
-        reqStream.Write(formDataFooter, 0, formDataFooter.Length)
-        reqStream.Close()
+        Try
+            reqStream.Write(formDataHeader, 0, formDataHeader.Length)
+            Dim fileContent As Byte() = My.Computer.FileSystem.ReadAllBytes(newfilename)
+            reqStream.Write(fileContent, 0, fileContent.Length)
+            reqStream.Write(formDataFooter, 0, formDataFooter.Length)
+        Finally
+            reqStream.Close()
+        End Try
 
         Dim webResp As System.Net.HttpWebResponse = Nothing
         Dim respStream As System.IO.StreamReader = Nothing
 
-        webResp = req.GetResponse()
-        respStream = New System.IO.StreamReader(webResp.GetResponseStream())
-        dataST = respStream.ReadToEnd()
-        respStream.Close()
-
-        If webResp IsNot Nothing Then webResp.Close()
+        Try
+            webResp = req.GetResponse()
+            respStream = New System.IO.StreamReader(webResp.GetResponseStream())
+            dataST = respStream.ReadToEnd()
+        Finally
+            If respStream IsNot Nothing Then respStream.Close()
+            If webResp IsNot Nothing Then webResp.Close()
+        End Try
     End Sub
 
     Private Sub sendThread_RunWorkerCompleted(sender As System.Object, e As System.ComponentModel.RunWorkerCompletedEventArgs) Handles sendThread.RunWorkerCompleted
@@ -327,7 +336,11 @@ Public Class ViewOPChatThread
             txtemailaddress.Text = ""
             txtsubject.Text = ""
             If IO.File.Exists(newfilename) Then IO.File.Delete(newfilename)
-            DisplayMessage(dataST, MessageBoxIcon.Information)
+            If e.Error IsNot Nothing Then
+                DisplayMessage(e.Error.Message, MessageBoxIcon.Error)
+            Else
+                DisplayMessage(dataST, MessageBoxIcon.Information)
+            End If
         Catch ex As Exception
             WriteExceptionMessage("", ex.Message, "sendThread_RunWorkerCompleted")
         End Try
