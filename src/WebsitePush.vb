@@ -91,7 +91,8 @@ Public Class WebsitePush
 
         Catch ex As Exception
             WriteErrorMessage("", ex.Message, "loadingDP_DoWork")
-            Exit Sub
+            connection.Dispose()
+            Throw
         End Try
         Dim str As String = ""
         ' Delete then insert in one command, so each mid/sid pair keeps at most one row and a new
@@ -104,9 +105,12 @@ Public Class WebsitePush
         cmds.Parameters.AddWithValue("@sid", snid)
         cmds.Parameters.AddWithValue("@targeturl", Me.txturl.Text)
         cmds.Parameters.AddWithValue("@welcomemessage", texttosend)
-        cmds.ExecuteNonQuery()
-        connection.Close()
-        connection.Dispose()
+        Try
+            cmds.ExecuteNonQuery()
+        Finally
+            connection.Close()
+            connection.Dispose()
+        End Try
     End Sub
 
     Private Sub webPushBg_RunWorkerCompleted(sender As System.Object, e As System.ComponentModel.RunWorkerCompletedEventArgs) Handles webPushBg.RunWorkerCompleted
@@ -116,6 +120,10 @@ Public Class WebsitePush
         Me.txtmsg.Enabled = True
         Me.btnOk.Enabled = True
         Me.btnCancel.Enabled = True
+        If e.Error IsNot Nothing Then
+            DisplayMessage(e.Error.Message, MessageBoxIcon.Error)
+            Exit Sub
+        End If
         DisplayMessage("Your request for Website Push has been sent", MessageBoxIcon.Information)
         Me.Close()
     End Sub
@@ -125,6 +133,10 @@ Public Class WebsitePush
     End Sub
 
     Private Sub websitePush_FormClosing(sender As Object, e As FormClosingEventArgs) Handles MyBase.FormClosing
+        If webPushBg.IsBusy Then
+            e.Cancel = True
+            Exit Sub
+        End If
         If webPushBg.IsBusy <> True Then webPushBg.CancelAsync()
         Me.Dispose()
     End Sub
