@@ -60,19 +60,30 @@ Public Class CheckForUpdate
     Private Sub CheckForUpdateDo()
         Try
             Dim Request As System.Net.WebRequest = WebRequest.Create(URL_MESSAGE_VERSION)
-            Dim Response As System.Net.WebResponse = Request.GetResponse()
-            Dim Reader As StreamReader
-            Dim myStream As Stream = Response.GetResponseStream()
-            Reader = New StreamReader(myStream)
-            newVersion = Reader.ReadToEnd()
-            Reader.Close()
-            myStream.Close()
+            Using Response As System.Net.WebResponse = Request.GetResponse()
+                Using myStream As Stream = Response.GetResponseStream()
+                    Using Reader As New StreamReader(myStream)
+                        newVersion = Reader.ReadToEnd()
+                    End Using
+                End Using
+            End Using
 
             Dim d As New CheckForUpdateDo_del(AddressOf CheckForUpdateDo_sub)
             Me.Invoke(d)
         Catch ex As Exception
             WriteErrorMessage("", ex.Message, "checkVersionBG_DoWork")
+            Try
+                Me.Invoke(New CheckForUpdateDo_del(AddressOf CheckForUpdateFailed_sub))
+            Catch
+            End Try
         End Try
+    End Sub
+    Private Sub CheckForUpdateFailed_sub()
+        fileProgress.Value = 0
+        fileProgress.Style = ProgressBarStyle.Blocks
+        fileProgress.Visible = False
+        Label1.Text = "Unable to check for update(s)"
+        Label2.Text = ""
     End Sub
     Private Delegate Sub CheckForUpdateDo_del()
     Private Sub CheckForUpdateDo_sub()
@@ -131,6 +142,9 @@ Public Class CheckForUpdate
     Private Sub SimpleButton2_Click(sender As System.Object, e As System.EventArgs) Handles SimpleButton2.Click
         Dim tp As String = Environment.GetEnvironmentVariable("Temp")
 
+        If File.Exists(tp + "/mivaRix.exe") Then
+            File.Delete(tp + "/mivaRix.exe")
+        End If
         File.Move(appPath + "/latest/mivaRix.exe", tp + "/mivaRix.exe")
         Process.Start(tp + "/mivaRix.exe")
 
