@@ -182,7 +182,7 @@ Partial Public Class Chat
     ''' </summary>
     Private Sub showGeoMap(ByVal sender As Object, ByVal e As EventArgs) Handles Me.Shown
         UiTabPage3.TabVisible = True
-        geoBrowser.Navigate(siteurl & "geolocation/index.php?account=" & mName & "&opname=" & oName)
+        geoBrowser.Navigate(siteurl & "geolocation/index.php?account=" & Uri.EscapeDataString(mName) & "&opname=" & Uri.EscapeDataString(oName))
     End Sub
     Private Sub UiTab1_MouseDoubleClick(ByVal sender As Object, ByVal e As MouseEventArgs) Handles UiTab1.MouseDoubleClick
         If UiTab1.SelectedTab IsNot UiTabPage3 OrElse Not UiTabPage3.Enabled Then Exit Sub

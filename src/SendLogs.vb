@@ -58,7 +58,7 @@ Public Class SendLogs
 
     Private Sub uploaddata_DoWork(ByVal sender As System.Object, ByVal e As System.ComponentModel.DoWorkEventArgs) Handles uploaddata.DoWork
         Try
-            Dim requestUri As String = siteurl & "console/server/SendLogs.php?account=" & mName & "&operator=" & oName
+            Dim requestUri As String = siteurl & "console/server/SendLogs.php?account=" & Uri.EscapeDataString(mName) & "&operator=" & Uri.EscapeDataString(oName)
 
             Dim rand As String = System.IO.Path.GetRandomFileName()
             Dim sb As New System.Text.StringBuilder()

@@ -51,7 +51,7 @@ Public Class SendReport
             Dim report As String = IO.Path.Combine(IO.Path.GetTempPath(), common.mName & "_" & common.oName & "_report.txt")
             IO.File.WriteAllText(report, rtbStack.Text)
             Dim wc As New System.Net.WebClient
-            wc.UploadFile(common.siteurl & "console/server/SendLogs.php?account=" & common.mName & "&operator=" & common.oName, report)
+            wc.UploadFile(common.siteurl & "console/server/SendLogs.php?account=" & Uri.EscapeDataString(common.mName) & "&operator=" & Uri.EscapeDataString(common.oName), report)
             IO.File.Delete(report)
         Catch ex As Exception
 

@@ -15,7 +15,7 @@ Public Class ViewMyMap
 #End Region
     Private Sub ViewMyMap_Load(sender As System.Object, e As System.EventArgs) Handles MyBase.Load
         ' The map page is chosen by the account and operator names.
-        groBrowserLarge.Navigate(siteurl & "geolocation/index.php?account=" & mName & "&opname=" & oName)
+        groBrowserLarge.Navigate(siteurl & "geolocation/index.php?account=" & Uri.EscapeDataString(mName) & "&opname=" & Uri.EscapeDataString(oName))
     End Sub
 
     Private Sub ToolStripButton2_Click(sender As System.Object, e As System.EventArgs) Handles ToolStripButton2.Click
