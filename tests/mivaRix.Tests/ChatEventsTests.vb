@@ -37,11 +37,16 @@ Public Class ChatEventsTests
                        End Function)
     End Function
 
-    ''' <summary>Types the text into the Visitors tab's search box and presses Enter.</summary>
+    ''' <summary>
+    ''' Types the text into the Visitors tab's search box: the last key goes down before the box
+    ''' holds the text and comes up after.
+    ''' </summary>
     Private Shared Sub SearchVisitors(chat As mivaRix.Chat, text As String)
+        Dim key = New KeyEventArgs(If(text = "", Keys.Back, CType(Asc(Char.ToUpper(text.Last())), Keys)))
         UI.Run(Sub()
+                   GetType(Control).GetMethod("OnKeyDown", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(chat.txtSearchVisitor.TextBox, {key})
                    chat.txtSearchVisitor.Text = text
-                   GetType(Control).GetMethod("OnKeyDown", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(chat.txtSearchVisitor.TextBox, {New KeyEventArgs(Keys.Enter)})
+                   GetType(Control).GetMethod("OnKeyUp", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(chat.txtSearchVisitor.TextBox, {key})
                End Sub)
     End Sub
 
@@ -60,7 +65,7 @@ Public Class ChatEventsTests
         Dim chat = Session.Console()
         Dim grid = chat.VisitorsGrid
         Assert.True(UI.WaitFor(Function() RowOf(grid, "sid", "h11-first") <> -1 AndAlso RowOf(grid, "sid", "h11-first") < RowOf(grid, "sid", "h11-req")), "the visitors are not listed")
-        ' The Visitors tab's search box: Enter turns the cells holding the text yellow and puts their rows first.
+        ' The Visitors tab's search box: typing turns the cells holding the text yellow and puts their rows first.
         UI.Run(Sub() chat.UiTab1.SelectedTab = chat.UiTabPage2)
         Assert.True(UI.Eval(Function() chat.txtSearchVisitor.TextBox.Visible AndAlso chat.txtSearchVisitor.TextBox.Width >= 100), "the search box cannot be seen")
         Dim shown = Function(sid As String, column As String) UI.Eval(Function()

@@ -68,8 +68,10 @@ Public Class OperatorJobsTests
         Assert.Contains("Bob Baker", UI.Eval(Function() chat.Text & chat.startChat.DocumentText))
         ' The line is handed over once, and a later one shows in the same window.
         Assert.True(UI.WaitFor(Function() Server.Query("select id from imsg where mid = 1 and `from` = @p0", Other).Rows.Count = 0), "line not taken")
-        Server.Query("insert into imsg set mid = 1, `to` = @p0, `from` = @p1, datestamp = UNIX_TIMESTAMP(), message = @p2", Session.OperatorLogin, Other, "Or at 4?")
-        Assert.True(UI.WaitFor(Function() chat.startChat.DocumentText.Contains("Or at 4?")), "second line not shown")
+        ' Alice's own line for bob, written between two of his, stays for bob's console to take.
+        Server.Query("insert into imsg set mid = 1, `to` = @p0, `from` = @p1, datestamp = UNIX_TIMESTAMP(), message = @p2; insert into imsg set mid = 1, `to` = @p1, `from` = @p0, datestamp = UNIX_TIMESTAMP(), message = 'Which room?'; insert into imsg set mid = 1, `to` = @p0, `from` = @p1, datestamp = UNIX_TIMESTAMP(), message = 'Or at 5?'", Session.OperatorLogin, Other, "Or at 4?")
+        Assert.True(UI.WaitFor(Function() chat.startChat.DocumentText.Contains("Or at 4?") AndAlso Server.Query("select id from imsg where mid = 1 and `from` = @p0", Other).Rows.Count = 0), "second line not shown")
+        Assert.Equal(1, Server.Query("select id from imsg where mid = 1 and `to` = @p0 and message = 'Which room?'", Other).Rows.Count)
         Assert.Equal(1, UI.Eval(Function() Application.OpenForms.OfType(Of mivaRix.StartOperatorChat)().Count(Function(f) f.chattingwith.Text = Other)))
 
         UI.Run(Sub()
@@ -143,6 +145,12 @@ Public Class OperatorJobsTests
         End Try
         Assert.Equal(-1, RowOf(grid, "opto", partner))
         Assert.Equal(0, LocalQuery("select id from operators where opfrom = @p0 or opto = @p0", partner).Rows.Count)
+        ' A day on which only Carl wrote is listed too.
+        LocalQuery("insert into operators (opfrom, opto, message, dated, timed, sendfrom, opfromfullname) values (@p0, @p1, 'Lunch today?', @p2, @p3, @p0, 'Me')", Session.OperatorLogin, partner, day, stamp)
+        LocalQuery("insert into operators (opfrom, opto, message, dated, timed, sendfrom, opfromfullname) values (@p1, @p0, 'Are you in?', '01-03-2025', @p2, @p1, 'Carl')", Session.OperatorLogin, partner, stamp)
+        UI.Run(Sub() list.loadConversations())
+        Assert.True(RowOf(grid, "dated", "01-03-2025") >= 0, "the day only Carl wrote is not listed")
+        LocalQuery("delete from operators where opfrom = @p0 or opto = @p0", partner)
         UI.Run(Sub() list.Close())
     End Sub
     <Fact>

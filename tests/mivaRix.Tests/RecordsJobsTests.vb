@@ -158,8 +158,18 @@ Public Class RecordsJobsTests
         For Each d In {recent, yearAgo}
             LocalQuery("insert into eventlogs (dates, times, messages) values (@p0, '10:00', 'tb range probe')", d)
         Next
+        LocalQuery("insert into eventlogs (dates, times, messages) values (@p0, '10:00', 'tb custom probe')", Date.Today.AddDays(-2).ToString("MM-dd-yyyy"))
         UI.Run(Sub() chat.ToolStripRmoveLog.PerformClick())
         Dim range = UI.OpenForm(Of mivaRix.RemoveMessages)()
+        ' Custom days chosen again take the days the box still shows.
+        Confirmed(Sub() UI.Run(Sub()
+                                   range.rdCustomdate.Checked = True
+                                   range.updown.Value = 2
+                                   range.rdLast7.Checked = True
+                                   range.rdCustomdate.Checked = True
+                                   range.btnRemove.PerformClick()
+                               End Sub))
+        Assert.Equal(0, LocalQuery("select dates from eventlogs where messages = 'tb custom probe'").Rows.Count)
         Confirmed(Sub() UI.Run(Sub()
                                    range.rdLast7.Checked = True
                                    range.btnRemove.PerformClick()

@@ -171,11 +171,15 @@ Public Class SettingsJobsTests
         Assert.True(UI.WaitFor(Function() flagged.Contains("wrte")), "not flagged after the start")
         Assert.DoesNotContain("colour", flagged)
         UI.Run(Sub() console.rtb.Clear())
-        ' Removed, the language is gone and en_US checks again.
+        ' Removed, the language is gone and en_US checks again; removing another keeps the choice.
+        IO.File.Copy(usDic, IO.Path.Combine(folder, "en_AU.dic"))
         UI.Run(Sub() console.btnOptions.InvokeOnClick())
         options = Opened(Of mivaRix.Options)()
         UI.Run(Sub() Raise(options.LinkLabel2, "OnLinkClicked", New LinkLabelLinkClickedEventArgs(options.LinkLabel2.Links(0))))
         dicts = Opened(Of mivaRix.Dictionaries)()
+        click("en_AU")
+        Assert.Equal("Download", cell("en_AU"))
+        Assert.Equal("en_GB", UI.Eval(Function() mivaRix.My.Settings.default_dictionary))
         click("en_GB")
         Assert.Equal("Download", cell("en_GB"))
         Assert.False(IO.File.Exists(IO.Path.Combine(folder, "en_GB.dic")))
