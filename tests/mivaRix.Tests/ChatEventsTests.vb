@@ -2,7 +2,7 @@ Imports System.Reflection
 Imports Janus.Windows.Ribbon
 
 ''' <summary>
-''' Issue 11: the console's ribbon, control box, tray and grid menus, the task panel layout, the
+''' The console's ribbon, control box, tray and grid menus, the task panel layout, the
 ''' status buttons, and the parts joined with them (visitor list, requests, logs, geo map).
 ''' </summary>
 Public Class ChatEventsTests

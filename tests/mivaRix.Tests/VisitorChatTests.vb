@@ -1,7 +1,7 @@
 Imports System.Reflection
 Imports DevExpress.XtraTab
 
-''' <summary>Chatting with a visitor: request tab, accept, lines both ways, refuse, end (issue 10).</summary>
+''' <summary>Chatting with a visitor: request tab, accept, lines both ways, refuse, end.</summary>
 Public Class VisitorChatTests
     Private Shared Function Status(sid As String) As String
         Return CStr(Server.Query("select status from usersessions where mid = 1 and sid = @p0", sid).Rows(0)(0))

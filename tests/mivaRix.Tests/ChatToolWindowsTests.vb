@@ -1,10 +1,10 @@
 Imports System.Reflection
 
 ''' <summary>
-''' The windows of issue 9, part B: SendFile, InternetStatus, ConnectionTest, OperatorProfile,
+''' The console's tool windows: SendFile, InternetStatus, ConnectionTest, OperatorProfile,
 ''' FlashError and the call windows, each opened the way the console opens it.
 ''' </summary>
-Public Class WindowsPartBTests
+Public Class ChatToolWindowsTests
 
     ''' <summary>
     ''' A visitor in a chat with this operator, and its chat tab opened as the console opens a

@@ -2,10 +2,10 @@ Imports System.Reflection
 Imports System.Data.SqlServerCe
 
 ''' <summary>
-''' The windows of issue 9, part A: visitor details and footprints, an offline message and its
-''' reply, all archives, the tray pop-up, the pop-up alerts and the logout window.
+''' The console's windows for visitor details and footprints, an offline message and its reply,
+''' all archives, the tray pop-up, the pop-up alerts, the crash window and the logout window.
 ''' </summary>
-Public Class WindowsATests
+Public Class VisitorAndAlertWindowsTests
 
     ''' <summary>Double-clicks a row of a grid as the operator would.</summary>
     Private Shared Sub DoubleClickRow(grid As Janus.Windows.GridEX.GridEX, index As Integer)
