@@ -452,7 +452,7 @@ Partial Public Class Chat
     ''' KeyUp fires after the pressed key changes the box, so the filter sees the text including
     ''' this key.
     ''' </summary>
-    Private Sub ToolStripTextBox3_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles txtSearchVisitor.KeyUp
+    Private Sub txtSearchVisitor_KeyUp(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles txtSearchVisitor.KeyUp
         txtSearchVisitor.Focus()
         If (Trim(txtSearchVisitor.Text) = "") Then
             search_filter("blank")
@@ -469,8 +469,6 @@ Partial Public Class Chat
                 VisitorsGrid.Refetch()
             End If
             If (Trim(txtSearchVisitor.Text) = "") Then Exit Sub
-            Dim grid_temp As New Janus.Windows.GridEX.GridEX()
-            grid_temp = VisitorsGrid
 
             Dim arrRows As New ArrayList()
             Dim searchText As String = Trim(txtSearchVisitor.Text.ToLower())
