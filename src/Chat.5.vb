@@ -249,9 +249,9 @@ Partial Public Class Chat
     Private Sub TransferChat(ByVal transid, ByVal sid)
         ' A worker thread starts only when the field is Nothing. The transfer id and sid go to it
         ' as one object array.
-        If (_worder_transfer_chat Is Nothing) Then
-            _worder_transfer_chat = New Thread(AddressOf TransferChatDo)
-            _worder_transfer_chat.Start(New Object() {transid, sid})
+        If (_worker_transfer_chat Is Nothing) Then
+            _worker_transfer_chat = New Thread(AddressOf TransferChatDo)
+            _worker_transfer_chat.Start(New Object() {transid, sid})
         End If
     End Sub
 
@@ -271,7 +271,7 @@ Partial Public Class Chat
             m_con.Open()
         Catch ex As Exception
             common.WriteErrorMessage("", ex.Message, "TransBg_DoWork")
-            _worder_transfer_chat = Nothing
+            _worker_transfer_chat = Nothing
             Exit Sub
         End Try
 
@@ -303,7 +303,7 @@ Partial Public Class Chat
             common.WriteErrorMessage("", ex.Message, "TransBg_DoWork")
             m_con.Close()
             m_con.Dispose()
-            _worder_transfer_chat = Nothing
+            _worker_transfer_chat = Nothing
             Exit Sub
         End Try
 
@@ -317,7 +317,7 @@ Partial Public Class Chat
     Private Sub TransferChatDo_sub(ByVal args As Object)
 
         Dim values() As String = args
-        _worder_transfer_chat = Nothing
+        _worker_transfer_chat = Nothing
 
         If values.Length = 0 Then Exit Sub
 

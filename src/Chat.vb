@@ -76,7 +76,7 @@ Partial Public Class Chat
     Dim _worker_get_chat As Thread
     Dim _worker_update_op_time As Thread
     Dim _worker_visitor_request As Thread
-    Dim _worder_transfer_chat As Thread
+    Dim _worker_transfer_chat As Thread
     Dim _worker_refuse_chat As Thread
     Dim _worker_internet_status As Thread
     Dim _worker_logout As Thread
