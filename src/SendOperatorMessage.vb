@@ -63,7 +63,7 @@ Public Class SendOperatorMessage
         objWebService.Url = siteurl & "console/server/sendmessage.php?wsdl"
         Try
             Dim op_m_id As String, sub_op As String, msg_op As String, img_op As String
-            Dim args As String() = CType(e.Argument, String())
+            Dim args As String() = e.Argument
             op_m_id = args(0)
             sub_op = args(1)
             msg_op = args(2).Replace(Environment.NewLine, "<br>")

@@ -349,7 +349,7 @@ Public Class StartOperatorChat
         ' queue only after the insert succeeds. All messages go out in one batched command, each
         ' with its own parameter; three queued items give @msg0, @msg1 and @msg2, which share @mid,
         ' @to and @from.
-        Dim queued As Object() = CType(Me.Invoke(New Func(Of Object())(AddressOf SnapshotQueue)), Object())
+        Dim queued As Object() = Me.Invoke(New Func(Of Object())(AddressOf SnapshotQueue))
         For i As Integer = 0 To queued.Length - 1
             msg = CStr(queued(i))
             msg = msg.Replace("\", "%5C%5C")
