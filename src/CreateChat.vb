@@ -3,9 +3,9 @@ Imports System.Web
 Imports DevExpress.XtraTab
 
 ''' <summary>
-''' The body of a chat tab, named "chat" plus the visitor's sid. Chat.8.vb sendNow writes the
-''' operator's lines into webb through docs and queues them in qlist; every second this control
-''' sends the queue, fetches the visitor's lines and asks whether the visitor is still there.
+''' The body of a chat tab, named "chat" plus the visitor's sid. Chat.InputAndSearch.vb sendNow
+''' writes the operator's lines into webb through docs and queues them in qlist; every second this
+''' control sends the queue, fetches the visitor's lines and asks whether the visitor is still there.
 ''' invitereq "0" means an accepted request the server has not confirmed yet, "1" an invitation
 ''' waiting for the visitor's answer; transreq "1" a chat transferred from another operator,
 ''' whose refid names the transferred conversation (op_path\Transfer\refid).
@@ -354,7 +354,7 @@ Public Class CreateChat
 
     ''' <summary>
     ''' The visitor has gone: the transcript is saved and the tab closed for input, as the
-    ''' transfer path in Chat.8.vb does.
+    ''' transfer path in Chat.InputAndSearch.vb does.
     ''' </summary>
     Private Sub closeChat()
         stop_timer()

@@ -1,8 +1,9 @@
 Imports System.Web
 
 ''' <summary>
-''' The body of a chat-request tab (Chat.5.vb createVisitoNotification fills lblquestion,
-''' lblcustom and lblsid): the visitor's question and custom fields, with Accept and Refuse.
+''' The body of a chat-request tab (Chat.NotificationsAndTransfers.vb createVisitoNotification
+''' fills lblquestion, lblcustom and lblsid): the visitor's question and custom fields, with Accept
+''' and Refuse.
 ''' </summary>
 Public Class ViewQuestion
 

@@ -8,7 +8,7 @@ Public Class ChatToolWindowsTests
 
     ''' <summary>
     ''' A visitor in a chat with this operator, and its chat tab opened as the console opens a
-    ''' transferred chat (Chat.5.vb), selected.
+    ''' transferred chat (Chat.NotificationsAndTransfers.vb), selected.
     ''' </summary>
     Private Function StartChat(chat As mivaRix.Chat, sid As String, name As String) As mivaRix.CreateChat
         Server.Visitor(sid, "arrive", name)

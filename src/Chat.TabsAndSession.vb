@@ -237,8 +237,8 @@ Partial Public Class Chat
 
     ''' <summary>
     ''' The close button of a chat tab. A chat still open is ended on the server (as is a pending
-    ''' invitation) and its transcript saved, as the transfer path in Chat.8.vb does; request,
-    ''' refused and closed tabs are only removed.
+    ''' invitation) and its transcript saved, as the transfer path in Chat.InputAndSearch.vb does;
+    ''' request, refused and closed tabs are only removed.
     ''' </summary>
     Private Sub ChattabCloseButtonClick(sender As Object, e As ClosePageButtonEventArgs)
         Dim page As XtraTabPage = CType(e.Page, XtraTabPage)
