@@ -268,14 +268,7 @@ Partial Public Class Chat
         Dim values() As String = {}
 
         Try
-            m_con.Open()
-        Catch ex As Exception
-            common.WriteErrorMessage("", ex.Message, "TransBg_DoWork")
-            _worker_transfer_chat = Nothing
-            Exit Sub
-        End Try
-
-        Try
+        m_con.Open()
         tr_cmd = New MySqlCommand(mstring, m_con)
         tr_cmd.Parameters.AddWithValue("@id", args(0))
         tr_cmd.Parameters.AddWithValue("@mid", common.m_id)

@@ -108,6 +108,8 @@ Partial Public Class Chat
         Dim cmd As New MySqlCommand("call SP_LoadVisitor(@m_id)", connect_vl)
         cmd.Parameters.AddWithValue("@m_id", common.m_id)
         Dim data As New MySqlDataAdapter
+        ' Cleared first so a skipped or failed Fill leaves no tables; RunWorkerCompleted then
+        ' skips the rebind and only restarts the timer.
         ds_vl.Tables.Clear()
 
         If common.internetCurrentStatus = True Then
@@ -124,10 +126,6 @@ Partial Public Class Chat
                 End Try
 
             End If
-            ' Cleared before filling so a failed Fill leaves no tables; RunWorkerCompleted then
-            ' skips the rebind and only restarts the timer.
-            ds_vl.Tables.Clear()
-
             Try
                 data.SelectCommand = cmd
                 data.Fill(ds_vl)

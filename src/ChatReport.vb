@@ -24,8 +24,6 @@ Public Class ChatReport
 
     ' The delegate for thread safe
     Delegate Sub CreatePanelDelegate(ByVal pnl As Panel)
-    Delegate Sub RemovePanelDelegate(ByVal key As String)
-    Delegate Sub AddDomainItemDelegate(ByVal text As Object, ByVal value As Object)
 
     Public Sub New()
         ' This call is required by the Windows Form Designer.
@@ -157,14 +155,15 @@ Public Class ChatReport
             ' Clears panels left by the previous load. The key format must stay identical to the
             ' name given at panel creation, or old rows stay on screen.
             For removeCtl = 1 To inc
-                Me.Invoke(New RemovePanelDelegate(AddressOf RemovePanel), New Object() {"d_panle_" & removeCtl.ToString})
+                Dim key As String = "d_panle_" & removeCtl.ToString
+                Me.Invoke(New MethodInvoker(Sub() ScrollCtl.Controls.RemoveByKey(key)))
             Next
         Catch ex As Exception
 
         End Try
 
         ' The list is rebuilt on every load, so any earlier selection is dropped.
-        Me.Invoke(New MethodInvoker(AddressOf ClearDomainList))
+        Me.Invoke(New MethodInvoker(Sub() domain_name_list.Items.Clear()))
 
         Dim rpt_conn As New SqlServerCe.SqlCeConnection(rpt_connString)
         rpt_conn.Open()
@@ -181,7 +180,8 @@ Public Class ChatReport
         While rd.Read = True
             ' Display text is column 2 (domain name) and the value is column 0 (id). Every detail
             ' loader reads SelectedValue back as the domain id.
-            Me.Invoke(New AddDomainItemDelegate(AddressOf AddDomainItem), New Object() {rd(2), rd(0)})
+            Dim text As Object = rd(2), value As Object = rd(0)
+            Me.Invoke(New MethodInvoker(Sub() domain_name_list.Items.Add(text, value)))
             Try
                 Dim sqlserverceCommand2 As New SqlServerCe.SqlCeCommand("select SUM(total_view) as total_reports_pages from reports_pages where (domain_id = " & rd(0) & " and reports_pages.scan_dated <= '" & row_to_time & "' and reports_pages.scan_dated >= '" & row_from_time & "')", rpt_conn)
                 ' Shows "0" when there are no rows or the SUM is NULL.
@@ -277,18 +277,6 @@ Public Class ChatReport
 
     Public Sub CreatePanel(ByVal pnl As Panel)
         Me.ScrollCtl.Controls.Add(pnl)
-    End Sub
-
-    Private Sub RemovePanel(ByVal key As String)
-        Me.ScrollCtl.Controls.RemoveByKey(key)
-    End Sub
-
-    Private Sub ClearDomainList()
-        Me.domain_name_list.Items.Clear()
-    End Sub
-
-    Private Sub AddDomainItem(ByVal text As Object, ByVal value As Object)
-        domain_name_list.Items.Add(text, value)
     End Sub
 
     Private Sub viewDetails(ByVal sender As Object, ByVal e As System.EventArgs)

@@ -120,7 +120,7 @@ Namespace System.Data.SqlServerCe
         End Sub
 
         Public Sub Dispose() Implements IDisposable.Dispose
-            r.Close()
+            Close()
         End Sub
 
         Default Public ReadOnly Property Item(ByVal ordinal As Integer) As Object
