@@ -503,18 +503,12 @@ Partial Public Class Chat
     End Sub
 
     ''' <summary>
-    ''' Deletes this operator's messages, session and requests on the server. If the connection
-    ''' cannot be opened, the error is logged and nothing further runs.
+    ''' Deletes this operator's messages, session and requests on the server. If the server cannot
+    ''' be reached or refuses the deletes, the error is logged and the console still logs out.
     ''' </summary>
     Private Sub LogoutApplicationDo()
         Dim newcon3 As MySqlConnection = New MySqlConnection(connString_Server)
         Dim da3 As New MySqlDataAdapter
-        Try
-            newcon3.Open()
-        Catch ex As Exception
-            common.WriteErrorMessage("", ex.Message, "refuseChatBg_DoWork")
-            Exit Sub
-        End Try
         Dim sql1 As String = ""
         ' This is set before the form is closed below; an exit uses "force" instead.
         closeMyApplication = "LogOut"
@@ -530,7 +524,12 @@ Partial Public Class Chat
         cmd3 = New MySqlCommand(sql1, newcon3)
         cmd3.Parameters.AddWithValue("@mid", m_id)
         cmd3.Parameters.AddWithValue("@oname", oName)
-        cmd3.ExecuteNonQuery()
+        Try
+            newcon3.Open()
+            cmd3.ExecuteNonQuery()
+        Catch ex As Exception
+            common.WriteErrorMessage("", ex.Message, "refuseChatBg_DoWork")
+        End Try
 
         newcon3.Close()
         newcon3.Dispose()
@@ -577,12 +576,6 @@ Partial Public Class Chat
     Private Sub ExitApplicationDo()
         Dim newcon3 As MySqlConnection = New MySqlConnection(connString_Server)
         Dim da3 As New MySqlDataAdapter
-        Try
-            newcon3.Open()
-        Catch ex As Exception
-            common.WriteErrorMessage("", ex.Message, "refuseChatBg_DoWork")
-            Exit Sub
-        End Try
         Dim sql1 As String = ""
 
         Dim cmd3 As MySqlCommand
@@ -593,7 +586,12 @@ Partial Public Class Chat
         cmd3 = New MySqlCommand(sql1, newcon3)
         cmd3.Parameters.AddWithValue("@mid", m_id)
         cmd3.Parameters.AddWithValue("@oname", oName)
-        cmd3.ExecuteNonQuery()
+        Try
+            newcon3.Open()
+            cmd3.ExecuteNonQuery()
+        Catch ex As Exception
+            common.WriteErrorMessage("", ex.Message, "refuseChatBg_DoWork")
+        End Try
 
         newcon3.Close()
         newcon3.Dispose()
@@ -698,14 +696,14 @@ Partial Public Class Chat
             Dim regValue As String
             Dim regName As String
             cannedMessage.Items.Clear()
-            regKey = Microsoft.Win32.Registry.LocalMachine.OpenSubKey("SOFTWARE\" + folder + "\" + mName + "\" + oName + "\Response\", True)
+            regKey = Microsoft.Win32.Registry.LocalMachine.OpenSubKey("SOFTWARE\" + folder + "\" + mName + "\" + oName + "\Response\")
             If Not regKey Is Nothing Then
                 For Each regName In regKey.GetValueNames()
                     regValue = regKey.GetValue(regName, 0)
                     cannedMessage.Items.Add(regName, regValue)
                 Next
             End If
-            regKey = Microsoft.Win32.Registry.LocalMachine.OpenSubKey("SOFTWARE\" + folder + "\" + mName + "\" + oName + "\Response\Global", True)
+            regKey = Microsoft.Win32.Registry.LocalMachine.OpenSubKey("SOFTWARE\" + folder + "\" + mName + "\" + oName + "\Response\Global")
             If Not regKey Is Nothing Then
                 For Each regName In regKey.GetValueNames()
                     regValue = regKey.GetValue(regName, 0)

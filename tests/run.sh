@@ -14,11 +14,11 @@ run() {
   return "${PIPESTATUS[0]}"
 }
 log=$(mktemp)
-# The crash window's test ends the program, and with it the console the other tests share: it
-# runs in a test run of its own, first.
-alone="FullyQualifiedName~CrashWindow"
+# The tests that end the program (the crash window's, Exit's) end with it the console the other
+# tests share: they run in a test run of their own, first.
+alone="Category=EndsTheProgram"
 run --filter "$alone" || run --filter "$alone" || exit 1
-rest="FullyQualifiedName!~CrashWindow"
+rest="Category!=EndsTheProgram"
 run --filter "$rest" && exit 0
 # The tests share one console whose background pollers (visitors, requests, operator chats) keep
 # running between tests: a crashed or hung run (a test still running after 4 minutes) is run once

@@ -259,6 +259,33 @@ Public Class ChatEventsTests
         Finally
             UI.Answer = DialogResult.OK
         End Try
+        ' A server that refuses the deletes still lets the operator log out.
+        Session.Console()
+        Server.Query("create trigger refuse_delete before delete on adminsessions for each row signal sqlstate '45000'")
+        Try
+            Session.Logout()
+        Finally
+            Server.Query("drop trigger refuse_delete")
+            Server.Query("delete from adminsessions where mid = 1 and adminid = @p0", Session.OperatorLogin)
+        End Try
+    End Sub
+
+    <Fact, Trait("Category", "EndsTheProgram")>
+    Public Sub Exit_WithTheServerDown_StillEndsTheProgram()
+        Dim chat = Session.Console()
+        Session.CloseTabs(chat)
+        Dim ended = UI.LoopsEnded
+        Dim server = mivaRix.My.Settings.connString_Server
+        ' Nothing answers on port 1.
+        mivaRix.My.Settings("connString_Server") = New MySqlConnector.MySqlConnectionStringBuilder(server) With {.Port = 1}.ConnectionString
+        UI.Answer = DialogResult.Yes
+        Try
+            UI.Run(Sub() chat.BeginInvoke(New Action(AddressOf chat.ExitToolStripMenuItem.PerformClick)))
+            Assert.True(UI.WaitFor(Function() Application.OpenForms.Count = 0 AndAlso UI.LoopsEnded > ended, 20), "the program did not end: " & UI.LastMessage())
+        Finally
+            mivaRix.My.Settings("connString_Server") = server
+            UI.Answer = DialogResult.OK
+        End Try
     End Sub
 
     <Fact>

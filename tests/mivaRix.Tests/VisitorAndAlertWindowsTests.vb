@@ -178,7 +178,7 @@ Public Class VisitorAndAlertWindowsTests
         Assert.True(UI.WaitFor(Function() transfer.IsDisposed AndAlso offline.IsDisposed, 10))
     End Sub
 
-    <Fact>
+    <Fact, Trait("Category", "EndsTheProgram")>
     Public Sub CrashWindow_DontSendEndsTheProgram()
         Dim console = Session.Console()
         UI.ClearMessages()
