@@ -63,11 +63,11 @@ Public Class Login
         If My.Settings.Remember = True Then
             txtusername.Text = My.Settings.AccNameText
             txtoplogin.Text = My.Settings.OpLoginText
-            txtoppass.Text = My.Settings.OpPassText
+            txtoppass.Text = unprotectPassword(My.Settings.OpPassText)
             chkremember.Checked = True
             login_acc_name = Trim(My.Settings.AccNameText)
             login_op_name = Trim(My.Settings.OpLoginText)
-            login_pwd_name = Trim(My.Settings.OpPassText)
+            login_pwd_name = Trim(unprotectPassword(My.Settings.OpPassText))
         End If
     End Sub
 
@@ -156,7 +156,7 @@ Public Class Login
         If My.Settings.AccNameText <> "" AndAlso My.Settings.OpLoginText <> "" AndAlso My.Settings.OpPassText <> "" Then
             login_acc_name = Trim(My.Settings.AccNameText)
             login_op_name = Trim(My.Settings.OpLoginText)
-            login_pwd_name = Trim(My.Settings.OpPassText)
+            login_pwd_name = Trim(unprotectPassword(My.Settings.OpPassText))
             Panel2.Dock = DockStyle.Fill
             LoginApplication()
         End If
@@ -209,7 +209,7 @@ Public Class Login
             My.Settings.Remember = True
             My.Settings.AccNameText = mName
             My.Settings.OpLoginText = oName
-            My.Settings.OpPassText = login_pwd_name
+            My.Settings.OpPassText = protectPassword(login_pwd_name)
         Else
             My.Settings.Remember = False
         End If

@@ -169,7 +169,7 @@ Public Class OperatorProfile
             Case "password"
                 If r(1) = "1" Then
                     ' A stored password is used by the automatic login, so it follows the change.
-                    If My.Settings.OpPassText <> "" Then My.Settings.OpPassText = txtNewPass.Text
+                    If My.Settings.OpPassText <> "" Then My.Settings.OpPassText = protectPassword(txtNewPass.Text)
                     txtOldPass.Text = ""
                     txtNewPass.Text = ""
                     txtConfirmPass.Text = ""

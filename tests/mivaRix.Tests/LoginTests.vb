@@ -42,6 +42,23 @@ Public Class LoginTests
     End Sub
 
     <Fact>
+    Public Sub ARememberedLoginIsFilledInAgain_ItsPasswordNotInClearText()
+        Session.Logout()
+        Try
+            UI.Run(Sub() UI.Forms.Login.chkremember.Checked = True)
+            Session.Console()
+            Assert.True(mivaRix.My.Settings.Remember)
+            Assert.NotEqual("", mivaRix.My.Settings.OpPassText)
+            Assert.DoesNotContain(Session.Password, mivaRix.My.Settings.OpPassText)
+            Session.Logout()
+            Assert.Equal(Session.Password, UI.Eval(Function() UI.Forms.Login.txtoppass.Text))
+        Finally
+            UI.Run(Sub() UI.Forms.Login.chkremember.Checked = False)
+            mivaRix.My.Settings.Remember = False
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub LoggingInOpensTheConsoleWithTheOperatorsOfTheAccount()
         Dim console = Session.Console()
         Assert.True(UI.WaitFor(Function() console.GridOperators.RowCount >= 2))
